@@ -25,7 +25,7 @@ Partial Public Class frmOptionen
     Friend WithEvents cmdAlpOrdnen As System.Windows.Forms.Button
     Friend WithEvents imgOptionen As System.Windows.Forms.ImageList
 
-    Private Sub frmOptionen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOptionen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Income is the category set selected when the dialog opens.
         rdbEin.Checked = True
 
@@ -67,17 +67,17 @@ Partial Public Class frmOptionen
         Call Sprache_Einstellen_Optionen()
     End Sub
 
-    Private Sub cmdZurueck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdZurueck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdZurueck.Click
         ' Loading the form again refills the working copies from the saved settings, which throws
         ' away unsaved edits.
         Call frmOptionen_Load(sender, e)
     End Sub
 
-    Private Sub cmdAbbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAbbrechen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAbbrechen.Click
         Close()
     End Sub
 
-    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Dim DlgReturn As MsgBoxResult
         ' The prompt uses the saved language, not the one chosen in cmbSprache. Any unknown value
         ' falls back to German.
@@ -109,13 +109,13 @@ Partial Public Class frmOptionen
         Close()
     End Sub
 
-    Private Sub lstKateg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstKateg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstKateg.Click
         ' Clicking either list clears the selection in the other one. At most one list shows a
         ' selection at a time.
         lstUntKat.SelectedIndex = -1
     End Sub
 
-    Private Sub lstKateg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstKateg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstKateg.SelectedIndexChanged
         ' Clearing the selection also fires this event. The guard keeps IndexKateg and the
         ' subcategory list unchanged in that case.
         If lstKateg.SelectedIndex() > -1 Then
@@ -124,36 +124,36 @@ Partial Public Class frmOptionen
         End If
     End Sub
 
-    Private Sub lstUntKat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstUntKat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUntKat.Click
         lstKateg.SelectedIndex() = -1
     End Sub
 
-    Private Sub rdbEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdbEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbEin.Click
         Call Show_Kateg()
         Call Show_UnterKat()
     End Sub
 
-    Private Sub rdbAusFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdbAusFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbAusFix.Click
         Call Show_Kateg()
         Call Show_UnterKat()
     End Sub
 
-    Private Sub rdbAusVar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdbAusVar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbAusVar.Click
         Call Show_Kateg()
         Call Show_UnterKat()
     End Sub
 
-    Private Sub txtKateg_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtKateg_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKateg.KeyPress
         ' Enter in either text box runs the same add handler. The handler decides by which box has
         ' text.
         If e.KeyChar = ChrW(Keys.Enter) Then Call cmdKatHinzfg_Click(sender, e)
     End Sub
 
-    Private Sub txtUntkat_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtUntkat_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUntkat.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then Call cmdKatHinzfg_Click(sender, e)
     End Sub
 
-    Private Sub cmdKatHinzfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdKatHinzfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKatHinzfg.Click
         If txtKateg.Text <> "" Then
             If rdbEin.Checked = True Then
                 If Not IsNothing(TempKategEin) Then

@@ -14,7 +14,7 @@ Partial Public Class frmOptionen
 
 #Region "Kategorien"
     'Kategorienliste, Navigation
-    Private Sub cmdKatAb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdKatAb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKatAb.Click
         Dim TempUnterKat As Kateg
         If lstKateg.SelectedIndex > -1 Then
             Dim obj1, obj2, obj3, objueberein As Integer
@@ -220,7 +220,7 @@ Partial Public Class frmOptionen
 
 #Region "Währung"
     'Währungssteuerung
-    Private Sub cmbWaehrStdWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbWaehrStdWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbWaehrStdWaehr.SelectedIndexChanged
         TempStandardEinst.StWaehrung.Name = cmbWaehrStdWaehr.Text
         Dim obj1 As Integer
         ' Faktor and Datum are taken from the currency with the chosen name. If no name matches,
@@ -232,7 +232,7 @@ Partial Public Class frmOptionen
             End If
         Next
     End Sub
-    Private Sub lstWaehrWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstWaehrWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstWaehrWaehr.SelectedIndexChanged
         lblWaehrFaktor.Text = ""
         Dim strName As String
         Dim dblFaktor As Single
@@ -248,7 +248,7 @@ Partial Public Class frmOptionen
     End Sub
 
     'Währung Hinzufügen, Entfernen
-    Private Sub cmdWaehrHinzfg_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdWaehrHinzfg_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdWaehrHinzfg.Click
         ' EUR is the base every Faktor refers to, so it cannot be entered as a currency.
         If txtWaehrName.Text = "EUR" Then
             MsgBox("EUR ist die Standardwährung und kann nicht ersetzt werden!")
@@ -297,7 +297,7 @@ Partial Public Class frmOptionen
         txtWaehrName.Text = ""
         txtWaehrFaktor.Text = ""
     End Sub
-    Private Sub cmdWaehrEntf_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdWaehrEntf_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdWaehrEntf.Click
         Dim obj As Integer = lstWaehrWaehr.SelectedIndex
         ' Index 0 is never removed, so TempWaehrung always keeps at least one element.
         If obj > 0 Then
@@ -326,7 +326,7 @@ Partial Public Class frmOptionen
             End If
         End If
     End Sub
-    Private Sub txtWaehrFaktor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtWaehrFaktor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWaehrFaktor.TextChanged
         Dim obj As Integer
         ' The caret position is passed to Kontr_TextBox_Zahl and set back afterwards, so typing
         ' continues at the same place.
@@ -334,19 +334,19 @@ Partial Public Class frmOptionen
         Kontr_TextBox_Zahl(txtWaehrFaktor.Text, obj)
         txtWaehrFaktor.SelectionStart = obj
     End Sub
-    Private Sub txtWaehrFaktor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtWaehrFaktor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrFaktor.KeyPress
         ' Enter in the rate field acts like the add button.
         If e.KeyChar = ChrW(13) Then
             cmdWaehrHinzfg_Click((sender), (e))
         End If
     End Sub
-    Private Sub txtWaehrName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtWaehrName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrName.KeyPress
         ' Enter in the name field moves on to the rate field.
         If e.KeyChar = ChrW(13) Then
             txtWaehrFaktor.Focus()
         End If
     End Sub
-    Private Sub lnkKurse_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkKurse_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkKurse.LinkClicked
         ' Process.Start with a URL opens it in the default browser.
         System.Diagnostics.Process.Start("http://www.google.de/search?hl=de&q=aktuelle+Umrechnungskurse&meta=")
     End Sub
@@ -354,13 +354,13 @@ Partial Public Class frmOptionen
 
 #Region "Sonstiges"
     'Sprache
-    Private Sub cmbSprache_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSprache_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSprache.SelectedIndexChanged
         TempStandardEinst.Sprache = cmbSprache.Text
     End Sub
 #End Region
 
 #Region "Punktekonten"
-    Private Sub cmdPunkteHinzufuegen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPunkteHinzufuegen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPunkteHinzufuegen.Click
         ' An account needs a name, but its link may be empty. A new account starts with 0 points
         ' and today's date.
         If Not txtPunkteName.Text = "" Then
@@ -376,7 +376,7 @@ Partial Public Class frmOptionen
             txtPunkteName.Focus()
         End If
     End Sub
-    Private Sub cmdPunkteEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPunkteEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPunkteEntfernen.Click
         If lstPunkteKonten.SelectedIndex > -1 Then
             Dim obj As Integer
             ' The points list shows two lines per account, so list index i belongs to row i \ 2.
@@ -393,15 +393,15 @@ Partial Public Class frmOptionen
             Show_PunkteKonten()
         End If
     End Sub
-    Private Sub txtPunkteName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPunkteName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteName.KeyPress
         If e.KeyChar = ChrW(13) Then txtPunkteLink.Focus()
     End Sub
-    Private Sub txtPunkteLink_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtPunkteLink_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteLink.KeyPress
         ' Enter in the link field adds the account, chaining from the name field.
         If e.KeyChar = ChrW(13) Then cmdPunkteHinzufuegen_Click((sender), (e))
     End Sub
 
-    Private Sub lnkPunkteInfo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkPunkteInfo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPunkteInfo.LinkClicked
         System.Diagnostics.Process.Start("http://www.google.de/custom?q=punkte+sammeln&client=YOUR_CLIENT_ID&forid=1&ie=ISO-8859-1&oe=ISO-8859-1&cof=GALT%3A%23008000%3BGL%3A1%3BDIV%3A%23336699%3BVLC%3A663399%3BAH%3Acenter%3BBGC%3AFFFFFF%3B%0D%0A++++++++++++++++++++++++++++++++++++++++%09%09%09%09%09%09LBGC%3A336699%3BALC%3A0000FF%3BLC%3A0000FF%3BT%3A000000%3BGFNT%3A0000FF%3BGIMP%3A0000FF%3BFORID%3A1%3B&hl=de")
     End Sub
 #End Region

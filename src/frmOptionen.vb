@@ -3,6 +3,38 @@ Partial Public Class frmOptionen
 
 #Region " Windows Form Designer generated code "
 
+    Public Sub New()
+        MyBase.New()
+
+        'Dieser Aufruf ist für den Windows Form-Designer erforderlich.
+        InitializeComponent()
+    End Sub
+
+    'Form überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents TabKateg As System.Windows.Forms.TabPage
+    Friend WithEvents tabWaehr As System.Windows.Forms.TabPage
+    Friend WithEvents tabAllgem As System.Windows.Forms.TabPage
+    Friend WithEvents tabPunkte As System.Windows.Forms.TabPage
+    Friend WithEvents cmdKatAb As System.Windows.Forms.Button
+    Friend WithEvents cmdKatAuf As System.Windows.Forms.Button
+    Friend WithEvents cmdOK As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblEur As System.Windows.Forms.Label
+    Friend WithEvents lblLinkPkt As System.Windows.Forms.Label
+    Friend WithEvents lblNamePkt As System.Windows.Forms.Label
+
     'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
