@@ -10,7 +10,7 @@ Partial Public Class frmOptionen
     Dim IndexKateg As Integer
 
     Dim TempStandardEinst As StEinst, TempWaehrung() As Waehr
-    Dim TempTabPunkte As DataTable
+    Dim TempTabPunkte As DataTable = New DataTable
 
     Friend WithEvents rdbAusVar As System.Windows.Forms.RadioButton
     Friend WithEvents rdbAusFix As System.Windows.Forms.RadioButton
