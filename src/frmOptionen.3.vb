@@ -216,6 +216,74 @@ Partial Public Class frmOptionen
             End If
         End If
     End Sub
+
+    Private Sub cmdKatAuf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKatAuf.Click
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        ' Beschreibung: Schiebt die gewählte Kategorie oder Unterkategorie einen Platz nach oben.
+        '           Dazu wird der Eintrag darüber gewählt und mit cmdKatAb_Click nach unten
+        '           geschoben, danach wird der verschobene Eintrag wieder gewählt.
+        '  Programm: Haushaltsbuch 4.0 NetBook
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        Dim objueberein As Integer
+        If lstKateg.SelectedIndex > 0 Then
+            objueberein = lstKateg.SelectedIndex
+            lstKateg.SelectedIndex = objueberein - 1
+            Call cmdKatAb_Click(sender, e)
+            lstKateg.SelectedIndex = objueberein - 1
+        End If
+        ' Nach dem Verschieben einer Kategorie ist lstUntKat leer, hier geht es nur um Unterkategorien
+        If lstUntKat.SelectedIndex > 0 Then
+            objueberein = lstUntKat.SelectedIndex
+            lstKateg.SelectedIndex = -1
+            lstUntKat.SelectedIndex = objueberein - 1
+            Call cmdKatAb_Click(sender, e)
+            lstUntKat.SelectedIndex = objueberein - 1
+        End If
+    End Sub
+
+    Private Sub cmdKatEntf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKatEntf.Click
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        ' Beschreibung: Entfernt die gewählte Kategorie oder Unterkategorie aus der Kopie der
+        '           gewählten Art (Einnahmen, fixe oder variable Ausgaben)
+        '  Programm: Haushaltsbuch 4.0 NetBook
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        If rdbEin.Checked = True Then Call Kateg_Entfernen(TempKategEin)
+        If rdbAusFix.Checked = True Then Call Kateg_Entfernen(TempKategAusFix)
+        If rdbAusVar.Checked = True Then Call Kateg_Entfernen(TempKategAusVar)
+    End Sub
+
+    Private Sub Kateg_Entfernen(ByRef Kat() As Kateg)
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        ' Beschreibung: Die folgenden Einträge rücken einen Platz nach vorn, der letzte entfällt.
+        '           Bei Unterkategorien rückt "break" mit und bleibt der letzte Eintrag, DefWert
+        '           rückt mit UnterKateg mit. Geht die letzte Kategorie, wird Kat Nothing.
+        '  Programm: Haushaltsbuch 4.0 NetBook
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        Dim obj, obj1 As Integer
+        If lstKateg.SelectedIndex > -1 Then
+            obj = lstKateg.SelectedIndex
+            If UBound(Kat) = 0 Then
+                Kat = Nothing
+            Else
+                For obj1 = obj To UBound(Kat) - 1
+                    Kat(obj1) = Kat(obj1 + 1)
+                Next obj1
+                ReDim Preserve Kat(UBound(Kat) - 1)
+            End If
+            Call Show_Kateg()
+            Call Show_UnterKat()
+        ElseIf lstUntKat.SelectedIndex > -1 Then
+            ' IndexKateg ist die Kategorie, deren Unterkategorien lstUntKat zeigt
+            obj = lstUntKat.SelectedIndex
+            For obj1 = obj To UBound(Kat(IndexKateg).UnterKateg) - 1
+                Kat(IndexKateg).UnterKateg(obj1) = Kat(IndexKateg).UnterKateg(obj1 + 1)
+                Kat(IndexKateg).DefWert(obj1) = Kat(IndexKateg).DefWert(obj1 + 1)
+            Next obj1
+            ReDim Preserve Kat(IndexKateg).UnterKateg(UBound(Kat(IndexKateg).UnterKateg) - 1)
+            ReDim Preserve Kat(IndexKateg).DefWert(UBound(Kat(IndexKateg).UnterKateg))
+            Call Show_UnterKat()
+        End If
+    End Sub
 #End Region
 
 #Region "Währung"

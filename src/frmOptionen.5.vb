@@ -23,6 +23,15 @@ Partial Public Class frmOptionen
 
 #Region "Kategorien"
 
+    Private Sub cmdAlpOrdnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAlpOrdnen.Click
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        ' Beschreibung: Sortiert die gewählten Kategorien oder Unterkategorien alphabetisch
+        '           aufsteigend
+        '  Programm: Haushaltsbuch 4.0 NetBook
+        '–––––––––––––––––––––––––––––––––––––––––––––
+        Call Sort_Kateg_Alp(True)
+    End Sub
+
     ''' <summary>
     ''' Sorts alphabetically, ascending when SortUp is True and descending otherwise, using the
     ''' array that belongs to the checked radio button. If a category is selected, the whole
