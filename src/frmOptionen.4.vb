@@ -149,8 +149,9 @@ Partial Public Class frmOptionen
     End Sub
 
     ''' <summary>
-    ''' Returns -1 when KategTyp is Nothing. Otherwise it compares each category's subcategories
-    ''' with the lstUntKat entries, position by position, and stops at the first full match.
+    ''' Returns -1 when KategTyp is Nothing. Otherwise it compares the subcategories of each category
+    ''' that has as many as lstUntKat shows with the lstUntKat entries, position by position, and
+    ''' stops at the first full match.
     ''' </summary>
     Private Function Get_Kateg_Von_UnterKateg(ByVal KategTyp() As Kateg) As Integer
 
@@ -161,7 +162,7 @@ Partial Public Class frmOptionen
 
             For X1 As Integer = 0 To UBound(KategTyp)
 
-                If UBound(KategTyp(X1).UnterKateg) > 1 Then
+                If UBound(KategTyp(X1).UnterKateg) = lstUntKat.Items.Count Then
                     'Damit es weitergeht
                     For X2 As Integer = 0 To UBound(KategTyp(X1).UnterKateg) - 1
                         If KategTyp(X1).UnterKateg(X2) = lstUntKat.Items(X2) Then
