@@ -1,0 +1,58 @@
+'–––––––––––––––––––––––––––––––––––––––––––––
+' Beschreibung: Beantwortet die modalen Fenster eines Tests (Dialoge und MsgBox) der Reihe
+'           nach: jede Antwort gilt dem nächsten modalen Fenster, das sich öffnet.
+'  Programm: Haushaltsbuch 4.0 NetBook
+'–––––––––––––––––––––––––––––––––––––––––––––
+Public Class Dialoge
+    Private Shared ReadOnly Antworten As New Queue(Of Action(Of Form))
+    Private Shared ReadOnly Beantwortet As New List(Of Form)
+    Private Shared WithEvents Uhr As New Timer With {.Interval = 20}
+    ' Titel der beantworteten Fenster, in ihrer Reihenfolge
+    Public Shared ReadOnly Titel As New List(Of String)
+
+    Public Shared Sub Beantworte(ByVal Antwort As Action(Of Form))
+        Antworten.Enqueue(Antwort)
+        Uhr.Start()
+    End Sub
+
+    ' Klickt in einer MsgBox die Schaltfläche des Ergebnisses (Yes, No, OK, Cancel).
+    Public Shared Sub Klicke(ByVal Ergebnis As MsgBoxResult)
+        Beantworte(Sub(f)
+                       For Each c As Control In f.Controls
+                           If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Ergebnis.ToString() Then
+                               CType(c, Button).PerformClick()
+                               Exit Sub
+                           End If
+                       Next
+                       Throw New InvalidOperationException("Keine Schaltfläche " & Ergebnis.ToString() & " in " & f.Text)
+                   End Sub)
+    End Sub
+
+    Public Shared ReadOnly Property Offen As Integer
+        Get
+            Return Antworten.Count
+        End Get
+    End Property
+
+    Public Shared Sub Leeren()
+        Antworten.Clear()
+        Beantwortet.Clear()
+        Titel.Clear()
+        Uhr.Stop()
+    End Sub
+
+    Private Shared Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
+        If Antworten.Count = 0 Then
+            Uhr.Stop()
+            Exit Sub
+        End If
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then
+                Beantwortet.Add(f)
+                Titel.Add(f.Text)
+                Antworten.Dequeue().Invoke(f)
+                Exit Sub
+            End If
+        Next
+    End Sub
+End Class
