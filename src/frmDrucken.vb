@@ -408,7 +408,7 @@ Public Class frmDrucken
 				'Zeichnen Trennstrich und fettäquivalent
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
-				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, Rahmen_Zusammenfassung.Right - Breite * 0.02, Y_Start)
+				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), Y_Start)
 				'Aufstellung Monatsüberschuss / Fehlbetrag
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
@@ -463,7 +463,7 @@ Public Class frmDrucken
 				'Zeichnen Trennstrich und fettäquivalent
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
-				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, Rahmen_Zusammenfassung.Right - Breite * 0.02, Y_Start)
+				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), Y_Start)
 				'Aufstellung Monatsüberschuss / Fehlbetrag
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
@@ -513,7 +513,7 @@ Public Class frmDrucken
 				'Zeichnen Trennstrich und fettäquivalent
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
-				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, Rahmen_Zusammenfassung.Right - Breite * 0.02, Y_Start)
+				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), Y_Start)
 				'Aufstellung Monatsüberschuss / Fehlbetrag
 				X_Start = Rahmen_Zusammenfassung.Left + Breite * 0.02
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
@@ -589,7 +589,7 @@ Public Class frmDrucken
 						Graph.DrawString(TabName_Deutsch(Index_Tab), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 				End Select
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
-				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, Rahmen_Zusammenfassung.Right - Breite * 0.02, Y_Start)
+				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), Y_Start)
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett * 0.25
 
 			End If
@@ -623,7 +623,7 @@ Public Class frmDrucken
 
 					Graph.DrawString(Namen(Index_Zeile), DruckFontMittel, Brush_Schwarz, X_Start, Y_Start)
 					'Rechte Hälfte der Zeile weiß füllen
-					Graph.FillRectangle(Brush_Weiss, Rahmen_Tabelle_Seite1.Right - Rahmen_Tabelle_Seite1.Width / 2, Y_Start, Rahmen_Tabelle_Seite1.Width / 2, Graph.MeasureString("X", DruckFontMittel).Height)
+					Graph.FillRectangle(Brush_Weiss, CSng(Rahmen_Tabelle_Seite1.Right - Rahmen_Tabelle_Seite1.Width / 2), Y_Start, CSng(Rahmen_Tabelle_Seite1.Width / 2), Graph.MeasureString("X", DruckFontMittel).Height)
 					Graph.DrawString(Format(Daten(Index_Zeile), "0.00"), DruckFontMittel, Brush_Schwarz, Rahmen_Tabelle_Seite1.Left + 0.8 * Rahmen_Tabelle_Seite1.Width - Graph.MeasureString(Format(Daten(Index_Zeile), "0.00"), DruckFontMittel).Width, Y_Start)
 					Graph.DrawString(StandardEinstellungen.StWaehrung.Name, DruckFontMittel, Brush_Schwarz, Rahmen_Tabelle_Seite1.Left + 0.85 * Rahmen_Tabelle_Seite1.Width, Y_Start)
 					Y_Start = Y_Start + ZeilenAbstMittel
@@ -736,7 +736,7 @@ Public Class frmDrucken
 						Graph.DrawString(TabName_Deutsch(Index_Tab), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 				End Select
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett
-				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, Rahmen_Zusammenfassung.Right - Breite * 0.02, Y_Start)
+				Graph.DrawLine(Pen_Grau, X_Start, Y_Start, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), Y_Start)
 				Y_Start = Y_Start + ZeilenAbstMittel_Fett * 0.25
 			End If
 			' An empty view prints only its subtitle and is then skipped.
@@ -884,27 +884,27 @@ Public Class frmDrucken
 			' the bottom.
 			If SummeMin < 0 Then
 				Y_Start = Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height))
-				Graph.DrawLine(Pen_Schwarz, X_Start, Y_Start, Rahmen_Grafik.Right - 0.02 * Rahmen_Grafik.Width, Y_Start)
+				Graph.DrawLine(Pen_Schwarz, X_Start, Y_Start, CSng(Rahmen_Grafik.Right - 0.02 * Rahmen_Grafik.Width), Y_Start)
 				'Platz am Spaltenanfang
 				X_Start = Rahmen_Grafik.Left + Abstandlinks - Balkenbreite / 2 'Das zzgl. weiß, damit Linien sauber zusammen laufen
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - ((SummeEinnahmen + Math.Abs(SummeMin)) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.FillRectangle(Balkenfarbe_1, X_Start, Y_Start, Balkenbreite, SummeEinnahmen / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeEinnahmen / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
+				Graph.FillRectangle(Balkenfarbe_1, X_Start, Y_Start, Balkenbreite, CSng(SummeEinnahmen / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeEinnahmen / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
 				' The bar names go 2% of the frame height below the zero line, under the bars.
 				Y_Start = 0.02 * Rahmen_Grafik.Height + (Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height)))
 				Graph.DrawString(GraphTitel(0), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 				'Platz zwischen Spalten
 				X_Start = X_Start + (Rahmen_Grafik.Width - Abstandlinks * 2) / 3
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - ((SummeAusgabenFix + Math.Abs(SummeMin)) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.FillRectangle(Balkenfarbe_2, X_Start, Y_Start, Balkenbreite, SummeAusgabenFix / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeAusgabenFix / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
+				Graph.FillRectangle(Balkenfarbe_2, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenFix / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenFix / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
 				Y_Start = 0.02 * Rahmen_Grafik.Height + (Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height)))
 				Graph.DrawString(GraphTitel(1), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 				'Platz zwischen Spalten
 				X_Start = X_Start + (Rahmen_Grafik.Width - Abstandlinks * 2) / 3
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - ((SummeAusgabenVar + Math.Abs(SummeMin)) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.FillRectangle(Balkenfarbe_3, X_Start, Y_Start, Balkenbreite, SummeAusgabenVar / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeAusgabenVar / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
+				Graph.FillRectangle(Balkenfarbe_3, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenVar / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenVar / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
 				Y_Start = 0.02 * Rahmen_Grafik.Height + (Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height)))
 				Graph.DrawString(GraphTitel(2), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 				'Platz zwischen Spalten
@@ -912,8 +912,8 @@ Public Class frmDrucken
 				' The loss bar hangs down from the zero line with length Abs(SummeMin). That
 				' length is the balance as long as the three sums are not negative.
 				Y_Start = Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height))
-				Graph.FillRectangle(Balkenfarbe_4, X_Start, Y_Start, Balkenbreite, Math.Abs(SummeMin) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, Math.Abs(SummeMin) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8)
+				Graph.FillRectangle(Balkenfarbe_4, X_Start, Y_Start, Balkenbreite, CSng(Math.Abs(SummeMin) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(Math.Abs(SummeMin) / (SummeMax + Math.Abs(SummeMin)) * Rahmen_Grafik.Height * 0.8))
 				' The loss label goes above the zero line, on the side opposite its bar.
 				Y_Start = (Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height - (Math.Abs(SummeMin) / (Math.Abs(SummeMin) + SummeMax) * (0.8 * Rahmen_Grafik.Height))) - 0.02 * Rahmen_Grafik.Height - Graph.MeasureString("X", DruckFontMittel_Fett).Height
 				Graph.DrawString(GraphTitel(3), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
@@ -937,12 +937,12 @@ Public Class frmDrucken
 				' largest of the four values fills 80% of the frame height. A zero balance gives a
 				' bar of height 0.
 				Y_Start = Rahmen_Grafik.Bottom - 0.1 * Rahmen_Grafik.Height
-				Graph.DrawLine(Pen_Schwarz, X_Start, Y_Start, Rahmen_Grafik.Right - 0.02 * Rahmen_Grafik.Width, Y_Start)
+				Graph.DrawLine(Pen_Schwarz, X_Start, Y_Start, CSng(Rahmen_Grafik.Right - 0.02 * Rahmen_Grafik.Width), Y_Start)
 				'Platz am Spaltenanfang
 				X_Start = Rahmen_Grafik.Left + Abstandlinks - Balkenbreite / 2 'Das zzgl. weiß, damit Linien sauber zusammen laufen
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - SummeEinnahmen / SummeMax * 0.8 * Rahmen_Grafik.Height
-				Graph.FillRectangle(Balkenfarbe_1, X_Start, Y_Start, Balkenbreite, SummeEinnahmen / SummeMax * 0.8 * Rahmen_Grafik.Height)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeEinnahmen / SummeMax * 0.8 * Rahmen_Grafik.Height)
+				Graph.FillRectangle(Balkenfarbe_1, X_Start, Y_Start, Balkenbreite, CSng(SummeEinnahmen / SummeMax * 0.8 * Rahmen_Grafik.Height))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeEinnahmen / SummeMax * 0.8 * Rahmen_Grafik.Height))
 				' Names sit in the strip below the axis, at 92% of the frame height.
 				Y_Start = Rahmen_Grafik.Top + 0.92 * Rahmen_Grafik.Height
 				Graph.DrawString(GraphTitel(0), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
@@ -950,24 +950,24 @@ Public Class frmDrucken
 				'Platz zwischen Spalten
 				X_Start = X_Start + (Rahmen_Grafik.Width - Abstandlinks * 2) / 3
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - SummeAusgabenFix / SummeMax * 0.8 * Rahmen_Grafik.Height
-				Graph.FillRectangle(Balkenfarbe_2, X_Start, Y_Start, Balkenbreite, SummeAusgabenFix / SummeMax * 0.8 * Rahmen_Grafik.Height)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeAusgabenFix / SummeMax * 0.8 * Rahmen_Grafik.Height)
+				Graph.FillRectangle(Balkenfarbe_2, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenFix / SummeMax * 0.8 * Rahmen_Grafik.Height))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenFix / SummeMax * 0.8 * Rahmen_Grafik.Height))
 				Y_Start = Rahmen_Grafik.Top + 0.92 * Rahmen_Grafik.Height
 				Graph.DrawString(GraphTitel(1), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 
 				'Platz zwischen Spalten
 				X_Start = X_Start + (Rahmen_Grafik.Width - Abstandlinks * 2) / 3
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - SummeAusgabenVar / SummeMax * 0.8 * Rahmen_Grafik.Height
-				Graph.FillRectangle(Balkenfarbe_3, X_Start, Y_Start, Balkenbreite, SummeAusgabenVar / SummeMax * 0.8 * Rahmen_Grafik.Height)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, SummeAusgabenVar / SummeMax * 0.8 * Rahmen_Grafik.Height)
+				Graph.FillRectangle(Balkenfarbe_3, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenVar / SummeMax * 0.8 * Rahmen_Grafik.Height))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng(SummeAusgabenVar / SummeMax * 0.8 * Rahmen_Grafik.Height))
 				Y_Start = Rahmen_Grafik.Top + 0.92 * Rahmen_Grafik.Height
 				Graph.DrawString(GraphTitel(2), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 
 				'Platz zwischen Spalten
 				X_Start = X_Start + (Rahmen_Grafik.Width - Abstandlinks * 2) / 3
 				Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (SummeEinnahmen - SummeAusgabenVar - SummeAusgabenFix) / SummeMax * 0.8 * Rahmen_Grafik.Height
-				Graph.FillRectangle(Balkenfarbe_4, X_Start, Y_Start, Balkenbreite, (SummeEinnahmen - SummeAusgabenVar - SummeAusgabenFix) / SummeMax * 0.8 * Rahmen_Grafik.Height)
-				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, (SummeEinnahmen - SummeAusgabenVar - SummeAusgabenFix) / SummeMax * 0.8 * Rahmen_Grafik.Height)
+				Graph.FillRectangle(Balkenfarbe_4, X_Start, Y_Start, Balkenbreite, CSng((SummeEinnahmen - SummeAusgabenVar - SummeAusgabenFix) / SummeMax * 0.8 * Rahmen_Grafik.Height))
+				Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, Balkenbreite, CSng((SummeEinnahmen - SummeAusgabenVar - SummeAusgabenFix) / SummeMax * 0.8 * Rahmen_Grafik.Height))
 				Y_Start = Rahmen_Grafik.Top + 0.92 * Rahmen_Grafik.Height
 				Graph.DrawString(GraphTitel(4), DruckFontMittel_Fett, Brush_Schwarz, X_Start, Y_Start)
 
@@ -1089,14 +1089,14 @@ Public Class frmDrucken
 						Balkenfarbe.Color = GrafikFarben(GrafikFarbenTab)
 
 						'Kreisdruck starten                                                         Start             Ende
-						Graph.FillPie(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07, Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Height * 0.65, Rahmen_Grafik.Height * 0.65, Winkel_Alt, Winkel_Neu - Winkel_Alt)
-						Graph.DrawPie(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07, Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Height * 0.65, Rahmen_Grafik.Height * 0.65, Winkel_Alt, Winkel_Neu - Winkel_Alt)
+						Graph.FillPie(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07), CSng(Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Height * 0.65), CSng(Rahmen_Grafik.Height * 0.65), Winkel_Alt, Winkel_Neu - Winkel_Alt)
+						Graph.DrawPie(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07), CSng(Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Height * 0.65), CSng(Rahmen_Grafik.Height * 0.65), Winkel_Alt, Winkel_Neu - Winkel_Alt)
 
 						'WertText kurz/breit                                                Wenn 2*0.08*BalkenHöhe über der unteren linie ist dann drucken
 						If Y_Legende < (Rahmen_Grafik.Bottom - 2 * Rahmen_Grafik.Height * 0.08) Then
 							'Farbkasten zum Wert
-							Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
-							Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
+							Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
+							Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
 							'Wert/Sektorname drucken
 							WertTextName(0) = GraphName(Tab) & ": "
 							If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
@@ -1108,14 +1108,14 @@ Public Class frmDrucken
 								' set again at the top of the next pass, and that assignment must
 								' stay before the next FillPie.
 								Balkenfarbe.Color = Color.White
-								Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.24, Y_Legende, Rahmen_Grafik.Width * 0.235, Graph.MeasureString("X", DruckFontMittel).Height)
+								Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.24), Y_Legende, CSng(Rahmen_Grafik.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
 								Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.1 - Graph.MeasureString(WertTextName(1), DruckFontMittel).Width, Y_Legende)
 								Graph.DrawString("(" & WertTextName(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.09, Y_Legende)
 							Else
 								WertTextName(1) = Format((GraphDaten(Tab) / SummeAusgabenFix) * 100, "0.0") & "%"
 								Graph.DrawString(WertTextName(0), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.09 + Rahmen_Grafik.Width * 0.03, Y_Legende)
 								Balkenfarbe.Color = Color.White
-								Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15, Y_Legende, Rahmen_Grafik.Width * 0.145, Graph.MeasureString("X", DruckFontMittel).Height)
+								Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15), Y_Legende, CSng(Rahmen_Grafik.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
 								Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15, Y_Legende)
 							End If
 							Y_Legende = Y_Legende + Rahmen_Grafik.Height * 0.08
@@ -1177,14 +1177,14 @@ Public Class frmDrucken
 							Balkenfarbe.Color = GrafikFarben(GrafikFarbenTab)
 
 							'Kreisdruck starten                                                         Start             Ende
-							Graph.FillPie(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07, Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Height * 0.65, Rahmen_Grafik.Height * 0.65, Winkel_Alt, Winkel_Neu - Winkel_Alt)
-							Graph.DrawPie(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07, Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Height * 0.65, Rahmen_Grafik.Height * 0.65, Winkel_Alt, Winkel_Neu - Winkel_Alt)
+							Graph.FillPie(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07), CSng(Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Height * 0.65), CSng(Rahmen_Grafik.Height * 0.65), Winkel_Alt, Winkel_Neu - Winkel_Alt)
+							Graph.DrawPie(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07), CSng(Rahmen_Grafik.Top + Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Height * 0.65), CSng(Rahmen_Grafik.Height * 0.65), Winkel_Alt, Winkel_Neu - Winkel_Alt)
 
 							'WertText kurz/breit                                                Wenn 2*0.08*BalkenHöhe über der unteren linie ist dann drucken
 							If Y_Legende < (Rahmen_Grafik.Bottom - 2 * Rahmen_Grafik.Height * 0.08) Then
 								'Farbkasten zum Wert
-								Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
-								Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
+								Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
+								Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.05), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
 								'Wert/Sektorname drucken
 								WertTextName(0) = GraphName(Tab) & ": "
 								If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
@@ -1192,14 +1192,14 @@ Public Class frmDrucken
 									WertTextName(2) = Format((GraphDaten(Tab) / SummeAusgabenVar) * 100, "0.0") & "%"
 									Graph.DrawString(WertTextName(0), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.09 + Rahmen_Grafik.Width * 0.03, Y_Legende)
 									Balkenfarbe.Color = Color.White
-									Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.24, Y_Legende, Rahmen_Grafik.Width * 0.235, Graph.MeasureString("X", DruckFontMittel).Height)
+									Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.24), Y_Legende, CSng(Rahmen_Grafik.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
 									Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.1 - Graph.MeasureString(WertTextName(1), DruckFontMittel).Width, Y_Legende)
 									Graph.DrawString("(" & WertTextName(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.09, Y_Legende)
 								Else
 									WertTextName(1) = Format((GraphDaten(Tab) / SummeAusgabenVar) * 100, "0.0") & "%"
 									Graph.DrawString(WertTextName(0), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.07 + Rahmen_Grafik.Height * 0.65 + Rahmen_Grafik.Width * 0.09 + Rahmen_Grafik.Width * 0.03, Y_Legende)
 									Balkenfarbe.Color = Color.White
-									Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15, Y_Legende, Rahmen_Grafik.Width * 0.145, Graph.MeasureString("X", DruckFontMittel).Height)
+									Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15), Y_Legende, CSng(Rahmen_Grafik.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
 									Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.15, Y_Legende)
 								End If
 								Y_Legende = Y_Legende + Rahmen_Grafik.Height * 0.08
@@ -1292,7 +1292,7 @@ Public Class frmDrucken
 				Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik)
 				' The axis runs from 5% to 65% of the width, 10% above the frame bottom. The
 				' legend uses the space right of 65%.
-				Graph.DrawLine(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05, Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65, Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1)
+				Graph.DrawLine(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05), CSng(Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65), CSng(Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1))
 
 				'Berechungen Balkenhöhe
 				'ReDeclare Dynamische Arrays wieder auf Anfangsgröße 0 bringen und dann neu verwenden
@@ -1323,8 +1323,8 @@ Public Class frmDrucken
 						'Graph balkendruck starten                  X_Start
 						X_Start = Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05 + 0.5 * SaeulenBreite + Tab * 1.5 * SaeulenBreite
 						Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-						Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-						Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
+						Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
+						Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
 						'WertText kurz/breit
 						If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
 							' The value label sits one text height above the column top.
@@ -1334,8 +1334,8 @@ Public Class frmDrucken
 						'Wenn BreitText noch passt(2*0.08*BalkenHöhe+NochEinDruck) oberhalb der unteren Linie, dann drucken sonst aussetzen
 						If Y_Legende < (Rahmen_Grafik.Bottom - 2 * Rahmen_Grafik.Height * 0.08) Then
 							'Farbkasten hinted en breiten Text
-							Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
-							Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
+							Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
+							Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
 							'Wert/Sektorname drucken
 							WertTextName(0) = GraphName(Tab) & ": "
 							WertTextName(1) = Format((GraphDaten(Tab) / SummeAusgabenFix) * 100, "0.0") & "%"
@@ -1343,7 +1343,7 @@ Public Class frmDrucken
 							Balkenfarbe.Color = Color.White
 							' The percentage area on the right is blanked white first, so a long
 							' category name cannot run into it.
-							Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08, Y_Legende, Rahmen_Grafik.Width * 0.075, Graph.MeasureString("X", DruckFontMittel).Height)
+							Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08), Y_Legende, CSng(Rahmen_Grafik.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
 							Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08, Y_Legende)
 							Y_Legende = Y_Legende + Rahmen_Grafik.Height * 0.08
 						Else
@@ -1380,7 +1380,7 @@ Public Class frmDrucken
 					'Rahmen für Grafik
 					Rahmen_Grafik = New System.Drawing.Rectangle(Rahmen_Tabelle_SeiteX.Left, Y_Start, Rahmen_Tabelle_SeiteX.Width, Rahmen_Tabelle_SeiteX.Height / 2 - ZeilenAbstMittel_Fett * RelKopfHoehe - ZeilenAbstMittel_Fett)
 					Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik)
-					Graph.DrawLine(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05, Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65, Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1)
+					Graph.DrawLine(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05), CSng(Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1), CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65), CSng(Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1))
 
 					'Berechungen Balkenhöhe
 					'ReDeclare Dynamische Arrays wieder auf Anfangsgröße 0 bringen und dann neu verwenden
@@ -1403,8 +1403,8 @@ Public Class frmDrucken
 							'Graph balkendruck starten                  X_Start
 							X_Start = Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05 + 0.5 * SaeulenBreite + Tab * 1.5 * SaeulenBreite
 							Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-							Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-							Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
+							Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
+							Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
 							'WertText kurz/breit
 							If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
 								Graph.DrawString(Format(GraphDaten(Tab), "0.00"), DruckFontMittel, Brush_Schwarz, X_Start, Y_Start - Graph.MeasureString("X", DruckFontMittel).Height)
@@ -1413,14 +1413,14 @@ Public Class frmDrucken
 							'Wenn BreitText noch passt(2*0.08*BalkenHöhe+NochEinDruck) oberhalb der unteren Linie, dann drucken  sonst aussetzen
 							If Y_Legende < (Rahmen_Grafik.Bottom - 2 * Rahmen_Grafik.Height * 0.08) Then
 								'Farbkasten
-								Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
-								Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01, Y_Legende, Rahmen_Grafik.Width * 0.04, Rahmen_Grafik.Height * 0.03)
+								Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
+								Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.01), Y_Legende, CSng(Rahmen_Grafik.Width * 0.04), CSng(Rahmen_Grafik.Height * 0.03))
 								'Wert/Sektorname drucken
 								WertTextName(0) = GraphName(Tab) & ": "
 								WertTextName(1) = Format((GraphDaten(Tab) / SummeAusgabenVar) * 100, "0.0") & "%"
 								Graph.DrawString(WertTextName(0), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.65 + Rahmen_Grafik.Width * 0.05 + Rahmen_Grafik.Width * 0.03, Y_Legende)
 								Balkenfarbe.Color = Color.White
-								Graph.FillRectangle(Balkenfarbe, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08, Y_Legende, Rahmen_Grafik.Width * 0.075, Graph.MeasureString("X", DruckFontMittel).Height)
+								Graph.FillRectangle(Balkenfarbe, CSng(Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08), Y_Legende, CSng(Rahmen_Grafik.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
 								Graph.DrawString(WertTextName(1), DruckFontMittel, Brush_Schwarz, Rahmen_Grafik.Right - Rahmen_Grafik.Width * 0.08, Y_Legende)
 								Y_Legende = Y_Legende + Rahmen_Grafik.Height * 0.08
 							Else

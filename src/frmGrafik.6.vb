@@ -171,7 +171,7 @@ Partial Public Class frmGrafik
                 ' The separator takes its own line step, so the difference row sits one step
                 ' lower.
                 Graph.DrawLine(Pen_Grau, allgXPos, allgYPos, _
-                Rahmen_Zusammenfassung.Right - Breite * 0.02, _
+                CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), _
                 allgYPos)
 
                 '4.Differenz anzeigen bzw. Überschuss/Verlust
@@ -311,7 +311,7 @@ Partial Public Class frmGrafik
                 allgYPos += ZeilenAbstMittel_Fett
 
                 Graph.DrawLine(Pen_Grau, allgXPos, allgYPos, _
-                Rahmen_Zusammenfassung.Right - Breite * 0.02, _
+                CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), _
                 allgYPos)
 
                 '4.Differenz anzeigen bzw. Überschuss/Verlust
@@ -447,7 +447,7 @@ Partial Public Class frmGrafik
                 allgYPos += ZeilenAbstMittel_Fett
 
                 Graph.DrawLine(Pen_Grau, allgXPos, allgYPos, _
-                Rahmen_Zusammenfassung.Right - Breite * 0.02, _
+                CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), _
                 allgYPos)
 
                 '4.Differenz anzeigen bzw. Überschuss/Verlust
@@ -576,7 +576,7 @@ Partial Public Class frmGrafik
             ' bottom margin, leaving room for the negative bar below it. It runs from the x set
             ' before the If (0.02 of the width) to 0.98 of the width.
             Graph.DrawLine(Pen_Schwarz, allgXPos, allgYPos, _
-            Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width, _
+            CSng(Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width), _
             allgYPos)
 
             allgXPos = Rahmen_DiagrKlein.Left + BalkenAbstand - _
@@ -594,12 +594,12 @@ Partial Public Class frmGrafik
             / (maxValue + Math.Abs(minValue))) * Rahmen_DiagrKlein.Height * 0.8
 
             Graph.FillRectangle(FarbeBrush_1, allgXPos, allgYPos, _
-            BalkenBreite, SummeEinnahmen / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeEinnahmen / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, SummeEinnahmen / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeEinnahmen / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
 
             'Legende 1 unter den Balken ausgeben
@@ -627,12 +627,12 @@ Partial Public Class frmGrafik
             (maxValue + Math.Abs(minValue))) * Rahmen_DiagrKlein.Height * 0.8
 
             Graph.FillRectangle(FarbeBrush_2, allgXPos, allgYPos, _
-            BalkenBreite, SummeAusgabenFix / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeAusgabenFix / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, SummeAusgabenFix / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeAusgabenFix / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             allgText = LegendenName(1)
 
@@ -653,12 +653,12 @@ Partial Public Class frmGrafik
             (maxValue + Math.Abs(minValue))) * Rahmen_DiagrKlein.Height * 0.8
 
             Graph.FillRectangle(FarbeBrush_3, allgXPos, allgYPos, _
-            BalkenBreite, SummeAusgabenVar / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeAusgabenVar / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, SummeAusgabenVar / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(SummeAusgabenVar / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             allgText = LegendenName(2)
 
@@ -682,12 +682,12 @@ Partial Public Class frmGrafik
             Rahmen_DiagrKlein.Height)
 
             Graph.FillRectangle(FarbeBrush_4, allgXPos, allgYPos, _
-            BalkenBreite, Math.Abs(minValue) / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(Math.Abs(minValue) / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, Math.Abs(minValue) / (maxValue + _
-            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8)
+            BalkenBreite, CSng(Math.Abs(minValue) / (maxValue + _
+            Math.Abs(minValue)) * Rahmen_DiagrKlein.Height * 0.8))
 
             allgText = LegendenName(3)
 
@@ -801,7 +801,7 @@ Partial Public Class frmGrafik
             ' variable 300: the bars are 160, 96 and 48 high, and the surplus bar is 100/1000*160
             ' = 16.
             Graph.DrawLine(Pen_Schwarz, allgXPos, allgYPos, _
-            Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width, _
+            CSng(Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width), _
             allgYPos)
 
             allgXPos = Rahmen_DiagrKlein.Left + BalkenAbstand - _
@@ -811,12 +811,12 @@ Partial Public Class frmGrafik
               0.1 - SummeEinnahmen / maxValue * 0.8 * Rahmen_DiagrKlein.Height
 
             Graph.FillRectangle(FarbeBrush_1, allgXPos, allgYPos, _
-            BalkenBreite, (SummeEinnahmen / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeEinnahmen / maxValue) * 0.8 * _
+            Rahmen_DiagrKlein.Height))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, (SummeEinnahmen / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeEinnahmen / maxValue) * 0.8 * _
+            Rahmen_DiagrKlein.Height))
 
             allgText = LegendenName(0)
 
@@ -837,12 +837,12 @@ Partial Public Class frmGrafik
              0.1 - SummeAusgabenFix / maxValue * 0.8 * Rahmen_DiagrKlein.Height
 
             Graph.FillRectangle(FarbeBrush_2, allgXPos, allgYPos, _
-            BalkenBreite, (SummeAusgabenFix / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeAusgabenFix / maxValue) * 0.8 * _
+            Rahmen_DiagrKlein.Height))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, (SummeAusgabenFix / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeAusgabenFix / maxValue) * 0.8 * _
+            Rahmen_DiagrKlein.Height))
 
             allgText = LegendenName(1)
             allgYPos = Rahmen_DiagrKlein.Top + 0.92 * Rahmen_DiagrKlein.Height
@@ -857,12 +857,12 @@ Partial Public Class frmGrafik
              0.1 - SummeAusgabenVar / maxValue * 0.8 * Rahmen_DiagrKlein.Height
 
             Graph.FillRectangle(FarbeBrush_3, allgXPos, allgYPos, _
-            BalkenBreite, (SummeAusgabenVar / maxValue) * _
-            0.8 * Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeAusgabenVar / maxValue) * _
+            0.8 * Rahmen_DiagrKlein.Height))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, (SummeAusgabenVar / maxValue) * _
-            0.8 * Rahmen_DiagrKlein.Height)
+            BalkenBreite, CSng((SummeAusgabenVar / maxValue) * _
+            0.8 * Rahmen_DiagrKlein.Height))
 
             allgText = LegendenName(2)
 
@@ -882,14 +882,14 @@ Partial Public Class frmGrafik
             SummeAusgabenFix) / maxValue) * 0.8 * Rahmen_DiagrKlein.Height
 
             Graph.FillRectangle(FarbeBrush_4, allgXPos, allgYPos, _
-            BalkenBreite, ((SummeEinnahmen - SummeAusgabenVar - _
+            BalkenBreite, CSng(((SummeEinnahmen - SummeAusgabenVar - _
             SummeAusgabenFix) / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            Rahmen_DiagrKlein.Height))
 
             Graph.DrawRectangle(Pen_Schwarz, allgXPos, allgYPos, _
-            BalkenBreite, ((SummeEinnahmen - SummeAusgabenVar - _
+            BalkenBreite, CSng(((SummeEinnahmen - SummeAusgabenVar - _
             SummeAusgabenFix) / maxValue) * 0.8 * _
-            Rahmen_DiagrKlein.Height)
+            Rahmen_DiagrKlein.Height))
 
             allgText = LegendenName(4)
 

@@ -134,7 +134,7 @@ Partial Public Class frmGrafik
         SaeulenBreite = Rahmen_DiagrGross.Width * 0.6 / (UBound(Kategorie) * 1.5 + 2)
 
         Graph.DrawString(ErgBez(0), DruckFontMittel_Fett, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05, Rahmen_DiagrGross.Top + ZeilenAbstMittel)
-        Graph.DrawLine(Pen_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05, Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height / 2 - Rahmen_DiagrGross.Height * 0.05, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65, Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height / 2 - Rahmen_DiagrGross.Height * 0.05)
+        Graph.DrawLine(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05), CSng(Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height / 2 - Rahmen_DiagrGross.Height * 0.05), CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65), CSng(Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height / 2 - Rahmen_DiagrGross.Height * 0.05))
 
         ' If the total is not positive, the fixed chart keeps only its heading and axis.
         If SummeFix > 0 Then
@@ -158,8 +158,8 @@ Partial Public Class frmGrafik
                 ' The baseline of the fixed chart lies 5% of the height above the middle of the
                 ' frame, and bars grow upward from it.
                 RahmenStartOben_Saeule = Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height / 2 - Rahmen_DiagrGross.Height * 0.05 - WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65
-                Graph.FillRectangle(SaeulenBrush, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65)
-                Graph.DrawRectangle(Pen_Schwarz, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65)
+                Graph.FillRectangle(SaeulenBrush, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, CSng(WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65))
+                Graph.DrawRectangle(Pen_Schwarz, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, CSng(WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65))
 
                 If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
                     ' The value is drawn one text line above the top of its bar.
@@ -169,8 +169,8 @@ Partial Public Class frmGrafik
                 ' Legend rows stop two line spacings before the middle of the frame. The bars
                 ' themselves are still drawn for every category.
                 If Zaehler < Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 - 2 * ZeilenAbstMittel Then
-                    Graph.FillRectangle(SaeulenBrush, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01, Zaehler, Rahmen_DiagrGross.Width * 0.04, Rahmen_DiagrGross.Height * 0.015)
-                    Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01, Zaehler, Rahmen_DiagrGross.Width * 0.04, Rahmen_DiagrGross.Height * 0.015)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
                     ErgProz(0) = Kategorie(i) + ": "
                     ' The share is this value against the table total. Example: 150 of 600 gives
                     ' "25.0%".
@@ -181,7 +181,7 @@ Partial Public Class frmGrafik
                     SaeulenBrush.Color = System.Drawing.Color.White
                     ' The white box covers any part of a long category name that runs into the
                     ' percent column.
-                    Graph.FillRectangle(SaeulenBrush, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler, Rahmen_DiagrGross.Width * 0.075, Graph.MeasureString("X", DruckFontMittel).Height)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
                     Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler)
 
                     Zaehler = Zaehler + Rahmen_DiagrGross.Height * 0.04
@@ -215,7 +215,7 @@ Partial Public Class frmGrafik
         SaeulenBreite = Rahmen_DiagrGross.Width * 0.6 / (UBound(Kategorie) * 1.5 + 2)
 
         Graph.DrawString(ErgBez(1), DruckFontMittel_Fett, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05, Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 + ZeilenAbstMittel)
-        Graph.DrawLine(Pen_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05, Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height * 0.05, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65, Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height * 0.05)
+        Graph.DrawLine(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.05), CSng(Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height * 0.05), CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65), CSng(Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height * 0.05))
 
         If SummeVar > 0 Then
             ' j and LegendeEingetragen still hold values from the fixed chart. Without this reset
@@ -241,8 +241,8 @@ Partial Public Class frmGrafik
                 ' The baseline of the variable chart lies 5% of the height above the bottom of the
                 ' frame.
                 RahmenStartOben_Saeule = Rahmen_DiagrGross.Bottom - Rahmen_DiagrGross.Height * 0.05 - WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65
-                Graph.FillRectangle(SaeulenBrush, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65)
-                Graph.DrawRectangle(Pen_Schwarz, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65)
+                Graph.FillRectangle(SaeulenBrush, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, CSng(WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65))
+                Graph.DrawRectangle(Pen_Schwarz, RahmenStartLinks_Saeule, RahmenStartOben_Saeule, SaeulenBreite, CSng(WertProz(i) / WertMaxProz * Rahmen_DiagrGross.Height / 2 * 0.65))
 
                 If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
                     Graph.DrawString(Format(WertProz(i), "0.00"), DruckFontMittel, Brush_Schwarz, RahmenStartLinks_Saeule, RahmenStartOben_Saeule - Graph.MeasureString("X", DruckFontMittel).Height)
@@ -251,13 +251,13 @@ Partial Public Class frmGrafik
                 ' Legend rows for the lower chart may run down to two line spacings above the
                 ' bottom of the frame.
                 If Zaehler < Rahmen_DiagrGross.Bottom - 2 * ZeilenAbstMittel Then
-                    Graph.FillRectangle(SaeulenBrush, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01, Zaehler, Rahmen_DiagrGross.Width * 0.04, Rahmen_DiagrGross.Height * 0.015)
-                    Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01, Zaehler, Rahmen_DiagrGross.Width * 0.04, Rahmen_DiagrGross.Height * 0.015)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
                     ErgProz(0) = Kategorie(i) + ": "
                     ErgProz(1) = Format(WertProz(i) / SummeVar * 100, "0.0") + "%"
                     Graph.DrawString(ErgProz(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.05 + Rahmen_DiagrGross.Width * 0.03, Zaehler)
                     SaeulenBrush.Color = System.Drawing.Color.White
-                    Graph.FillRectangle(SaeulenBrush, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler, Rahmen_DiagrGross.Width * 0.075, Graph.MeasureString("X", DruckFontMittel).Height)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
                     Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler)
 
                     Zaehler = Zaehler + Rahmen_DiagrGross.Height * 0.04

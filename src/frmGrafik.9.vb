@@ -85,7 +85,7 @@ Partial Public Class frmGrafik
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
             ' The divider takes a row of its own, and the result line is drawn one further row
             ' down.
-            Graph.DrawLine(Pen_Grau, A, E, Rahmen_Zusammenfassung.Right - Breite * 0.02, E)
+            Graph.DrawLine(Pen_Grau, A, E, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), E)
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
             ' Zero counts as a surplus. Only a negative balance switches the wording and prints
             ' the amount in red.
@@ -126,7 +126,7 @@ Partial Public Class frmGrafik
             Graph.DrawString(StandardEinstellungen.StWaehrung.Name, DruckFontKlein, Brush_Schwarz, A, E)
             ''Surplus
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
-            Graph.DrawLine(Pen_Grau, A, E, Rahmen_Zusammenfassung.Right - Breite * 0.02, E)
+            Graph.DrawLine(Pen_Grau, A, E, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), E)
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
             If CSng(lblUebersch.Text) >= 0 Then
                 Graph.DrawString("Yearly profit:", DruckFontMittel_Fett, Brush_Schwarz, A, E)
@@ -167,7 +167,7 @@ Deutsch:
             Graph.DrawString(StandardEinstellungen.StWaehrung.Name, DruckFontKlein, Brush_Schwarz, A, E)
             ''Überschuss
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
-            Graph.DrawLine(Pen_Grau, A, E, Rahmen_Zusammenfassung.Right - Breite * 0.02, E)
+            Graph.DrawLine(Pen_Grau, A, E, CSng(Rahmen_Zusammenfassung.Right - Breite * 0.02), E)
             A = Rahmen_Zusammenfassung.Left + Breite * 0.02 : E = E + ZeilenAbstMittel_Fett
             If CSng(lblUebersch.Text) >= 0 Then
                 Graph.DrawString("Jahresüberschuss:", DruckFontMittel_Fett, Brush_Schwarz, A, E)
@@ -214,18 +214,18 @@ Deutsch:
         ' which stops at 980. The baseline E sits 10 % of the height above the bottom to leave
         ' room for the month labels.
         A = Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.02 : Wert = (Rahmen_DiagrKlein.Width - 0.04 * Rahmen_DiagrKlein.Width) * 0.027 : E = Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height
-        Graph.DrawLine(Pen_Schwarz, A, E, Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width, E) ''Diagrammachsen zeichnen
+        Graph.DrawLine(Pen_Schwarz, A, E, CSng(Rahmen_DiagrKlein.Right - 0.02 * Rahmen_DiagrKlein.Width), E) ''Diagrammachsen zeichnen
         'Legende
-        Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.125, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.05, Rahmen_DiagrKlein.Width * 0.75, Rahmen_DiagrKlein.Height * 0.1)
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.125), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.75), CSng(Rahmen_DiagrKlein.Height * 0.1))
         ' Legend swatches use the same brushes and order as the bars: income, fixed, variable.
-        Graph.FillRectangle(Balken_B, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
-        Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
+        Graph.FillRectangle(Balken_B, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.2625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
-        Graph.FillRectangle(Balken_G, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
-        Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
+        Graph.FillRectangle(Balken_G, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.5125, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
-        Graph.FillRectangle(Balken_R, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
-        Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05, Rahmen_DiagrKlein.Width * 0.09375, Rahmen_DiagrKlein.Height * 0.04)
+        Graph.FillRectangle(Balken_R, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.7625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
 
         For I = 0 To 11 ''Balken zeichnen
@@ -239,18 +239,18 @@ Deutsch:
                 ' reaches 70 % of the frame height. Example: height 400, Max 2000 and converted
                 ' income 1000 give 1000 / 2000 × 400 × 0.7 = 140, so the bar tops out 180 above
                 ' the bottom. The top 20 % stays free for the legend.
-                Graph.FillRectangle(Balken_B, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
-                Graph.DrawRectangle(Pen_Schwarz, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
+                Graph.FillRectangle(Balken_B, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
+                Graph.DrawRectangle(Pen_Schwarz, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeEin * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
                 ' The month name goes under the income bar, just below the baseline at 9 % of the
                 ' height above the bottom.
                 Graph.DrawString(Balken_Text(I), DruckFontMittel, Brush_Schwarz, A, Rahmen_DiagrKlein.Bottom - 0.09 * Rahmen_DiagrKlein.Height)
                 A = A + Wert
-                Graph.FillRectangle(Balken_G, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
-                Graph.DrawRectangle(Pen_Schwarz, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
+                Graph.FillRectangle(Balken_G, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
+                Graph.DrawRectangle(Pen_Schwarz, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusFix * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
                 ' The variable expenses sit on top of the fixed ones in the same column. The top
                 ' edge uses fixed plus variable, the height only the variable part.
-                Graph.FillRectangle(Balken_R, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
-                Graph.DrawRectangle(Pen_Schwarz, A, Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7, Wert, JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7)
+                Graph.FillRectangle(Balken_R, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
+                Graph.DrawRectangle(Pen_Schwarz, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
             Else
                 A = A + 2 * Wert
             End If
