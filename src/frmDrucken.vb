@@ -222,6 +222,26 @@ Public Class frmDrucken
 	Private Sub prtDocHaupt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtDocHaupt.PrintPage
 		'Hier kommt der Druckablauf
 
+		'Auf der ersten Seite Schriften, Pinsel, Stifte und Felder für den Druck erstellen
+		If Seite = 0 Then
+			DruckFontGross = New System.Drawing.Font("Arial", 14, System.Drawing.FontStyle.Regular)
+			DruckFontGross_Fett = New System.Drawing.Font("Arial", 14, System.Drawing.FontStyle.Bold)
+			DruckFontMittel = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Regular)
+			DruckFontMittel_Fett = New System.Drawing.Font("Arial", 10, System.Drawing.FontStyle.Bold)
+			DruckFontKlein = New System.Drawing.Font("Arial", 8, System.Drawing.FontStyle.Regular)
+			Brush_Schwarz = New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+			Brush_Grau = New System.Drawing.SolidBrush(System.Drawing.Color.LightGray)
+			Brush_Rot = New System.Drawing.SolidBrush(System.Drawing.Color.Red)
+			Brush_Weiss = New System.Drawing.SolidBrush(System.Drawing.Color.White)
+			Pen_Schwarz = New System.Drawing.Pen(System.Drawing.Color.Black)
+			Pen_Grau = New System.Drawing.Pen(System.Drawing.Color.Gray)
+			'Höhe der Kopfzeilen relativ zur Schrifthöhe
+			RelKopfHoehe = 1.5
+			ReDim SpaltenBreite(4)
+			ReDim TabName_Deutsch(2)
+			ReDim TabName_English(2)
+		End If
+
 		'Festlegen der Seitenmaße / Ränder
 		Breite = prtDocHaupt.DefaultPageSettings.PaperSize.Width
 		Hoehe = prtDocHaupt.DefaultPageSettings.PaperSize.Height

@@ -346,7 +346,7 @@ Partial Public Class frmGrafik
     ''' <summary>
     ''' FormGrafik is set first so that other code can reach this window while it builds the view.
     ''' </summary>
-    Private Sub frmGrafik_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGrafik_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Festlegung der Variable Sender in der DateiInOut
         FormGrafik = Me
         'Einstellen der Texte
@@ -383,7 +383,7 @@ Partial Public Class frmGrafik
     ''' Clearing the view name means the next load closes at once unless a view has been set again
     ''' beforehand.
     ''' </summary>
-    Private Sub frmGrafik_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmGrafik_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         'Aktuelle Grafik löschen
         AktuelleGrafik = ""
     End Sub

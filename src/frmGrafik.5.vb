@@ -416,6 +416,21 @@ Partial Public Class frmGrafik
 
     Private Sub prtDocGrafik_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
      Handles prtDocGrafik.PrintPage
+        'Schriften, Pinsel und Stifte für den Druck erstellen
+        DruckFontGross = New Font("Arial", 14, FontStyle.Regular)
+        DruckFontGross_Fett = New Font("Arial", 14, FontStyle.Bold)
+        DruckFontMittel = New Font("Arial", 10, FontStyle.Regular)
+        DruckFontMittel_Fett = New Font("Arial", 10, FontStyle.Bold)
+        DruckFontKlein = New Font("Arial", 8, FontStyle.Regular)
+        Brush_Schwarz = New SolidBrush(Color.Black)
+        Brush_Grau = New SolidBrush(Color.LightGray)
+        Brush_Rot = New SolidBrush(Color.Red)
+        Brush_Weiss = New SolidBrush(Color.White)
+        Pen_Schwarz = New Pen(Color.Black)
+        Pen_Grau = New Pen(Color.Gray)
+        'Höhe der Kopfzeile relativ zur Schrifthöhe
+        RelKopfHoehe = 1.5
+
         Breite = prtDocGrafik.DefaultPageSettings.PaperSize.Width
         Hoehe = prtDocGrafik.DefaultPageSettings.PaperSize.Height
         RandLinks = prtDocGrafik.DefaultPageSettings.Margins.Left

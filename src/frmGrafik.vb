@@ -4,6 +4,13 @@ Imports System.Drawing.Printing
 Partial Public Class frmGrafik
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        MyBase.New()
+
+        'Dieser Aufruf ist für den Windows Form-Designer erforderlich.
+        InitializeComponent()
+    End Sub
+
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
 
