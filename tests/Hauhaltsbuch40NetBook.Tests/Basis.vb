@@ -57,10 +57,51 @@ Public MustInherit Class Basis
         Tippe_Enter(Haupt.txtAusBetrag)
     End Sub
 
+    ' Markiert eine Zeile des Grids durch einen Mausklick auf ihre erste Zelle.
+    Protected Shared Sub Waehle_Zeile(ByVal Grid As DataGrid, ByVal Zeile As Integer)
+        Dim Zelle As Rectangle = Grid.GetCellBounds(Zeile, 0)
+        Dim Klick As New MouseEventArgs(MouseButtons.Left, 1, Zelle.X + 5, Zelle.Y + Zelle.Height \ 2, 0)
+        Rufe(Grid, "OnMouseDown", Klick)
+        Rufe(Grid, "OnMouseUp", Klick)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Rufe(ByVal Ziel As Control, ByVal Methode As String, ByVal Argument As EventArgs)
+        Ziel.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, New Object() {Argument})
+    End Sub
+
+    ' Druckt über den PDF-Drucker von cups-pdf (er schreibt jeden Auftrag nach ~/PDF): Drucken
+    ' beantwortet die Dialoge (auch den Druckdialog) und startet den Druck, zurück kommt der
+    ' Text des neuen PDFs.
+    Protected Shared Function Gedruckter_Text(ByVal Drucken As Action) As String
+        Dim Ausgabe As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(Ausgabe)
+        Dim Vorher As New List(Of String)(IO.Directory.GetFiles(Ausgabe, "*.pdf"))
+        Drucken()
+        Dim Ende As Date = Now.AddSeconds(60)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(200)
+            For Each Datei As String In IO.Directory.GetFiles(Ausgabe, "*.pdf")
+                If Not Vorher.Contains(Datei) Then
+                    Threading.Thread.Sleep(1000)
+                    Dim Umwandlung As New ProcessStartInfo("pdftotext", "-layout """ & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                    Using Prozess As Process = Process.Start(Umwandlung)
+                        Dim Text As String = Prozess.StandardOutput.ReadToEnd()
+                        Prozess.WaitForExit()
+                        IO.File.Delete(Datei)
+                        Return Text
+                    End Using
+                End If
+            Next
+        Loop Until Now > Ende
+        Assert.Fail("Kein PDF in " & Ausgabe)
+        Return ""
+    End Function
+
     ' Löst das KeyPress-Ereignis mit Enter aus, wie ein Tastendruck im Feld.
     Protected Shared Sub Tippe_Enter(ByVal Feld As Control)
-        Dim Methode = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Methode.Invoke(Feld, New Object() {New KeyPressEventArgs(Chr(13))})
+        Rufe(Feld, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
         Application.DoEvents()
     End Sub
 End Class

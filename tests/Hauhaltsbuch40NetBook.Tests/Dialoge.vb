@@ -15,11 +15,11 @@ Public Class Dialoge
         Uhr.Start()
     End Sub
 
-    ' Klickt in einer MsgBox die Schaltfläche des Ergebnisses (Yes, No, OK, Cancel).
+    ' Klickt in einer MsgBox oder einem Druckdialog die Schaltfläche des Ergebnisses (Yes, No, OK, Cancel).
     Public Shared Sub Klicke(ByVal Ergebnis As MsgBoxResult)
         Beantworte(Sub(f)
                        For Each c As Control In f.Controls
-                           If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Ergebnis.ToString() Then
+                           If TypeOf c Is Button AndAlso String.Equals(c.Text.Replace("&", ""), Ergebnis.ToString(), StringComparison.OrdinalIgnoreCase) Then
                                CType(c, Button).PerformClick()
                                Exit Sub
                            End If
@@ -50,7 +50,9 @@ Public Class Dialoge
             If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then
                 Beantwortet.Add(f)
                 Titel.Add(f.Text)
-                Antworten.Dequeue().Invoke(f)
+                ' Erst nach dem Tick ausführen: Mono lässt den Timer nicht wieder ticken, solange
+                ' sein Tick läuft, und die Antwort kann ein weiteres modales Fenster öffnen.
+                f.BeginInvoke(Antworten.Dequeue(), f)
                 Exit Sub
             End If
         Next
