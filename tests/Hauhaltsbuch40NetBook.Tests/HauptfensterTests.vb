@@ -42,4 +42,71 @@
         Assert.AreEqual("12,50", Haupt.lblTabEinSumme.Text)
         Assert.AreEqual("12,50", Haupt.lblGesUebersch.Text)
     End Sub
+
+    <Test()> Public Sub J03_Ausgaben_fix_und_variabel_buchen()
+        Starten()
+        Buche_Einnahme("10,00")
+        Buche_Ausgabe("8,00", True)
+        Buche_Ausgabe("4,50", False)
+        Assert.AreEqual(1, TabelleAusgabenFix.Rows.Count)
+        Assert.AreEqual(1, TabelleAusgabenVar.Rows.Count)
+        Assert.AreEqual("8,00", Haupt.lblTabAusFixSumme.Text)
+        Assert.AreEqual("4,50", Haupt.lblTabAusVarSumme.Text)
+        Assert.AreEqual("12,50", Haupt.lblGesAus.Text)
+        Assert.AreEqual("-2,50", Haupt.lblGesUebersch.Text)
+        Assert.AreEqual(Color.Red, Haupt.lblGesUebersch.ForeColor)
+    End Sub
+
+    ' Leerer Betrag bucht nichts, 0 leert das Feld, Buchstaben bleiben nicht stehen.
+    <Test()> Public Sub Betragsfeld_Regeln()
+        Starten()
+        Buche_Einnahme("")
+        Buche_Einnahme("0")
+        Assert.AreEqual(0, TabelleEinnahmen.Rows.Count)
+        Assert.AreEqual("", Haupt.txtEinBetrag.Text)
+        Haupt.txtEinBetrag.Text = "1x2,5a"
+        Assert.AreEqual("12,5", Haupt.txtEinBetrag.Text)
+    End Sub
+
+    <Test()> Public Sub J07_Eintrag_aendern()
+        Starten()
+        Buche_Einnahme("12,50", "Lohn")
+        Beenden()
+        Starten()
+        Waehle_Zeile(Haupt.grdEin, 0)
+        Dialoge.Beantworte(Sub(f)
+                               Dim Fenster As frmEintragAendern = f
+                               Fenster.cmbAendKat.Text = "Zinsen"
+                               Fenster.txtAendBetrag.Text = "15"
+                               Fenster.cmdAendOK.PerformClick()
+                           End Sub)
+        Haupt.cmdTabEinAend.PerformClick()
+        Assert.AreEqual("Zinsen", TabelleEinnahmen.Rows(0)("Kategorie"))
+        Assert.AreEqual("15,00", TabelleEinnahmen.Rows(0)("Betrag"))
+        Assert.AreEqual("15,00", Haupt.lblTabEinSumme.Text)
+    End Sub
+
+    <Test()> Public Sub J08_J09_Monatswechsel_und_Speichern()
+        Starten()
+        Buche_Einnahme("100,00")
+        Haupt.dtpDatum.Value = Today.AddMonths(-1)
+        Assert.AreEqual(0, TabelleEinnahmen.Rows.Count)
+        Buche_Ausgabe("30,00", True)
+        Haupt.dtpDatum.Value = Today
+        Assert.AreEqual("100,00", Haupt.lblTabEinSumme.Text)
+        Assert.AreEqual(100, JahresUebersicht(Today.Month - 1).SummeEin)
+        ' Ein Jahreswechsel liest die Jahresdaten des anderen Jahres.
+        Haupt.dtpDatum.Value = Today.AddYears(-1)
+        Assert.AreEqual(0, JahresUebersicht(Today.Month - 1).SummeEin)
+        Haupt.dtpDatum.Value = Today
+        Assert.AreEqual(100, JahresUebersicht(Today.Month - 1).SummeEin)
+        Beenden()
+        Starten()
+        Assert.AreEqual("100,00", Haupt.lblTabEinSumme.Text)
+        Haupt.dtpDatum.Value = Today.AddMonths(-1)
+        Assert.AreEqual("30,00", Haupt.lblTabAusFixSumme.Text)
+        If Today.Month > 1 Then Assert.AreEqual(30, JahresUebersicht(Today.Month - 2).SummeAusFix)
+        ' Leere Dateien (keine Kategorien) werden beim Schließen entfernt.
+        Assert.IsFalse(IO.File.Exists(IO.Path.Combine("Daten", "KategEin.hb")))
+    End Sub
 End Class
