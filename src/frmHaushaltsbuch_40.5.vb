@@ -63,7 +63,11 @@ Partial Public Class frmHaushaltsbuch_40
             ' strings.
             Zeile.Item("Betrag") = Format(CSng(txtEinBetrag.Text), "0.00")
             Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+            ' The grid is unbound while the row is added: Mono's read-only DataGrid loses its rows when
+            ' a row added to its bound list moves the current position.
+            grdEin.DataSource() = Nothing
             TabelleEinnahmen.Rows.Add(Zeile)
+            grdEin.DataSource() = ViewTabEinnahmen
             grdEin.Refresh()
             txtEinBetrag.Text = ""
             ' If any running sum is -1, the totals are not recomputed and the early exit also
@@ -96,7 +100,9 @@ Partial Public Class frmHaushaltsbuch_40
                 Zeile.Item("Datum") = dtpDatum.Value.Date
                 Zeile.Item("Betrag") = Format(CSng(txtAusBetrag.Text), "0.00")
                 Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+                grdAusFix.DataSource() = Nothing
                 TabelleAusgabenFix.Rows.Add(Zeile)
+                grdAusFix.DataSource() = ViewTabAusgabenFix
                 grdAusFix.Refresh()
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub
                 GesamtSumme(TabelleAusgabenFix, SummeAusgabenFix)
@@ -110,7 +116,9 @@ Partial Public Class frmHaushaltsbuch_40
                 Zeile.Item("Datum") = dtpDatum.Value.Date
                 Zeile.Item("Betrag") = Format(CSng(txtAusBetrag.Text), "0.00")
                 Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+                grdAusVar.DataSource() = Nothing
                 TabelleAusgabenVar.Rows.Add(Zeile)
+                grdAusVar.DataSource() = ViewTabAusgabenVar
                 grdAusVar.Refresh()
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub
                 GesamtSumme(TabelleAusgabenVar, SummeAusgabenVar)

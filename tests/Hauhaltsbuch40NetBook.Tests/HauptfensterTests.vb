@@ -26,14 +26,10 @@
         Assert.AreEqual(2, TabelleEinnahmen.Rows.Count)
     End Sub
 
-    ' Mono's read-only DataGrid stops following clicks once a row is added to its empty list,
-    ' so the rows are booked, the program is closed and started again before they are selected.
     <Test()> Public Sub J05_J06_Auswahl_Zwischensumme_und_Entfernen()
         Starten()
         Buche_Einnahme("12,50")
         Buche_Einnahme("20,00")
-        Beenden()
-        Starten()
         Waehle_Zeile(Haupt.grdEin, 1)
         Assert.AreEqual("20,00", Haupt.lblTabEinZwischenSumme.Text)
         Dialoge.Klicke(MsgBoxResult.Yes)
@@ -71,8 +67,6 @@
     <Test()> Public Sub J07_Eintrag_aendern()
         Starten()
         Buche_Einnahme("12,50", "Lohn")
-        Beenden()
-        Starten()
         Waehle_Zeile(Haupt.grdEin, 0)
         Dialoge.Beantworte(Sub(f)
                                Dim Fenster As frmEintragAendern = f
