@@ -40,6 +40,7 @@ Partial Public Class frmOptionen
         Call Swap_Waehr(Waehrung, TempWaehrung)
         Call Show_Waehr()
 
+        cmbSprache.Items.Clear()
         cmbSprache.Items.Add("Deutsch")
         cmbSprache.Items.Add("English")
 

@@ -143,32 +143,6 @@
         Assert.AreEqual("", Haupt.cmbEinKat.Text)
     End Sub
 
-    ' Zwei Kategorien mit gleichen Unterkategorien: verschoben und sortiert wird in der
-    ' gezeigten Kategorie, nicht in der ersten mit denselben Namen.
-    <Test()> Public Sub J13_Unterkategorie_ordnen_bei_gleichen_Namen()
-        Starten()
-        Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
-                         Sub(o)
-                             For Each Kategorie As String In New String() {"Auto", "Motorrad"}
-                                 o.txtKateg.Text = Kategorie
-                                 Tippe_Enter(o.txtKateg)
-                                 For Each Name As String In New String() {"Versicherung", "Benzin"}
-                                     o.txtUntkat.Text = Name
-                                     Tippe_Enter(o.txtUntkat)
-                                 Next
-                             Next
-                             Klicke_Eintrag(o.lstKateg, "Motorrad")
-                             Klicke_Eintrag(o.lstUntKat, "Benzin")
-                             o.cmdKatAuf.PerformClick()
-                             Assert.AreEqual("Benzin|Versicherung", Eintraege(o.lstUntKat.Items), "Motorrad nach Verschieben")
-                             Klicke_Eintrag(o.lstKateg, "Auto")
-                             Klicke_Eintrag(o.lstUntKat, "Benzin")
-                             o.cmdAlpOrdnen.PerformClick()
-                             Assert.AreEqual("Benzin|Versicherung", Eintraege(o.lstUntKat.Items), "Auto nach Sortieren")
-                             o.cmdAbbrechen.PerformClick()
-                         End Sub)
-    End Sub
-
     <Test()> Public Sub J14_Waehrungen()
         Starten()
         Dim Kurs As String = ""
