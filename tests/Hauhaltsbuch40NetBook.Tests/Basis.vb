@@ -17,6 +17,7 @@ Public MustInherit Class Basis
     End Sub
 
     <TearDown()> Public Sub Aufraeumen()
+        Dim Fehler As String = Dialoge.Fehler
         Dialoge.Leeren()
         Dim Offen As New List(Of Form)
         For Each f As Form In Application.OpenForms
@@ -27,10 +28,12 @@ Public MustInherit Class Basis
         Next
         IO.Directory.SetCurrentDirectory(AltOrdner)
         IO.Directory.Delete(Ordner, True)
+        If Fehler <> "" Then Assert.Fail(Fehler)
     End Sub
 
     ' Startet das Hauptfenster (Load liest alle Daten aus dem Arbeitsordner).
     Protected Function Starten() As frmHaushaltsbuch_40
+        Dialoge.Starten()
         Haupt = New frmHaushaltsbuch_40
         Haupt.Show()
         Application.DoEvents()

@@ -9,6 +9,15 @@ Public Class Dialoge
     Private Shared WithEvents Uhr As New Timer With {.Interval = 20}
     ' Titel der beantworteten Fenster, in ihrer Reihenfolge
     Public Shared ReadOnly Titel As New List(Of String)
+    ' Ein modales Fenster, auf das keine Antwort wartet (nach zehn Sekunden), oder eine MsgBox
+    ' ohne die erwartete Schaltfläche wird geschlossen, damit der Test scheitert statt zu hängen;
+    ' was geschah, steht dann hier.
+    Public Shared Fehler As String = ""
+    Private Shared Wartet_Seit As Date = Date.MaxValue
+
+    Public Shared Sub Starten()
+        Uhr.Start()
+    End Sub
 
     Public Shared Sub Beantworte(ByVal Antwort As Action(Of Form))
         Antworten.Enqueue(Antwort)
@@ -24,7 +33,8 @@ Public Class Dialoge
                                Exit Sub
                            End If
                        Next
-                       Throw New InvalidOperationException("Keine Schaltfläche " & Ergebnis.ToString() & " in " & f.Text)
+                       Fehler = "Keine Schaltfläche " & Ergebnis.ToString() & " in " & f.Text
+                       f.Close()
                    End Sub)
     End Sub
 
@@ -38,16 +48,21 @@ Public Class Dialoge
         Antworten.Clear()
         Beantwortet.Clear()
         Titel.Clear()
+        Fehler = ""
+        Wartet_Seit = Date.MaxValue
         Uhr.Stop()
     End Sub
 
     Private Shared Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
-        If Antworten.Count = 0 Then
-            Uhr.Stop()
-            Exit Sub
-        End If
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then
+                If Antworten.Count = 0 Then
+                    If Wartet_Seit = Date.MaxValue Then Wartet_Seit = Now
+                    If Now < Wartet_Seit.AddSeconds(10) Then Exit Sub
+                    Fehler = "Unbeantwortetes Fenster " & f.Text
+                    Antworten.Enqueue(Sub(Fenster) Fenster.Close())
+                End If
+                Wartet_Seit = Date.MaxValue
                 Beantwortet.Add(f)
                 Titel.Add(f.Text)
                 ' Erst nach dem Tick ausführen: Mono lässt den Timer nicht wieder ticken, solange

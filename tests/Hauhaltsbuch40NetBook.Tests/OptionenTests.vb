@@ -391,7 +391,7 @@
                                End Try
                            End Sub)
         For Each Meldung As MsgBoxResult In Meldungen
-            Antworte(Meldung)
+            Dialoge.Klicke(Meldung)
         Next
         ' Wächter: ein unerwartetes modales Fenster wird geschlossen und als Fehler gemeldet.
         Dialoge.Beantworte(Sub(f)
@@ -401,25 +401,13 @@
         Oeffnen()
         Application.DoEvents()
         Dim Offen As Integer = Dialoge.Offen
+        Dim Meldungsfehler As String = Dialoge.Fehler
         Dialoge.Leeren()
+        If Meldungsfehler <> "" Then Assert.Fail(Meldungsfehler)
         If Fehler IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Fehler).Throw()
         Assert.AreEqual(0, Offen - 1, "nicht erschienene Meldungen")
     End Sub
 
-    ' Wie Dialoge.Klicke; fehlt die Schaltfläche (eine andere Meldung als erwartet), wird das
-    ' Fenster geschlossen und der Fehler gemerkt, statt dass der Test hängen bleibt.
-    Private Sub Antworte(ByVal Ergebnis As MsgBoxResult)
-        Dialoge.Beantworte(Sub(f)
-                               For Each c As Control In f.Controls
-                                   If TypeOf c Is Button AndAlso String.Equals(c.Text.Replace("&", ""), Ergebnis.ToString(), StringComparison.OrdinalIgnoreCase) Then
-                                       CType(c, Button).PerformClick()
-                                       Exit Sub
-                                   End If
-                               Next
-                               If Fehler Is Nothing Then Fehler = New AssertionException("Keine Schaltfläche " & Ergebnis.ToString() & " in """ & f.Text & """")
-                               f.Close()
-                           End Sub)
-    End Sub
 
     ' Wählt einen Eintrag per Mausklick: erst die Auswahl, dann das Click-Ereignis.
     Private Shared Sub Klicke_Eintrag(ByVal Liste As ListBox, ByVal Eintrag As String)
