@@ -106,7 +106,12 @@ Partial Public Class frmOptionen
         Call Swap_StEinst(TempStandardEinst, StandardEinstellungen)
 
         Call Swap_Waehr(TempWaehrung, Waehrung)
+        ' The points grid of the main window is unbound while its table is rebuilt: Mono's
+        ' read-only DataGrid loses its rows when they are added to its bound list.
+        Dim PunkteQuelle As Object = FormHaupt.grdPunkteKonten.DataSource
+        FormHaupt.grdPunkteKonten.DataSource = Nothing
         Call Swap_TabPunkteKonten(TabellePunkteKonten, TempTabPunkte)
+        FormHaupt.grdPunkteKonten.DataSource = PunkteQuelle
         Close()
     End Sub
 

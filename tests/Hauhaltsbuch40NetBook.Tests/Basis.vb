@@ -40,6 +40,15 @@ Public MustInherit Class Basis
         Return Haupt
     End Function
 
+    ' Startet als Vollversion: das Flag wird nur in diesem Prozess gesetzt; Beenden speichert es
+    ' im Testordner, und der neue Start stellt sie ein, wie Load nach dem Freischalten.
+    Protected Sub Starten_als_Vollversion()
+        Starten()
+        StandardEinstellungen.Vollversion = True
+        Beenden()
+        Starten()
+    End Sub
+
     ' Schließt über Datei -> Beenden, das alles speichert.
     Protected Sub Beenden()
         Haupt.mnuBeenden.PerformClick()

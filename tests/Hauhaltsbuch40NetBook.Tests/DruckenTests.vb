@@ -9,7 +9,7 @@
     Inherits Basis
 
     <Test()> Public Sub J25_Grafik_drucken()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Einnahme("1000")
         Buche_Ausgabe("300", True)
         Buche_Ausgabe("200", False)
@@ -88,7 +88,7 @@
 
     ' Vollversion: die Ausgabengrafik als Säulen, fixe und variable Ausgaben mit ihren Kategorien.
     <Test()> Public Sub J26_Drucken_Ausgabengrafik()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Buche_Ausgabe("50", False, "Essen")
         Dim Text As String = Gedruckter_Text(Sub()
@@ -127,16 +127,6 @@
         Assert.AreEqual("Keine Daten für einen Ausdruck vorhanden!", Meldung)
         Assert.AreEqual(2, Dialoge.Titel.Count, "kein Druckdialog")
     End Sub
-
-    ' Startet, schaltet in-process die Vollversion frei und startet neu, damit Load sie einstellt
-    ' (so wie mnuKaufen_Click nach StEinst_Write die Load-Prozedur erneut durchläuft).
-    Private Sub Vollversion_starten()
-        Starten()
-        StandardEinstellungen.Vollversion = True
-        Beenden()
-        Starten()
-    End Sub
-
     ' pdftotext schließt jede Seite mit einem Seitenvorschub ab.
     Private Shared Function Seiten(ByVal Text As String) As Integer
         Return Text.Split(ChrW(12)).Length - 1

@@ -184,16 +184,6 @@
             Taste.PerformClick()
         Next
     End Sub
-
-    ' Die Vollversion wird nur in diesem Prozess gesetzt; Beenden speichert sie in StEinst.hb des
-    ' Testordners, und der neue Start (Load -> Einstellen_Version_Haupt) schaltet die Menüs frei.
-    Private Sub Starten_als_Vollversion()
-        Starten()
-        StandardEinstellungen.Vollversion = True
-        Beenden()
-        Starten()
-    End Sub
-
     ' Klick auf die Drucken-Schaltfläche (Button 0) der Werkzeugleiste der Einkaufsliste.
     Private Shared Sub Klicke_Drucken(ByVal Liste As frmEinkListe)
         Dim Klick As New ToolBarButtonClickEventArgs(Liste.tlbEinkListe.Buttons(0))

@@ -92,7 +92,7 @@
     End Sub
 
     <Test()> Public Sub J21_Monatliche_Ausgabenuebersicht()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Buche_Ausgabe("100", True, "Strom")
         Buche_Ausgabe("50", False, "Essen")
@@ -115,7 +115,7 @@
 
     ' Sind beide Summen 0, bleibt das Bild leer; fehlt nur eine Art, bleibt ihre Hälfte leer.
     <Test()> Public Sub J21_Ausgabenuebersicht_zeichnet_nur_vorhandene_Ausgaben()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Einnahme("100")
         Dim Bild As Bitmap = Nothing
         Dim Antwort As Action(Of Form) = Sub(f)
@@ -134,7 +134,7 @@
 
     ' Miete in diesem Monat, Strom in einem anderen: die Jahresübersicht zeigt beide.
     <Test()> Public Sub J22_Jaehrliche_Ausgabenuebersicht()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Haupt.dtpDatum.Value = Anderer_Monat()
         Buche_Ausgabe("100", True, "Strom")
@@ -156,7 +156,7 @@
     ' Eine Linie je Kategorie in den Entwicklungsfarben (Lohn Rot, Zinsen Blau); eine in der Liste
     ' abgewählte Kategorie verschwindet aus dem Diagramm.
     <Test()> Public Sub J23_Jaehrliche_Entwicklung()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Einnahme("1000", "Lohn")
         Buche_Einnahme("300", "Zinsen")
         Beenden()
@@ -209,7 +209,7 @@
 
     ' Ausgaben: Säulen statt Torte und die erste Palettenfarbe über frmGrafikOptFarben.
     <Test()> Public Sub J24_Grafikoptionen_Palette_und_Saeulendiagramm()
-        Vollversion_starten()
+        Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Dim Farben As frmGrafikOptFarben = Nothing, Vorher As Bitmap = Nothing, Bild As Bitmap = Nothing
         Dialoge.Beantworte(Sub(f)
@@ -239,16 +239,6 @@
         Assert.AreEqual(Color.Purple.ToArgb(), Bild.GetPixel(Bild.Width * 60 \ 150, Bild.Height * 40 \ 100).ToArgb(), "Säule")
         Assert.AreEqual(Color.White.ToArgb(), Bild.GetPixel(Bild.Width * 15 \ 150, Bild.Height * 27 \ 100).ToArgb(), "keine Torte")
     End Sub
-
-    ' Startet, schaltet in-process die Vollversion frei und startet neu, damit Load sie einstellt
-    ' (so wie mnuKaufen_Click nach StEinst_Write die Load-Prozedur erneut durchläuft).
-    Private Sub Vollversion_starten()
-        Starten()
-        StandardEinstellungen.Vollversion = True
-        Beenden()
-        Starten()
-    End Sub
-
     ' Extras -> Optionen, Währungen: fügt Neu mit Faktor hinzu, wählt die Standardwährung,
     ' entfernt Weg; OK und Ja speichern.
     Private Sub Waehrungen_einstellen(ByVal Standard As String, ByVal Neu As String, ByVal Faktor As String, ByVal Weg As String)

@@ -315,10 +315,6 @@
         Haupt.cmbAusUntKat.Text = "Nebenkosten"
         Haupt.txtAusBetrag.Text = "650,00"
         Tippe_Enter(Haupt.txtAusBetrag)
-        ' Mono: nach der ersten Buchung in den leeren Monat wirft DataGrid.IsSelected, das
-        ' mnuOptionen_Click über ZwischenSumme aufruft; daher neu starten.
-        Beenden()
-        Starten()
         Haupt.cmbEinKat.Text = "Bonus"
         Assert.AreEqual("", Haupt.txtEinBetrag.Text)
         Haupt.cmbEinKat.Text = "Lohn"
@@ -338,13 +334,8 @@
         Assert.AreEqual("", Haupt.txtEinBetrag.Text)
     End Sub
 
-    ' Vollversion: das Flag wird im Prozess gesetzt und wie nach dem Freischalten über
-    ' mnuKaufen mit gespeicherten Einstellungen neu geladen (hier: Schließen und neu starten).
     <Test()> Public Sub J27_Punktekonten()
-        Starten()
-        StandardEinstellungen.Vollversion = True
-        Beenden()
-        Starten()
+        Starten_als_Vollversion()
         Dim Reiter As Integer = -1
         Haupt.tabTabelle.SelectedIndex = 3
         Bediene_Optionen(AddressOf Haupt.cmdVerwalten.PerformClick,
@@ -363,10 +354,6 @@
                          End Sub, MsgBoxResult.Yes)
         Assert.AreEqual(3, Reiter)
         Assert.AreEqual(2, TabellePunkteKonten.Rows.Count)
-        ' Mono's DataGrid folgt Klicks nicht mehr, nachdem der leeren Liste Zeilen hinzukamen:
-        ' neu starten, dann wählen.
-        Beenden()
-        Starten()
         Haupt.tabTabelle.SelectedIndex = 3
         Application.DoEvents()
         Waehle_Zeile(Haupt.grdPunkteKonten, 1)
