@@ -103,4 +103,30 @@
         ' Leere Dateien (keine Kategorien) werden beim Schließen entfernt.
         Assert.IsFalse(IO.File.Exists(IO.Path.Combine("Daten", "KategEin.hb")))
     End Sub
+
+    ' Alles, was das Programm hält, wird beim Schließen gespeichert und beim Start gelesen.
+    <Test()> Public Sub J09_Alles_kommt_nach_dem_Neustart_wieder()
+        Starten()
+        ReDim KategEin(0)
+        KategEin(0).Name = "Lohn"
+        KategEin(0).UnterKateg = New String() {"Bonus", "break"}
+        KategEin(0).DefWert = New Single() {250, 0}
+        ReDim Preserve Waehrung(1)
+        Waehrung(1).Name = "USD"
+        Waehrung(1).Faktor = 0.9
+        StandardEinstellungen.Sprache = "English"
+        StandardEinstellungen.KategDefWerte = True
+        GrafikStandardEinstellungen.UebersSaeulenFarbe_1 = Color.Purple
+        TabellePunkteKonten.Rows.Add("Miles", "10", "01.01.2026", "")
+        Beenden()
+        Starten()
+        Assert.AreEqual("File", Haupt.mnuDatei.Text)
+        Assert.AreEqual("Lohn", Haupt.cmbEinKat.Items(0))
+        Haupt.cmbEinKat.SelectedIndex = 0
+        Haupt.cmbEinUntKat.SelectedIndex = 0
+        Assert.AreEqual("250,00", Haupt.txtEinBetrag.Text)
+        Assert.AreEqual("USD", Waehrung(1).Name)
+        Assert.AreEqual(Color.Purple.ToArgb(), GrafikStandardEinstellungen.UebersSaeulenFarbe_1.ToArgb())
+        Assert.AreEqual("Miles", TabellePunkteKonten.Rows(0)("Name"))
+    End Sub
 End Class
