@@ -1,7 +1,7 @@
 '–––––––––––––––––––––––––––––––––––––––––––––
 ' Beschreibung: Tests des Druckens: Datei -> Drucken (frmDrucken) und Grafik drucken im
 '           Auswertungsfenster, über den PDF-Drucker (Basis.Gedruckter_Text).
-'           Mono druckt Text um den Faktor 100/72 zu weit rechts und unten (siehe Bericht);
+'           Mono druckt Text um den Faktor 100/72 zu weit rechts und unten (libgdiplus);
 '           geprüft werden daher Texte, die trotzdem auf der Seite landen.
 '  Programm: Haushaltsbuch 4.0 NetBook
 '–––––––––––––––––––––––––––––––––––––––––––––
@@ -32,18 +32,12 @@
         Buche_Ausgabe("3,25", True, "Miete")
         Buche_Ausgabe("1,10", False, "Essen")
         Dim Ausgabengrafik As Boolean = True
-        Dim Text As String = Gedruckter_Text(Sub()
-                                                 Dialoge.Beantworte(Sub(f)
-                                                                        Dim d As frmDrucken = CType(f, frmDrucken)
-                                                                        Ausgabengrafik = d.chkDruckenAusgaben.Enabled
-                                                                        d.chkDruckenTabUebers.Checked = True
-                                                                        d.chkDruckenTabGesamt.Checked = True
-                                                                        d.chkDruckenMonat.Checked = True
-                                                                        d.cmdDrucken.PerformClick()
-                                                                    End Sub)
-                                                 Dialoge.Klicke(MsgBoxResult.Ok)
-                                                 Haupt.mnuDrucken.PerformClick()
-                                             End Sub)
+        Dim Text As String = Drucke_Uebersicht(Sub(d)
+                                                   Ausgabengrafik = d.chkDruckenAusgaben.Enabled
+                                                   d.chkDruckenTabUebers.Checked = True
+                                                   d.chkDruckenTabGesamt.Checked = True
+                                                   d.chkDruckenMonat.Checked = True
+                                               End Sub)
         Assert.IsFalse(Ausgabengrafik, "die Ausgabengrafik gehört zur Vollversion")
         For Each Teil As String In New String() {"Zusammenfassung für " & MonthName(Today.Month) & " " & Today.Year,
                                                  "Übersicht der Kategorien", "Einnahmen und Ausgaben", "Lohn", "Miete", "Essen",
@@ -69,17 +63,11 @@
         For i As Integer = 1 To 80
             Buche_Einnahme(CStr(i), "Posten" & i)
         Next
-        Dim Text As String = Gedruckter_Text(Sub()
-                                                 Dialoge.Beantworte(Sub(f)
-                                                                        Dim d As frmDrucken = CType(f, frmDrucken)
-                                                                        d.chkDruckenTabUebers.Checked = False
-                                                                        d.chkDruckenTabGesamt.Checked = True
-                                                                        d.chkDruckenMonat.Checked = False
-                                                                        d.cmdDrucken.PerformClick()
-                                                                    End Sub)
-                                                 Dialoge.Klicke(MsgBoxResult.Ok)
-                                                 Haupt.mnuDrucken.PerformClick()
-                                             End Sub)
+        Dim Text As String = Drucke_Uebersicht(Sub(d)
+                                                   d.chkDruckenTabUebers.Checked = False
+                                                   d.chkDruckenTabGesamt.Checked = True
+                                                   d.chkDruckenMonat.Checked = False
+                                               End Sub)
         Assert.Greater(Seiten(Text), 1)
         ' Erste und letzte Zeile; die Zeilen am Fuß jeder Seite druckt Mono unterhalb des Blattes.
         StringAssert.Contains("Posten1 ", Text)
@@ -91,19 +79,13 @@
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Buche_Ausgabe("50", False, "Essen")
-        Dim Text As String = Gedruckter_Text(Sub()
-                                                 Dialoge.Beantworte(Sub(f)
-                                                                        Dim d As frmDrucken = CType(f, frmDrucken)
-                                                                        d.chkDruckenTabUebers.Checked = False
-                                                                        d.chkDruckenTabGesamt.Checked = False
-                                                                        d.chkDruckenMonat.Checked = False
-                                                                        d.chkDruckenAusgaben.Checked = True
-                                                                        d.rdbDruckenSaeule.Checked = True
-                                                                        d.cmdDrucken.PerformClick()
-                                                                    End Sub)
-                                                 Dialoge.Klicke(MsgBoxResult.Ok)
-                                                 Haupt.mnuDrucken.PerformClick()
-                                             End Sub)
+        Dim Text As String = Drucke_Uebersicht(Sub(d)
+                                                   d.chkDruckenTabUebers.Checked = False
+                                                   d.chkDruckenTabGesamt.Checked = False
+                                                   d.chkDruckenMonat.Checked = False
+                                                   d.chkDruckenAusgaben.Checked = True
+                                                   d.rdbDruckenSaeule.Checked = True
+                                               End Sub)
         StringAssert.Contains("Übersicht variable Ausgaben", Text)
         StringAssert.Contains("Miete", Text)
         StringAssert.Contains("Essen", Text)
@@ -127,6 +109,18 @@
         Assert.AreEqual("Keine Daten für einen Ausdruck vorhanden!", Meldung)
         Assert.AreEqual(2, Dialoge.Titel.Count, "kein Druckdialog")
     End Sub
+    ' Datei -> Drucken: Auswahl stellt das Fenster ein, dann Drucken und OK im Druckdialog.
+    Private Function Drucke_Uebersicht(ByVal Auswahl As Action(Of frmDrucken)) As String
+        Return Gedruckter_Text(Sub()
+                                   Dialoge.Beantworte(Sub(f)
+                                                          Auswahl(CType(f, frmDrucken))
+                                                          CType(f, frmDrucken).cmdDrucken.PerformClick()
+                                                      End Sub)
+                                   Dialoge.Klicke(MsgBoxResult.Ok)
+                                   Haupt.mnuDrucken.PerformClick()
+                               End Sub)
+    End Function
+
     ' pdftotext schließt jede Seite mit einem Seitenvorschub ab.
     Private Shared Function Seiten(ByVal Text As String) As Integer
         Return Text.Split(ChrW(12)).Length - 1
