@@ -55,20 +55,20 @@ Module mdlBerechnung
         Dim Faktor, TempWert As Single
         Dim TempName As String
         Dim i, j As Integer
+        Dim Anzahl As Integer = 0
         Namen = New String() {""}
         Werte = New Single() {0}
         For Each Zeile As DataRow In Tabelle.Rows
             Faktor = Get_Faktor(Zeile("Waehrung"))
             If Faktor <> -1 Then
-                j = Array.IndexOf(Namen, Zeile("Kategorie"))
-                If j < 0 Or (i = 0 And j = 0) Then
-                    If i > 0 Then
-                        ReDim Preserve Namen(i)
-                        ReDim Preserve Werte(i)
-                    End If
-                    j = i
+                ' Gesucht wird nur unter den schon gefundenen Kategorien.
+                j = Array.IndexOf(Namen, Zeile("Kategorie"), 0, Anzahl)
+                If j < 0 Then
+                    j = Anzahl
+                    Anzahl = Anzahl + 1
+                    ReDim Preserve Namen(j)
+                    ReDim Preserve Werte(j)
                     Namen(j) = Zeile("Kategorie")
-                    i = i + 1
                 End If
                 Werte(j) = Werte(j) + CSng(Zeile("Betrag")) * Faktor
             End If

@@ -187,14 +187,8 @@
     <Test()> Public Sub J24_Grafikoptionen_Saeulenfarbe()
         Starten()
         Buche_Einnahme("1000")
-        Dim Optionen As frmGrafikOptionen = Nothing, Vorher As Bitmap = Nothing, Bild As Bitmap = Nothing
-        Dialoge.Beantworte(Sub(f)
-                               Dim g As frmGrafik = CType(f, frmGrafik)
-                               Vorher = Foto(g.picGrafik)
-                               g.mnuOptionen.PerformClick()
-                               Bild = Foto(g.picGrafik)
-                               g.Close()
-                           End Sub)
+        Dim Optionen As frmGrafikOptionen = Nothing
+        Dim Fotos As Bitmap() = Fotos_vor_und_nach_Optionen()
         Dialoge.Beantworte(Sub(f)
                                Optionen = CType(f, frmGrafikOptionen)
                                Optionen.cmdUebersSaeule1.PerformClick()
@@ -202,23 +196,17 @@
                            End Sub)
         Dialoge.Beantworte(Sub(f) Farbe_waehlen(f, Optionen.dlgColor, Color.Purple))
         Haupt.mnuMonat.PerformClick()
-        Assert.Greater(Punkte(Vorher, Color.Green), 1000, "Farbe vorher")
-        Assert.Greater(Punkte(Bild, Color.Purple), 1000, "neue Farbe")
-        Assert.AreEqual(0, Punkte(Bild, Color.Green), "alte Farbe")
+        Assert.Greater(Punkte(Fotos(0), Color.Green), 1000, "Farbe vorher")
+        Assert.Greater(Punkte(Fotos(1), Color.Purple), 1000, "neue Farbe")
+        Assert.AreEqual(0, Punkte(Fotos(1), Color.Green), "alte Farbe")
     End Sub
 
     ' Ausgaben: Säulen statt Torte und die erste Palettenfarbe über frmGrafikOptFarben.
     <Test()> Public Sub J24_Grafikoptionen_Palette_und_Saeulendiagramm()
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
-        Dim Farben As frmGrafikOptFarben = Nothing, Vorher As Bitmap = Nothing, Bild As Bitmap = Nothing
-        Dialoge.Beantworte(Sub(f)
-                               Dim g As frmGrafik = CType(f, frmGrafik)
-                               Vorher = Foto(g.picGrafik)
-                               g.mnuOptionen.PerformClick()
-                               Bild = Foto(g.picGrafik)
-                               g.Close()
-                           End Sub)
+        Dim Farben As frmGrafikOptFarben = Nothing
+        Dim Fotos As Bitmap() = Fotos_vor_und_nach_Optionen()
         Dialoge.Beantworte(Sub(f)
                                Dim o As frmGrafikOptionen = CType(f, frmGrafikOptionen)
                                o.tabGrafikOpt.SelectedTab = o.tabAusgaben
@@ -235,10 +223,26 @@
         Haupt.mnuAusgabenMon.PerformClick()
         ' Zeichenfläche 150 x 100: die Torte ist ein Kreis um (30, 27) mit Radius 20, die Säule steht
         ' bei x 26..69, y 10..45.
+        Dim Vorher As Bitmap = Fotos(0), Bild As Bitmap = Fotos(1)
         Assert.AreEqual(Color.Red.ToArgb(), Vorher.GetPixel(Vorher.Width * 15 \ 150, Vorher.Height * 27 \ 100).ToArgb(), "Torte vorher")
         Assert.AreEqual(Color.Purple.ToArgb(), Bild.GetPixel(Bild.Width * 60 \ 150, Bild.Height * 40 \ 100).ToArgb(), "Säule")
         Assert.AreEqual(Color.White.ToArgb(), Bild.GetPixel(Bild.Width * 15 \ 150, Bild.Height * 27 \ 100).ToArgb(), "keine Torte")
     End Sub
+
+    ' Beantwortet das Auswertungsfenster: ein Bild vor und eines nach Extras -> Optionen, dann
+    ' schließen. Die beiden Bilder stehen im Array, sobald das Fenster beantwortet ist.
+    Private Shared Function Fotos_vor_und_nach_Optionen() As Bitmap()
+        Dim Fotos(1) As Bitmap
+        Dialoge.Beantworte(Sub(f)
+                               Dim g As frmGrafik = CType(f, frmGrafik)
+                               Fotos(0) = Foto(g.picGrafik)
+                               g.mnuOptionen.PerformClick()
+                               Fotos(1) = Foto(g.picGrafik)
+                               g.Close()
+                           End Sub)
+        Return Fotos
+    End Function
+
     ' Extras -> Optionen, Währungen: fügt Neu mit Faktor hinzu, wählt die Standardwährung,
     ' entfernt Weg; OK und Ja speichern.
     Private Sub Waehrungen_einstellen(ByVal Standard As String, ByVal Neu As String, ByVal Faktor As String, ByVal Weg As String)
