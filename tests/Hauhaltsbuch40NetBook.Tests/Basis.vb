@@ -86,7 +86,13 @@ Public MustInherit Class Basis
     ' beantwortet die Dialoge (auch den Druckdialog) und startet den Druck, zurück kommt der
     ' Text des neuen PDFs.
     Protected Shared Function Gedruckter_Text(ByVal Drucken As Action) As String
-        Dim Ausgabe As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        ' cups-pdf nimmt den Heimatordner aus /etc/passwd, nicht aus $HOME.
+        Dim Heim As String = Environment.GetEnvironmentVariable("HOME")
+        For Each Zeile As String In IO.File.ReadAllLines("/etc/passwd")
+            Dim Teile() As String = Zeile.Split(":"c)
+            If Teile.Length > 5 AndAlso Teile(0) = Environment.UserName Then Heim = Teile(5)
+        Next
+        Dim Ausgabe As String = IO.Path.Combine(Heim, "PDF")
         IO.Directory.CreateDirectory(Ausgabe)
         Dim Vorher As New List(Of String)(IO.Directory.GetFiles(Ausgabe, "*.pdf"))
         Drucken()

@@ -14,6 +14,7 @@ Public Class Dialoge
     ' was geschah, steht dann hier.
     Public Shared Fehler As String = ""
     Private Shared Wartet_Seit As Date = Date.MaxValue
+    Private Shared Letzte_Antwort As Date = Date.MaxValue
 
     Public Shared Sub Starten()
         Uhr.Start()
@@ -50,11 +51,14 @@ Public Class Dialoge
         Titel.Clear()
         Fehler = ""
         Wartet_Seit = Date.MaxValue
+        Letzte_Antwort = Date.MaxValue
         Uhr.Stop()
     End Sub
 
     Private Shared Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
+        Dim Letztes As Form = Nothing
         For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible Then Letztes = f
             If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then
                 If Antworten.Count = 0 Then
                     If Wartet_Seit = Date.MaxValue Then Wartet_Seit = Now
@@ -68,8 +72,16 @@ Public Class Dialoge
                 ' Erst nach dem Tick ausführen: Mono lässt den Timer nicht wieder ticken, solange
                 ' sein Tick läuft, und die Antwort kann ein weiteres modales Fenster öffnen.
                 f.BeginInvoke(Antworten.Dequeue(), f)
+                Letzte_Antwort = Now
                 Exit Sub
             End If
         Next
+        ' Bleibt ein beantwortetes modales Fenster 30 Sekunden ohne neue Antwort offen (die Antwort
+        ' schlug fehl), wird es ebenso geschlossen.
+        If Letztes IsNot Nothing AndAlso Now > Letzte_Antwort.AddSeconds(30) Then
+            If Fehler = "" Then Fehler = "Offen gebliebenes Fenster " & Letztes.Text
+            Letzte_Antwort = Now
+            Letztes.Close()
+        End If
     End Sub
 End Class
