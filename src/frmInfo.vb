@@ -8,17 +8,15 @@ Public Class frmInfo
         Select Case StandardEinstellungen.Sprache
             Case "Deutsch"
                 Me.Text = "Info"
-                Me.lblVersion.Text = "Version " & Application.ProductVersion
 
             Case "English"
                 Me.Text = "About"
-                Me.lblVersion.Text = "Version " & Application.ProductVersion
 
             Case Else
                 Me.Text = "Info"
-                Me.lblVersion.Text = "Version " & Application.ProductVersion
 
         End Select
+        Me.lblVersion.Text = "Version " & Application.ProductVersion
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
