@@ -138,6 +138,7 @@ Partial Public Class frmHaushaltsbuch_40
                     Exit For
                 End If
             Next
+            grdPunkteKonten.Refresh()
             txtPunkte.Text = ""
             txtPunkte.Focus()
         End If
@@ -187,6 +188,13 @@ Partial Public Class frmHaushaltsbuch_40
                 Next
                 Exit Sub
             End If
+            ' After Yes too the selection is cleared, and the grid is unbound while the rows are
+            ' removed: Mono's DataGrid keeps the selection and current cell of a removed row.
+            For i = 0 To Tabelle.Rows.Count - 1
+                Grid.UnSelect(i)
+            Next
+            Dim Quelle As Object = Grid.DataSource
+            Grid.DataSource = Nothing
             For i = 0 To UBound(Loeschen)
                 For j = 0 To Tabelle.Rows.Count - 1
                     ' Rows are matched by value over all five columns, not by position. The first
@@ -203,6 +211,7 @@ Partial Public Class frmHaushaltsbuch_40
                     End If
                 Next
             Next
+            Grid.DataSource = Quelle
         End If
         Grid.Refresh()
     End Sub

@@ -243,9 +243,10 @@ Module mdlDateiInOut
         TabelleEinnahmen = Tabellen(0)
         TabelleAusgabenFix = Tabellen(1)
         TabelleAusgabenVar = Tabellen(2)
-        ViewTabEinnahmen = New DataView(TabelleEinnahmen)
-        ViewTabAusgabenFix = New DataView(TabelleAusgabenFix)
-        ViewTabAusgabenVar = New DataView(TabelleAusgabenVar)
+        ' Die Grids sind nur zum Lesen: ohne neue Zeilen nimmt Monos DataGrid auch eine leere Tabelle an.
+        ViewTabEinnahmen = New DataView(TabelleEinnahmen) With {.AllowNew = False}
+        ViewTabAusgabenFix = New DataView(TabelleAusgabenFix) With {.AllowNew = False}
+        ViewTabAusgabenVar = New DataView(TabelleAusgabenVar) With {.AllowNew = False}
     End Sub
 
     Public Sub EinnahmenAusgaben_Write()
@@ -265,7 +266,7 @@ Module mdlDateiInOut
             TabellePunkteKonten.Columns.Add("Datum")
             TabellePunkteKonten.Columns.Add("Link")
         End If
-        ViewTabPunkteKonten = New DataView(TabellePunkteKonten)
+        ViewTabPunkteKonten = New DataView(TabellePunkteKonten) With {.AllowNew = False}
     End Sub
 
     Public Sub PunkteKonten_Write()

@@ -72,11 +72,31 @@ Public MustInherit Class Basis
     ' Markiert eine Zeile des Grids durch einen Mausklick auf ihre erste Zelle.
     Protected Shared Sub Waehle_Zeile(ByVal Grid As DataGrid, ByVal Zeile As Integer)
         Dim Zelle As Rectangle = Grid.GetCellBounds(Zeile, 0)
-        Dim Klick As New MouseEventArgs(MouseButtons.Left, 1, Zelle.X + 5, Zelle.Y + Zelle.Height \ 2, 0)
+        Klicke_in(Grid, New Point(Zelle.X + 5, Zelle.Y + Zelle.Height \ 2))
+    End Sub
+
+    ' Ein Mausklick an den Ort im Grid (auch dort, wo keine Zeile steht).
+    Protected Shared Sub Klicke_in(ByVal Grid As DataGrid, ByVal Ort As Point)
+        Dim Klick As New MouseEventArgs(MouseButtons.Left, 1, Ort.X, Ort.Y, 0)
         Rufe(Grid, "OnMouseDown", Klick)
         Rufe(Grid, "OnMouseUp", Klick)
         Application.DoEvents()
     End Sub
+
+    ' Bildschirmfoto der Client-Fläche eines Steuerelements, nachdem alle Zeichenaufträge erledigt
+    ' sind. Mono setzt jedes neue Fenster weiter nach rechts unten; ragt es aus dem Bildschirm,
+    ' wird es zuerst an den Ursprung geschoben (wie vom Benutzer), damit es ganz sichtbar ist.
+    Protected Shared Function Foto(ByVal Ort As Control) As Bitmap
+        Dim Fenster As Form = Ort.FindForm()
+        If Not Screen.PrimaryScreen.Bounds.Contains(Fenster.Bounds) Then Fenster.Location = Point.Empty
+        Application.DoEvents()
+        Dim Flaeche As Rectangle = Ort.RectangleToScreen(Ort.ClientRectangle)
+        Dim Bild As New Bitmap(Flaeche.Width, Flaeche.Height)
+        Using g As Graphics = Graphics.FromImage(Bild)
+            g.CopyFromScreen(Flaeche.Location, Point.Empty, Flaeche.Size)
+        End Using
+        Return Bild
+    End Function
 
     Private Shared Sub Rufe(ByVal Ziel As Control, ByVal Methode As String, ByVal Argument As EventArgs)
         Ziel.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, New Object() {Argument})

@@ -281,21 +281,6 @@
         Next
     End Sub
 
-    ' Bildschirmfoto der Client-Fläche eines Steuerelements, nachdem alle Zeichenaufträge erledigt
-    ' sind. Mono setzt jedes neue Fenster weiter nach rechts unten; ragt es aus dem Bildschirm,
-    ' wird es zuerst an den Ursprung geschoben (wie vom Benutzer), damit es ganz sichtbar ist.
-    Private Shared Function Foto(ByVal Ort As Control) As Bitmap
-        Dim Fenster As Form = Ort.FindForm()
-        If Not Screen.PrimaryScreen.Bounds.Contains(Fenster.Bounds) Then Fenster.Location = Point.Empty
-        Application.DoEvents()
-        Dim Flaeche As Rectangle = Ort.RectangleToScreen(Ort.ClientRectangle)
-        Dim Bild As New Bitmap(Flaeche.Width, Flaeche.Height)
-        Using g As Graphics = Graphics.FromImage(Bild)
-            g.CopyFromScreen(Flaeche.Location, Point.Empty, Flaeche.Size)
-        End Using
-        Return Bild
-    End Function
-
     ' Zahl der Bildpunkte genau in Farbe (im ganzen Bild oder im Bereich).
     Private Shared Function Punkte(ByVal Bild As Bitmap, ByVal Farbe As Color, Optional ByVal Bereich As Rectangle = Nothing) As Integer
         If Bereich.IsEmpty Then Bereich = New Rectangle(0, 0, Bild.Width, Bild.Height)

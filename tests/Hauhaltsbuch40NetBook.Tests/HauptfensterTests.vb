@@ -14,6 +14,12 @@
         Assert.AreEqual("0,00", Haupt.lblTabEinSumme.Text)
         Assert.IsFalse(Haupt.mnuEinkListe.Enabled)
         Assert.IsTrue(IO.Directory.Exists("Daten"))
+        ' Jede leere Tabelle nimmt den Fokus (ein Klick hinein) an.
+        For Each Grid As DataGrid In New DataGrid() {Haupt.grdEin, Haupt.grdAusFix, Haupt.grdAusVar, Haupt.grdPunkteKonten}
+            Haupt.tabTabelle.SelectedTab = Grid.Parent
+            Grid.Focus()
+            Application.DoEvents()
+        Next
     End Sub
 
     <Test()> Public Sub J02_Einnahme_buchen()
@@ -37,6 +43,13 @@
         Assert.AreEqual(1, TabelleEinnahmen.Rows.Count)
         Assert.AreEqual("12,50", Haupt.lblTabEinSumme.Text)
         Assert.AreEqual("12,50", Haupt.lblGesUebersch.Text)
+        ' Ein Klick danach wählt die verbliebene Zeile, auch wenn sie die letzte ist.
+        Waehle_Zeile(Haupt.grdEin, 0)
+        Assert.AreEqual("12,50", Haupt.lblTabEinZwischenSumme.Text)
+        Dialoge.Klicke(MsgBoxResult.Yes)
+        Haupt.cmdTabEinEntf.PerformClick()
+        Assert.AreEqual(0, TabelleEinnahmen.Rows.Count)
+        Klicke_in(Haupt.grdEin, New Point(20, 30))
     End Sub
 
     <Test()> Public Sub J03_Ausgaben_fix_und_variabel_buchen()
