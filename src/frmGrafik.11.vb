@@ -95,6 +95,8 @@ Partial Public Class frmGrafik
                 Next nKat
             End If
         Next nMon
+        ' Monos CheckedListBox zeichnet die neuen Haken sonst nicht.
+        lstKateg.Refresh()
 
     End Sub
 

@@ -329,7 +329,7 @@ Partial Public Class frmGrafik
         Me.Controls.Add(Me.grpUebersicht)
         Me.Controls.Add(Me.picGrafik)
         Me.Controls.Add(Me.lstKateg)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Menu = Me.MainMenu1

@@ -90,12 +90,25 @@ Public MustInherit Class Basis
         Dim Fenster As Form = Ort.FindForm()
         If Not Screen.PrimaryScreen.Bounds.Contains(Fenster.Bounds) Then Fenster.Location = Point.Empty
         Application.DoEvents()
-        Dim Flaeche As Rectangle = Ort.RectangleToScreen(Ort.ClientRectangle)
+        Return Foto(Ort.RectangleToScreen(Ort.ClientRectangle))
+    End Function
+
+    ' Bildschirmfoto eines Bereichs des Bildschirms.
+    Protected Shared Function Foto(ByVal Flaeche As Rectangle) As Bitmap
         Dim Bild As New Bitmap(Flaeche.Width, Flaeche.Height)
         Using g As Graphics = Graphics.FromImage(Bild)
             g.CopyFromScreen(Flaeche.Location, Point.Empty, Flaeche.Size)
         End Using
         Return Bild
+    End Function
+
+    ' Zahl der Bildpunkte, in denen sich zwei gleich große Bilder unterscheiden.
+    Protected Shared Function Unterschiede(ByVal Bild1 As Bitmap, ByVal Bild2 As Bitmap) As Integer
+        For x As Integer = 0 To Bild1.Width - 1
+            For y As Integer = 0 To Bild1.Height - 1
+                If Bild1.GetPixel(x, y) <> Bild2.GetPixel(x, y) Then Unterschiede += 1
+            Next
+        Next
     End Function
 
     Private Shared Sub Rufe(ByVal Ziel As Control, ByVal Methode As String, ByVal Argument As EventArgs)

@@ -16,7 +16,7 @@
         Dim Text As String = Gedruckter_Text(Sub()
                                                  Dialoge.Beantworte(Sub(f)
                                                                         CType(f, frmGrafik).mnuDrucken.PerformClick()
-                                                                        f.Close()
+                                                                        CType(f, frmGrafik).mnuBeenden.PerformClick()
                                                                     End Sub)
                                                  Dialoge.Klicke(MsgBoxResult.Ok)
                                                  Haupt.mnuMonat.PerformClick()

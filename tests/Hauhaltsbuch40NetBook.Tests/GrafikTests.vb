@@ -13,17 +13,21 @@
         Buche_Einnahme("1000")
         Buche_Ausgabe("300", True)
         Buche_Ausgabe("200", False)
-        Dim Summen As String = "", Drucken As Boolean = True, Bild As Bitmap = Nothing
+        Dim Summen As String = "", Drucken As Boolean = True, Bild As Bitmap = Nothing, Leiste As Bitmap = Nothing
         Dialoge.Beantworte(Sub(f)
                                Dim g As frmGrafik = CType(f, frmGrafik)
                                Summen = g.lblEin.Text & " " & g.lblAusFix.Text & " " & g.lblAusVar.Text & " " & g.lblUebersch.Text & " " & g.lblUeberWaehr4.Text
                                Drucken = g.mnuDrucken.Enabled
                                Bild = Foto(g.picGrafik)
-                               g.Close()
+                               ' Über der Client-Fläche steht die Menüleiste (Datei, Extras) mit schwarzer Schrift.
+                               Dim Oben As Point = g.PointToScreen(Point.Empty)
+                               Leiste = Foto(New Rectangle(Oben.X, Oben.Y - SystemInformation.MenuHeight, 100, SystemInformation.MenuHeight))
+                               g.mnuBeenden.PerformClick()
                            End Sub)
         Haupt.mnuMonat.PerformClick()
         Assert.AreEqual("1000,00 300,00 200,00 500,00 EUR", Summen)
         Assert.IsFalse(Drucken, "Grafik drucken gehört zur Vollversion")
+        Assert.Greater(Punkte(Leiste, Color.Black), 50, "Menüleiste des Fensters")
         For Each Farbe As Color In New Color() {Color.Green, Color.Red, Color.Orange, Color.Blue}
             Assert.Greater(Punkte(Bild, Farbe), 100, "Säule in " & Farbe.Name)
         Next
@@ -154,14 +158,17 @@
     End Sub
 
     ' Eine Linie je Kategorie in den Entwicklungsfarben (Lohn Rot, Zinsen Blau); eine in der Liste
-    ' abgewählte Kategorie verschwindet aus dem Diagramm.
+    ' abgewählte Kategorie verschwindet aus dem Diagramm. Nach dem Wechsel zu den fixen Ausgaben
+    ' zeigt die Liste deren Haken.
     <Test()> Public Sub J23_Jaehrliche_Entwicklung()
         Starten_als_Vollversion()
         Buche_Einnahme("1000", "Lohn")
         Buche_Einnahme("300", "Zinsen")
+        Buche_Ausgabe("500", True, "Miete")
+        Buche_Ausgabe("100", True, "Strom")
         Beenden()
         Starten()
-        Dim Liste As String = "", Vorher As Bitmap = Nothing, Nachher As Bitmap = Nothing
+        Dim Liste As String = "", Vorher As Bitmap = Nothing, Nachher As Bitmap = Nothing, Haken As Integer = -1
         Dialoge.Beantworte(Sub(f)
                                Dim g As frmGrafik = CType(f, frmGrafik)
                                For i As Integer = 0 To g.lstKateg.Items.Count - 1
@@ -173,6 +180,10 @@
                                Dim Zeile As Rectangle = g.lstKateg.GetItemRectangle(1)
                                g.lstKateg.GetType().GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.lstKateg, New Object() {New MouseEventArgs(MouseButtons.Left, 1, Zeile.X + 5, Zeile.Y + 2, 0)})
                                Nachher = Foto(g.picGrafik)
+                               g.rdbAusgFix.PerformClick()
+                               Dim Gezeigt As Bitmap = Foto(g.lstKateg)
+                               g.lstKateg.Refresh()
+                               Haken = Unterschiede(Gezeigt, Foto(g.lstKateg))
                                g.Close()
                            End Sub)
         Haupt.mnuEntwicklung.PerformClick()
@@ -181,6 +192,7 @@
         Assert.Greater(Punkte(Vorher, Color.Blue), 10, "Zinsen")
         Assert.Greater(Punkte(Nachher, Color.Red), 10, "Lohn bleibt")
         Assert.AreEqual(0, Punkte(Nachher, Color.Blue), "Zinsen abgewählt")
+        Assert.AreEqual(0, Haken, "Haken der fixen Ausgaben")
     End Sub
 
     ' Optionen -> Säulenfarbe der Einnahmen über den Farbdialog; das Diagramm zeichnet neu.

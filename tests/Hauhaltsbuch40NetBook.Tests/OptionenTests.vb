@@ -364,14 +364,7 @@
         Dim Vorher As Bitmap = Foto(Haupt.grdPunkteKonten)
         Tippe_Enter(Haupt.txtPunkte)
         Assert.AreEqual("250", TabellePunkteKonten.Rows(1)("Punkte"))
-        Dim Nachher As Bitmap = Foto(Haupt.grdPunkteKonten)
-        Dim Anders As Integer = 0
-        For x As Integer = 0 To Vorher.Width - 1
-            For y As Integer = 0 To Vorher.Height - 1
-                If Vorher.GetPixel(x, y) <> Nachher.GetPixel(x, y) Then Anders += 1
-            Next
-        Next
-        Assert.Greater(Anders, 0, "Die Tabelle zeigt die neuen Punkte nicht")
+        Assert.Greater(Unterschiede(Vorher, Foto(Haupt.grdPunkteKonten)), 0, "Die Tabelle zeigt die neuen Punkte nicht")
     End Sub
 
 #Region "Hilfen"
