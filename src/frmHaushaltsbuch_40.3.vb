@@ -309,11 +309,11 @@ Partial Public Class frmHaushaltsbuch_40
         '–––––––––––––––––––––––––––––––––––––––––––––
         Select Case StandardEinstellungen.Sprache
             Case "Deutsch"
-                Process.Start("http:\\www.hb-registrierung.example\php\registr_hb.html")
+                Seite_Oeffnen("http:\\www.hb-registrierung.example\php\registr_hb.html")
             Case "English"
-                Process.Start("http:\\www.hb-registrierung.example\php\registr_hb_eng.html")
+                Seite_Oeffnen("http:\\www.hb-registrierung.example\php\registr_hb_eng.html")
             Case Else
-                Process.Start("http:\\www.hb-registrierung.example\php\registr_hb.html")
+                Seite_Oeffnen("http:\\www.hb-registrierung.example\php\registr_hb.html")
         End Select
     End Sub
 
@@ -427,11 +427,11 @@ Partial Public Class frmHaushaltsbuch_40
         '–––––––––––––––––––––––––––––––––––––––––––––
         Select Case StandardEinstellungen.Sprache
             Case "Deutsch"
-                Process.Start("Source\Hilfe\index.htm")
+                Seite_Oeffnen("Source\Hilfe\index.htm")
             Case "English"
-                Process.Start("Source\Hilfe\index_eng.htm")
+                Seite_Oeffnen("Source\Hilfe\index_eng.htm")
             Case Else
-                Process.Start("Source\Hilfe\index.htm")
+                Seite_Oeffnen("Source\Hilfe\index.htm")
         End Select
     End Sub
 #End Region

@@ -415,8 +415,8 @@ Partial Public Class frmOptionen
         End If
     End Sub
     Private Sub lnkKurse_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkKurse.LinkClicked
-        ' Process.Start with a URL opens it in the default browser.
-        System.Diagnostics.Process.Start("http://www.google.de/search?hl=de&q=aktuelle+Umrechnungskurse&meta=")
+        ' Seite_Oeffnen hands the URL to the default browser.
+        Seite_Oeffnen("http://www.google.de/search?hl=de&q=aktuelle+Umrechnungskurse&meta=")
     End Sub
 #End Region
 
@@ -470,7 +470,7 @@ Partial Public Class frmOptionen
     End Sub
 
     Private Sub lnkPunkteInfo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPunkteInfo.LinkClicked
-        System.Diagnostics.Process.Start("http://www.google.de/custom?q=punkte+sammeln&client=YOUR_CLIENT_ID&forid=1&ie=ISO-8859-1&oe=ISO-8859-1&cof=GALT%3A%23008000%3BGL%3A1%3BDIV%3A%23336699%3BVLC%3A663399%3BAH%3Acenter%3BBGC%3AFFFFFF%3B%0D%0A++++++++++++++++++++++++++++++++++++++++%09%09%09%09%09%09LBGC%3A336699%3BALC%3A0000FF%3BLC%3A0000FF%3BT%3A000000%3BGFNT%3A0000FF%3BGIMP%3A0000FF%3BFORID%3A1%3B&hl=de")
+        Seite_Oeffnen("http://www.google.de/custom?q=punkte+sammeln&client=YOUR_CLIENT_ID&forid=1&ie=ISO-8859-1&oe=ISO-8859-1&cof=GALT%3A%23008000%3BGL%3A1%3BDIV%3A%23336699%3BVLC%3A663399%3BAH%3Acenter%3BBGC%3AFFFFFF%3B%0D%0A++++++++++++++++++++++++++++++++++++++++%09%09%09%09%09%09LBGC%3A336699%3BALC%3A0000FF%3BLC%3A0000FF%3BT%3A000000%3BGFNT%3A0000FF%3BGIMP%3A0000FF%3BFORID%3A1%3B&hl=de")
     End Sub
 #End Region
 

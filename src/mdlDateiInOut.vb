@@ -132,6 +132,16 @@ Module mdlDateiInOut
             If New IO.FileInfo(Datei).Length = 0 Then IO.File.Delete(Datei)
         Next
     End Sub
+
+    ' Übergibt eine Seite oder Datei dem System (Browser). Monos Process.Start reicht sie nicht an
+    ' xdg-open weiter; dann bekommt xdg-open das Ziel selbst, mit "/" statt "\".
+    Public Sub Seite_Oeffnen(ByVal Ziel As String)
+        Try
+            Process.Start(Ziel)
+        Catch ex As ComponentModel.Win32Exception
+            Process.Start("xdg-open", """" & Ziel.Replace("\", "/") & """")
+        End Try
+    End Sub
 #End Region
 #Region "Einstellungen"
     Public Sub StEinst_ReadIn()

@@ -164,13 +164,26 @@
         Assert.IsTrue(Info.IsDisposed)
     End Sub
 
-    ' Process.Start kann unter Mono 6.8 keine Dokumente öffnen; geprüft wird, dass die Seiten dort
-    ' liegen, wo der Startbefehl des README das Programm startet (Wurzel des Repositorys).
+    ' ? -> Hilfe übergibt die Hilfeseite an xdg-open (hier ein Skript, das sein Argument in eine
+    ' Datei schreibt); das Hauptfenster bleibt offen.
     <Test()> Public Sub J29_Hilfe()
-        Dim Wurzel As String = IO.Path.GetFullPath(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "..", ".."))
-        Assert.IsTrue(IO.File.Exists(IO.Path.Combine(Wurzel, "README.md")), Wurzel)
-        Assert.IsTrue(IO.File.Exists(IO.Path.Combine(Wurzel, "Source", "Hilfe", "index.htm")))
-        Assert.IsTrue(IO.File.Exists(IO.Path.Combine(Wurzel, "Source", "Hilfe", "index_eng.htm")))
+        Starten()
+        Dim Skript As String = IO.Path.GetFullPath("xdg-open"), Ausgabe As String = Skript & ".txt"
+        IO.File.WriteAllText(Skript, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Ausgabe & """" & vbLf)
+        Process.Start("chmod", "+x """ & Skript & """").WaitForExit()
+        Dim Pfad As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", IO.Path.GetDirectoryName(Skript) & ":" & Pfad)
+        Try
+            Haupt.mnuHilfe.PerformClick()
+            Dim Ende As Date = Now.AddSeconds(10)
+            Do Until (IO.File.Exists(Ausgabe) AndAlso New IO.FileInfo(Ausgabe).Length > 0) OrElse Now > Ende
+                Threading.Thread.Sleep(100)
+            Loop
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Pfad)
+        End Try
+        Assert.AreEqual("Source/Hilfe/index.htm", IO.File.ReadAllText(Ausgabe).Trim())
+        Assert.IsTrue(Haupt.Visible)
     End Sub
 
     ' Drückt die Tasten des Taschenrechners mit den Aufschriften der Zeichen nacheinander.
