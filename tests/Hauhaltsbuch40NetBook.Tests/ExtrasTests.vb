@@ -159,7 +159,7 @@
         Assert.IsTrue(Info.Visible)
         Assert.AreEqual("Info", Info.Text)
         Assert.AreEqual("Haushaltsbuch 4.0 NetBook", Info.lblProgramm.Text)
-        StringAssert.StartsWith("Version ", Info.lblVersion.Text)
+        Assert.AreEqual("Version 4.0", Info.lblVersion.Text)
         Info.cmdOK.PerformClick()
         Assert.IsTrue(Info.IsDisposed)
     End Sub
