@@ -43,7 +43,8 @@
         Assert.AreEqual(1, TabelleEinnahmen.Rows.Count)
         Assert.AreEqual("12,50", Haupt.lblTabEinSumme.Text)
         Assert.AreEqual("12,50", Haupt.lblGesUebersch.Text)
-        ' Ein Klick danach wählt die verbliebene Zeile, auch wenn sie die letzte ist.
+        ' Nach dem Entfernen wählt ein Klick die verbliebene Zeile; ist auch sie entfernt, nimmt die
+        ' leere Tabelle den Klick an.
         Waehle_Zeile(Haupt.grdEin, 0)
         Assert.AreEqual("12,50", Haupt.lblTabEinZwischenSumme.Text)
         Dialoge.Klicke(MsgBoxResult.Yes)
