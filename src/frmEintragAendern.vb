@@ -63,6 +63,10 @@ Public Class frmEintragAendern
     Private Sub cmdAendOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAendOK.Click
         Dim Ind As Integer
 
+        ' An empty amount changes nothing and the dialog stays open, as an empty amount in the
+        ' main window books nothing.
+        If txtAendBetrag.Text = "" Then Exit Sub
+
         'Daten in Tabellen speichern
         Select Case AktuelleTabelle
             Case "Einnahmen"

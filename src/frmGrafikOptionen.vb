@@ -119,6 +119,7 @@ Public Class frmGrafikOptionen
             ' This global is set before ShowDialog, so the form opens with the monthly selection.
             AktuelleFarbenAuswahl = "AusgabenMonat"
             frmTemp.ShowDialog()
+            frmTemp.Dispose()
         Else
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"
@@ -140,6 +141,7 @@ Public Class frmGrafikOptionen
         If SummeFix > 0 Or SummeVar > 0 Then
             AktuelleFarbenAuswahl = "AusgabenJahr"
             frmTemp.ShowDialog()
+            frmTemp.Dispose()
         Else
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"
@@ -178,6 +180,7 @@ Public Class frmGrafikOptionen
         If Auswahl = False Then
             AktuelleFarbenAuswahl = "Entwicklung"
             frmTemp.ShowDialog()
+            frmTemp.Dispose()
         Else
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"

@@ -631,8 +631,8 @@ Partial Public Class frmHaushaltsbuch_40
     End Sub
 
     ''' <summary>
-    ''' When defaults are on but KategEin is Nothing, the amount is left unchanged. It is cleared
-    ''' only when defaults are switched off.
+    ''' When defaults are on but KategEin is Nothing or no category is chosen (a typed unknown name),
+    ''' the amount is left unchanged. It is cleared only when defaults are switched off.
     ''' </summary>
     Private Sub cmbEinUntKat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEinUntKat.SelectedIndexChanged
         '–––––––––––––––––––––––––––––––––––––––––––––
@@ -641,7 +641,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 02.03.09
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If StandardEinstellungen.KategDefWerte = True And Not IsNothing(KategEin) = True Then
+        If StandardEinstellungen.KategDefWerte = True And Not IsNothing(KategEin) = True And cmbEinKat.SelectedIndex >= 0 Then
             ' falls Unterkat gelöscht 
             If cmbEinUntKat.SelectedIndex < 0 Then
                 ' übergibt den Index der Unterkategorie da, da selektierte Unterkategorie nicht
@@ -726,7 +726,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 02.03.09
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If StandardEinstellungen.KategDefWerte = True And Not IsNothing(KategAusFix) = True And rdbAusFix.Checked = True Then
+        If StandardEinstellungen.KategDefWerte = True And Not IsNothing(KategAusFix) = True And rdbAusFix.Checked = True And cmbAusKat.SelectedIndex >= 0 Then
             ' falls Unterkat gelöscht 
             If cmbAusUntKat.SelectedIndex < 0 Then
                 ' übergibt den Index der Unterkategorie da, da selektierte Unterkategorie nicht

@@ -567,6 +567,7 @@ Partial Public Class frmHaushaltsbuch_40
                 ' is open.
                 AktuelleTabelle = "Einnahmen"
                 frm.ShowDialog()
+                frm.Dispose()
                 AktuelleTabelle = "" 'Ganz wichtig, sonst könnte eine 
                 'andere Tabelle ersetzt werden...
 
@@ -687,6 +688,7 @@ Partial Public Class frmHaushaltsbuch_40
 
                 AktuelleTabelle = "AusgabenFix"
                 frm.ShowDialog()
+                frm.Dispose()
                 AktuelleTabelle = "" 'Ganz wichtig, sonst könnte eine 
                 'andere Tabelle ersetzt werden...
 
@@ -806,6 +808,7 @@ Partial Public Class frmHaushaltsbuch_40
 
                 AktuelleTabelle = "AusgabenVar"
                 frm.ShowDialog()
+                frm.Dispose()
                 AktuelleTabelle = "" 'Ganz wichtig, sonst könnte eine 
                 'andere Tabelle ersetzt werden...
 

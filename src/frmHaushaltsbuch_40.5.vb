@@ -104,6 +104,7 @@ Partial Public Class frmHaushaltsbuch_40
                 TabelleAusgabenFix.Rows.Add(Zeile)
                 grdAusFix.DataSource() = ViewTabAusgabenFix
                 grdAusFix.Refresh()
+                txtAusBetrag.Text = ""
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub
                 GesamtSumme(TabelleAusgabenFix, SummeAusgabenFix)
                 lblTabAusFixSumme.Text = Format(SummeAusgabenFix, "0.00")
@@ -120,12 +121,12 @@ Partial Public Class frmHaushaltsbuch_40
                 TabelleAusgabenVar.Rows.Add(Zeile)
                 grdAusVar.DataSource() = ViewTabAusgabenVar
                 grdAusVar.Refresh()
+                txtAusBetrag.Text = ""
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub
                 GesamtSumme(TabelleAusgabenVar, SummeAusgabenVar)
                 lblTabAusVarSumme.Text = Format(SummeAusgabenVar, "0.00")
                 lblTabAusVarZwischenSumme.Text = "0.00"
             End If
-            txtAusBetrag.Text = ""
             txtAusBetrag.Focus()
         ElseIf EinAus = "Punkte" And Not txtPunkte.Text = "" And Not lblPunktekontoName.Text = "" Then
             Dim i As Integer

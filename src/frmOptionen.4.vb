@@ -149,7 +149,7 @@ Partial Public Class frmOptionen
     End Sub
 
     ''' <summary>
-    ''' Returns -1 when KategTyp is Nothing. Otherwise it compares the subcategories of each category
+    ''' Returns -1 when KategTyp is Nothing or no category matches. Otherwise it compares the subcategories of each category
     ''' that has as many as lstUntKat shows with the lstUntKat entries, position by position, and
     ''' stops at the first full match.
     ''' </summary>
@@ -184,6 +184,8 @@ Partial Public Class frmOptionen
             Return -1
         End If
 
+        ' Without a full match no category is meant, and -1 tells the callers so.
+        If bIsSelbeUnterkateg = False Then Return -1
         Return Kateg_Index
 
     End Function

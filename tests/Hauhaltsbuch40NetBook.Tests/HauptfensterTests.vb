@@ -82,13 +82,21 @@
         Starten()
         Buche_Einnahme("12,50", "Lohn")
         Waehle_Zeile(Haupt.grdEin, 0)
+        Dim Offen As Boolean, Betrag As String = ""
         Dialoge.Beantworte(Sub(f)
                                Dim Fenster As frmEintragAendern = f
+                               ' Ein geleertes Betragsfeld ändert nichts, und das Fenster bleibt offen.
+                               Fenster.txtAendBetrag.Text = ""
+                               Tippe_Enter(Fenster.txtAendBetrag)
+                               Offen = Fenster.Visible
+                               Betrag = TabelleEinnahmen.Rows(0)("Betrag")
                                Fenster.cmbAendKat.Text = "Zinsen"
                                Fenster.txtAendBetrag.Text = "15"
                                Fenster.cmdAendOK.PerformClick()
                            End Sub)
         Haupt.cmdTabEinAend.PerformClick()
+        Assert.IsTrue(Offen)
+        Assert.AreEqual("12,50", Betrag)
         Assert.AreEqual("Zinsen", TabelleEinnahmen.Rows(0)("Kategorie"))
         Assert.AreEqual("15,00", TabelleEinnahmen.Rows(0)("Betrag"))
         Assert.AreEqual("15,00", Haupt.lblTabEinSumme.Text)

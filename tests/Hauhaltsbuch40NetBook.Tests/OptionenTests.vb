@@ -298,6 +298,10 @@
                                  o.txtKateg.Text = Name
                                  Tippe_Enter(o.txtKateg)
                              Next
+                             For Each Name As String In New String() {"Weihnachten", "Urlaub"}
+                                 o.txtUntkat.Text = Name
+                                 Tippe_Enter(o.txtUntkat)
+                             Next
                              o.rdbAusFix.PerformClick()
                              o.txtKateg.Text = "Miete"
                              Tippe_Enter(o.txtKateg)
@@ -323,6 +327,15 @@
         Assert.AreEqual("", Haupt.txtAusBetrag.Text)
         Haupt.cmbAusUntKat.Text = "Nebenkosten"
         Assert.AreEqual("650,00", Haupt.txtAusBetrag.Text)
+        ' Ein getipptes Zeichen macht den Namen unbekannt; Mono lässt die Liste der Unterkategorien
+        ' dabei stehen, und eine Wahl daraus hat keine Kategorie für einen Default-Wert.
+        Tippe(Haupt.cmbAusKat, "x"c)
+        Haupt.cmbAusUntKat.SelectedIndex = 0
+        Assert.AreEqual("650,00", Haupt.txtAusBetrag.Text)
+        Haupt.cmbEinKat.Text = "Bonus"
+        Tippe(Haupt.cmbEinKat, "x"c)
+        Haupt.cmbEinUntKat.SelectedIndex = 1
+        Assert.AreEqual("", Haupt.txtEinBetrag.Text)
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
                              o.tabOptionen.SelectedIndex = 2
@@ -399,6 +412,15 @@
         Assert.AreEqual(0, Offen - 1, "nicht erschienene Meldungen")
     End Sub
 
+
+    ' Tippt ein Zeichen ans Ende des Eingabefelds einer ComboBox wie über die Tastatur: als
+    ' WM_CHAR an Monos inneres Textfeld (textbox_ctrl).
+    Private Shared Sub Tippe(ByVal Feld As ComboBox, ByVal Zeichen As Char)
+        Dim Eingabe As TextBox = CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Feld), TextBox)
+        Eingabe.SelectionStart = Eingabe.Text.Length
+        GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Eingabe, New Object() {Message.Create(Eingabe.Handle, &H102, New IntPtr(AscW(Zeichen)), IntPtr.Zero)})
+        Application.DoEvents()
+    End Sub
 
     ' Wählt einen Eintrag per Mausklick: erst die Auswahl, dann das Click-Ereignis.
     Private Shared Sub Klicke_Eintrag(ByVal Liste As ListBox, ByVal Eintrag As String)
