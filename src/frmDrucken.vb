@@ -246,6 +246,13 @@ Public Class frmDrucken
 		Breite = prtDocHaupt.DefaultPageSettings.PaperSize.Width
 		Hoehe = prtDocHaupt.DefaultPageSettings.PaperSize.Height
 
+		'Wenn Querformat Breite und Höhe tauschen
+		If prtDocHaupt.DefaultPageSettings.Landscape = True Then
+			Dim Tausch As Integer = Breite
+			Breite = Hoehe
+			Hoehe = Tausch
+		End If
+
 		RandLinks = prtDocHaupt.DefaultPageSettings.Margins.Left
 		RandRechts = prtDocHaupt.DefaultPageSettings.Margins.Right
 		RandOben = prtDocHaupt.DefaultPageSettings.Margins.Top
@@ -305,13 +312,6 @@ Public Class frmDrucken
 		TabName_English(1) = "Fix expenses"
 		TabName_English(2) = "Variable expenses"
 
-		'Wenn Querformat Breite und Höhe tauschen
-		If prtDocHaupt.DefaultPageSettings.Landscape = True Then
-			Dim Tausch As Integer = Breite
-			Breite = Hoehe
-			Hoehe = Tausch
-		End If
-
 		'Zeichnen des Feldes für den Kopf
 		e.Graphics.FillRectangle(Brush_Grau, Rahmen_Kopf)
 		e.Graphics.DrawRectangle(Pen_Schwarz, Rahmen_Kopf)
@@ -320,15 +320,15 @@ Public Class frmDrucken
 			Case "Deutsch"
 				' The title is centred on the header band, horizontally by its measured width and
 				' vertically by the height of "X".
-				e.Graphics.DrawString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
+				e.Graphics.DrawString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
 				' Seite counts from 0, so the printed number is one higher.
-				e.Graphics.DrawString("Seite " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Me.Height)
+				e.Graphics.DrawString("Seite " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Hoehe)
 			Case "English"
-				e.Graphics.DrawString("Overview of " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Overview of " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
-				e.Graphics.DrawString("Page " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Me.Height)
+				e.Graphics.DrawString("Overview of " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Overview of " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
+				e.Graphics.DrawString("Page " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Hoehe)
 			Case Else
-				e.Graphics.DrawString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
-				e.Graphics.DrawString("Seite " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Me.Height)
+				e.Graphics.DrawString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett, Brush_Schwarz, Rahmen_Kopf.Left + Rahmen_Kopf.Width / 2 - e.Graphics.MeasureString("Zusammenfassung für " & MonthName(Datum.Month) & " " & Datum.Year, DruckFontGross_Fett).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - e.Graphics.MeasureString("X", DruckFontGross).Height / 2)
+				e.Graphics.DrawString("Seite " & Seite + 1, DruckFontKlein, Brush_Schwarz, RandLinks, Rahmen_Tabelle_SeiteX.Bottom + 0.02 * Hoehe)
 		End Select
 
 
@@ -658,7 +658,10 @@ Public Class frmDrucken
 								Fertig = False
 								Y_Start = Rahmen_Tabelle_SeiteX.Top + 0.5 * ZeilenAbstMittel_Fett
 							Else
+								' Zurücksetzen wie am Ende der Schleife, damit die Gesamtaufstellung mit ihrer Überschrift beginnt
 								Fertig = True
+								Index_Zeile = 0
+								Index_Tab = 0
 							End If
 						Else
 							Fertig = False
@@ -841,6 +844,7 @@ Public Class frmDrucken
 			' at its start, so the chart heading begins at the top of the next page's table area.
 			Y_Start = Rahmen_Tabelle_SeiteX.Top - ZeilenAbstMittel_Fett
 			Fertig = False
+			Balkenfarbe_1.Dispose() : Balkenfarbe_2.Dispose() : Balkenfarbe_3.Dispose() : Balkenfarbe_4.Dispose()
 			Exit Sub
 		Else
 			Select Case StandardEinstellungen.Sprache
@@ -883,7 +887,7 @@ Public Class frmDrucken
 			' band of 30 and a frame of 450 - 30 - 20 = 400.
 			Rahmen_Grafik = New System.Drawing.Rectangle(Rahmen_Tabelle_SeiteX.Left, Y_Start, Rahmen_Tabelle_SeiteX.Width, Rahmen_Tabelle_SeiteX.Height / 2 - ZeilenAbstMittel_Fett * RelKopfHoehe - ZeilenAbstMittel_Fett)
 			Graph.DrawRectangle(Pen_Schwarz, Rahmen_Grafik)
-			If SummeEinnahmen = 0 And SummeAusgabenFix = 0 And SummeAusgabenVar = 0 Then Exit Sub
+			If SummeEinnahmen = 0 And SummeAusgabenFix = 0 And SummeAusgabenVar = 0 Then Balkenfarbe_1.Dispose() : Balkenfarbe_2.Dispose() : Balkenfarbe_3.Dispose() : Balkenfarbe_4.Dispose() : Exit Sub
 
 			' Max and min are taken over all four bars, including the balance.
 			SummeMax = Math.Max(SummeEinnahmen, SummeAusgabenFix)
@@ -1009,6 +1013,7 @@ Public Class frmDrucken
 			' The next section continues below the chart frame.
 			Y_Start = Rahmen_Grafik.Bottom
 			Fertig = True
+			Balkenfarbe_1.Dispose() : Balkenfarbe_2.Dispose() : Balkenfarbe_3.Dispose() : Balkenfarbe_4.Dispose()
 		End If
 	End Sub
 

@@ -1,5 +1,8 @@
 Partial Public Class frmEinkListe
 
+    ' Druckposition in EinkListe über die Seiten eines Druckauftrags; jeder Auftrag beginnt bei 0
+    Private zeichenPos As Integer
+
     Public Sub New()
         MyBase.New()
 
@@ -121,6 +124,7 @@ Partial Public Class frmEinkListe
                     'wenn OK gedrückt den Druckvorgang einlegen
                     If Me.dlgPrintEinkListe.ShowDialog() = DialogResult.OK Then
                         'Druck auslösen
+                        zeichenPos = 0
                         Me.prtDocEinkListe.Print()
                     End If
                 End If
@@ -134,8 +138,6 @@ Partial Public Class frmEinkListe
 
     Private Sub prtDocEinkListe_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtDocEinkListe.PrintPage
         'Drucken der Einkaufsliste (EinkListe)
-
-        Static zeichenPos As Integer
 
         Dim breiteSeiteB As Integer
         Dim hoeheSeiteB As Integer
@@ -160,9 +162,6 @@ Partial Public Class frmEinkListe
         berieb = Me.prtDocEinkListe.DefaultPageSettings.Margins.Top
         hoeheSeite = Me.prtDocEinkListe.DefaultPageSettings.Margins.Bottom
 
-        ' Text starts 100 below the top margin, under the 60-high header image and the rule drawn
-        ' at +70.
-        drRechteck = New RectangleF(breiteSeiteR, berieb + 100, breiteSeiteB, hoeheSeiteH - 100)
         ' picKopf is hidden on load and only supplies the header image.
         icon = Me.picKopf.Image
 
@@ -184,13 +183,17 @@ Partial Public Class frmEinkListe
             hoeheSeiteH = breiteSeite
         End If
 
+        ' Text starts 100 below the top margin, under the 60-high header image and the rule drawn
+        ' at +70, and ends at the right and bottom margins of the page as it lies.
+        drRechteck = New RectangleF(breiteSeiteR, berieb + 100, breiteSeiteB - breiteSeiteR - hoeheSeiteB, hoeheSeiteH - berieb - 100 - hoeheSeite)
+
         'Kopf erstellen
         e.Graphics.DrawImage(icon, breiteSeiteR, berieb, 400, 60)
         ' The rule ends at paper width minus the right margin.
         e.Graphics.DrawLine(pen, breiteSeiteR, berieb + 70, breiteSeiteB - hoeheSeiteB, berieb + 70)
 
         'Rechteck mit Text füllen
-        e.Graphics.MeasureString(Mid(EinkListe, zeichenPos + 1), font, New SizeF(breiteSeiteB, hoeheSeiteH - 100), sFormat, zeichen, zeilen)
+        e.Graphics.MeasureString(Mid(EinkListe, zeichenPos + 1), font, drRechteck.Size, sFormat, zeichen, zeilen)
         ' Mid is 1-based, so zeichenPos + 1 is the first unprinted character.
         e.Graphics.DrawString(Mid(EinkListe, zeichenPos + 1), font, brush, drRechteck, sFormat)
         ' For a 1500-character list with 900 characters fitting on page one, zeichenPos becomes
@@ -204,6 +207,11 @@ Partial Public Class frmEinkListe
             ' Reset here so the next print job starts again at the beginning of the list.
             zeichenPos = 0
         End If
+
+        font.Dispose()
+        brush.Dispose()
+        pen.Dispose()
+        sFormat.Dispose()
 
     End Sub
 

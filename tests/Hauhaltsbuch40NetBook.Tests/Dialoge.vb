@@ -57,6 +57,8 @@ Public Class Dialoge
 
     Private Shared Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
         Dim Letztes As Form = Nothing
+        ' Ein geschlossenes Fenster kann wiederkommen (derselbe Druckdialog beim nächsten Druck).
+        Beantwortet.RemoveAll(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible Then Letztes = f
             If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then

@@ -72,6 +72,29 @@
         ' Erste und letzte Zeile; die Zeilen am Fuß jeder Seite druckt Mono unterhalb des Blattes.
         StringAssert.Contains("Posten1 ", Text)
         StringAssert.Contains("Posten80", Text)
+        ' Quer sind die Seiten kürzer, es werden mehr.
+        Dim Quer As String = Drucke_Uebersicht(Sub(d)
+                                                   d.chkDruckenTabUebers.Checked = False
+                                                   d.prtDocHaupt.DefaultPageSettings.Landscape = True
+                                               End Sub)
+        Assert.Greater(Seiten(Quer), Seiten(Text))
+    End Sub
+
+    ' 36 variable Ausgaben füllen die Kategorienübersicht (mit den Schriften dieser Maschine) bis
+    ' genau an den Fuß der ersten Seite; die Gesamtaufstellung beginnt mit ihrer Überschrift auf
+    ' der zweiten.
+    <Test()> Public Sub J26_Uebersicht_bis_zum_Seitenende()
+        Starten()
+        For i As Integer = 1 To 36
+            Buche_Ausgabe(CStr(i), False, "K" & i)
+        Next
+        Dim Text As String = Drucke_Uebersicht(Sub(d)
+                                                   d.chkDruckenTabUebers.Checked = True
+                                                   d.chkDruckenTabGesamt.Checked = True
+                                                   d.chkDruckenMonat.Checked = False
+                                               End Sub)
+        Assert.AreEqual(2, Seiten(Text))
+        StringAssert.Contains("Einnahmen und Ausgaben", Text)
     End Sub
 
     ' Vollversion: die Ausgabengrafik als Säulen, fixe und variable Ausgaben mit ihren Kategorien.
@@ -121,8 +144,4 @@
                                End Sub)
     End Function
 
-    ' pdftotext schließt jede Seite mit einem Seitenvorschub ab.
-    Private Shared Function Seiten(ByVal Text As String) As Integer
-        Return Text.Split(ChrW(12)).Length - 1
-    End Function
 End Class

@@ -118,6 +118,19 @@
                                                  End Sub)
         StringAssert.Contains("Milch", Gedruckt)
         StringAssert.Contains("Brot", Gedruckt)
+        ' Eine lange Liste endet auf jeder Seite am unteren Rand und geht auf der nächsten weiter,
+        ' hochkant wie quer (dort sind die Seiten kürzer).
+        Liste.txtEinkListe.Text = Posten(55)
+        Assert.AreEqual(2, Seiten(Gedruckter_Text(Sub()
+                                                      Dialoge.Klicke(MsgBoxResult.OK)
+                                                      Klicke_Drucken(Liste)
+                                                  End Sub)))
+        Liste.txtEinkListe.Text = Posten(70)
+        Liste.prtDocEinkListe.DefaultPageSettings.Landscape = True
+        Assert.AreEqual(3, Seiten(Gedruckter_Text(Sub()
+                                                      Dialoge.Klicke(MsgBoxResult.OK)
+                                                      Klicke_Drucken(Liste)
+                                                  End Sub)))
         Dialoge.Klicke(MsgBoxResult.Yes)
         Liste.cmdLoeschen.PerformClick()
         Assert.AreEqual("", Liste.txtEinkListe.Text)
@@ -197,6 +210,15 @@
             Taste.PerformClick()
         Next
     End Sub
+    ' Eine Einkaufsliste aus Anzahl Zeilen "Posten1", "Posten2", ...
+    Private Shared Function Posten(ByVal Anzahl As Integer) As String
+        Dim Zeilen(Anzahl - 1) As String
+        For i As Integer = 1 To Anzahl
+            Zeilen(i - 1) = "Posten" & i
+        Next
+        Return String.Join(vbLf, Zeilen)
+    End Function
+
     ' Klick auf die Drucken-Schaltfläche (Button 0) der Werkzeugleiste der Einkaufsliste.
     Private Shared Sub Klicke_Drucken(ByVal Liste As frmEinkListe)
         Dim Klick As New ToolBarButtonClickEventArgs(Liste.tlbEinkListe.Buttons(0))
