@@ -212,7 +212,7 @@ Partial Public Class frmGrafik
         ' With no positive amount in a checked category, only the frame, axes and month labels are
         ' printed. Leaving here also keeps BetragUeberschrift2 from being 0 in the divisions
         ' below.
-        If BetragMax = 0 Then Exit Sub
+        If BetragMax = 0 Then BrushVariabel.Dispose() : PenVariabel.Dispose() : Exit Sub
 
 
 
@@ -454,6 +454,8 @@ Partial Public Class frmGrafik
 
             Loop
         End If
+        BrushVariabel.Dispose()
+        PenVariabel.Dispose()
     End Sub
 
 

@@ -318,6 +318,9 @@ Partial Public Class frmGrafik
 
         Next i
 
+        ScaleFont.Dispose()
+        BrushZ.Dispose()
+        PenScale.Dispose()
     End Sub
     ''' <summary>
     ''' Print counterpart of Skaliere_Diagramm_Y. Rahmen_DiagrKlein, DruckFontMittel, Brush_Schwarz

@@ -402,6 +402,9 @@ Partial Public Class frmGrafik
                     Return
                 End If
             Next
+            ' A month whose currency is no longer in the list is faulty too; the year overview
+            ' then shows "Fehler" in its sums, which the printout cannot convert.
+            If mnuJahr.Checked = True And lblEin.Text = "Fehler" Then Return
         Else
             'Für den Monat prüfen
             If SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Or SummeEinnahmen = -1 Then

@@ -416,15 +416,16 @@ Partial Public Class frmGrafik
             End If
 
             gGrafikOrt.Dispose()
-            Stift.Dispose()
-            Schriftart.Dispose()
-            PinselSchrift.Dispose()
-            PinselSaeule1.Dispose()
-            PinselSaeule2.Dispose()
-            PinselSaeule3.Dispose()
-            PinselSaeule4.Dispose()
 
         End If
+
+        Stift.Dispose()
+        Schriftart.Dispose()
+        PinselSchrift.Dispose()
+        PinselSaeule1.Dispose()
+        PinselSaeule2.Dispose()
+        PinselSaeule3.Dispose()
+        PinselSaeule4.Dispose()
 
     End Sub
 
@@ -600,7 +601,16 @@ Partial Public Class frmGrafik
                 End If
             Next
 
+            gGrafikOrt.Dispose()
+
         End If
+
+        Stift.Dispose()
+        Schriftart.Dispose()
+        PinselSchrift.Dispose()
+        PinselSaeule1.Dispose()
+        PinselSaeule2.Dispose()
+        PinselSaeule3.Dispose()
 
     End Sub
 

@@ -263,6 +263,13 @@ Partial Public Class frmGrafik
 
 		End If
 
+		Flaeche.Dispose()
+		MeinPen.Dispose()
+		MeinBrush.Dispose()
+		MeineFont.Dispose()
+		KleinFont.Dispose()
+		FettFont.Dispose()
+		SchwarzBrush.Dispose()
 	End Sub
 	''' <summary>
 	''' This draws the same two halves as columns that share one width, scaled to the largest group
@@ -516,6 +523,13 @@ Partial Public Class frmGrafik
 				Zaehler2 = Zaehler2 + 1
 			Next
 		End If
+		Flaeche.Dispose()
+		MeinPen.Dispose()
+		MeinBrush.Dispose()
+		MeineFont.Dispose()
+		KleinFont.Dispose()
+		FettFont.Dispose()
+		SchwarzBrush.Dispose()
 	End Sub
 	''' <summary>
 	''' The trend view uses a wider window and puts the picture box 240 pixels from the left. The

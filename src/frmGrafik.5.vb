@@ -181,6 +181,7 @@ Partial Public Class frmGrafik
         ' A maximum of 0 means no checked category has a positive amount in any month. Only the
         ' axes, currency and month labels stay drawn, with no scale and no legend.
         If c_GrMon = 0 Then
+            g.Dispose() : PenAchsen.Dispose() : BrushPunkte.Dispose() : PenLinien.Dispose() : FontAchsenbeschriftung.Dispose() : BrushAchsenbeschriftung.Dispose()
             Exit Sub
         ElseIf c_GrMon < 1 Then
             MaxY = 1
@@ -412,6 +413,7 @@ Partial Public Class frmGrafik
                 If Zz > 9 Then Zz = 0
             Next
         End If
+        g.Dispose() : PenAchsen.Dispose() : BrushPunkte.Dispose() : PenLinien.Dispose() : FontAchsenbeschriftung.Dispose() : BrushAchsenbeschriftung.Dispose()
     End Sub
 
     Private Sub prtDocGrafik_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
@@ -433,6 +435,14 @@ Partial Public Class frmGrafik
 
         Breite = prtDocGrafik.DefaultPageSettings.PaperSize.Width
         Hoehe = prtDocGrafik.DefaultPageSettings.PaperSize.Height
+        Dim Zwischenspeicher As Integer
+        ' In landscape, width and height are swapped before the frames are laid out, so the
+        ' frames fit the page as it lies.
+        If prtDocGrafik.DefaultPageSettings.Landscape = True Then
+            Zwischenspeicher = Breite
+            Breite = Hoehe
+            Hoehe = Zwischenspeicher
+        End If
         RandLinks = prtDocGrafik.DefaultPageSettings.Margins.Left
         RandRechts = prtDocGrafik.DefaultPageSettings.Margins.Right
         RandOben = prtDocGrafik.DefaultPageSettings.Margins.Top
@@ -463,15 +473,6 @@ Partial Public Class frmGrafik
         Rahmen_DiagrKlein.Y = CInt(Rahmen_Zusammenfassung.Bottom + Hoehe * 0.02)
         Rahmen_DiagrKlein.Width = Rahmen_Kopf.Width
         Rahmen_DiagrKlein.Height = CInt(Rahmen_DiagrGross.Height * 0.6)
-
-        Dim Zwischenspeicher As Integer
-        ' The swap happens after the frames are laid out, so the rectangles use the PaperSize
-        ' values as given. Only code reading Breite and Hoehe later sees the swapped values.
-        If prtDocGrafik.DefaultPageSettings.Landscape = True Then
-            Zwischenspeicher = Breite
-            Breite = Hoehe
-            Hoehe = Zwischenspeicher
-        End If
 
         ' The menu selections take precedence over the radio buttons. The development chart is
         ' printed only when no menu item is checked, and variable expenses are the fallback.

@@ -537,7 +537,7 @@ Partial Public Class frmGrafik
         ' surplus branch would divide by it, which for Single gives NaN or infinite bar
         ' coordinates.
         If SummeEinnahmen = 0 And SummeAusgabenFix = 0 And _
-        SummeAusgabenVar = 0 Then Exit Sub
+        SummeAusgabenVar = 0 Then FarbeBrush_1.Dispose() : FarbeBrush_2.Dispose() : FarbeBrush_3.Dispose() : FarbeBrush_4.Dispose() : Exit Sub
 
         ' The difference is included so that the surplus bar always fits the scale.
         maxValue = Math.Max(SummeEinnahmen, SummeAusgabenFix)
@@ -982,6 +982,7 @@ Partial Public Class frmGrafik
 
         End If
 
+        FarbeBrush_1.Dispose() : FarbeBrush_2.Dispose() : FarbeBrush_3.Dispose() : FarbeBrush_4.Dispose()
     End Sub
 
 End Class

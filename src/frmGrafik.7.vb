@@ -284,6 +284,7 @@ Partial Public Class frmGrafik
             Next
         End If
 
+        Brush.Dispose()
     End Sub
 #End Region
 

@@ -272,6 +272,7 @@ Partial Public Class frmGrafik
             Next i
         End If
 
+        SaeulenBrush.Dispose()
     End Sub
 
 End Class

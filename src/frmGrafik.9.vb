@@ -209,7 +209,7 @@ Deutsch:
         ' amount. This also keeps the divisions by Max below from dividing by zero.
         If Max <= 0 Then Exit Sub ''Ende der Sub bei zu kleinen Werten
         ' Wert is the width of one bar and of one gap: 0.96 × 0.027 ≈ 2.6 % of the frame width.
-        ' Each fully drawn month moves A on by three Wert (gap, income bar, expense bar). For a
+        ' Each month moves A on by three Wert (gap, income bar, expense bar), a skipped one too. For a
         ' 1000 wide frame that is 12 × 3 × 25.92 = 933.12, ending at 953.12, inside the axis,
         ' which stops at 980. The baseline E sits 10 % of the height above the bottom to leave
         ' room for the month labels.
@@ -218,14 +218,14 @@ Deutsch:
         'Legende
         Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.125), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.75), CSng(Rahmen_DiagrKlein.Height * 0.1))
         ' Legend swatches use the same brushes and order as the bars: income, fixed, variable.
-        Graph.FillRectangle(Balken_B, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
-        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.FillRectangle(Balken_B, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.15625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.2625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
-        Graph.FillRectangle(Balken_G, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
-        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.FillRectangle(Balken_G, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.40625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.5125, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
-        Graph.FillRectangle(Balken_R, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
-        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Width * 0.05), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.FillRectangle(Balken_R, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
+        Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.65625), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.08), CSng(Rahmen_DiagrKlein.Width * 0.09375), CSng(Rahmen_DiagrKlein.Height * 0.04))
         Graph.DrawString(hilf_2(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.7625, Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.075)
 
         For I = 0 To 11 ''Balken zeichnen
@@ -233,7 +233,7 @@ Deutsch:
                 If JahresUebersicht(I).Waehrung = Waehrung(Zaeh).Name Then Hilf = Waehrung(Zaeh).Faktor / StandardEinstellungen.StWaehrung.Faktor
             Next
             ' A month is drawn only when its currency was converted and none of its three sums is
-            ' -1 or below. Otherwise both its bars and its month label are left out.
+            ' -1 or below. Otherwise its bars and its month label are left out, and its slot stays empty.
             If Hilf > 0 And JahresUebersicht(I).SummeEin > -1 And JahresUebersicht(I).SummeAusFix > -1 And JahresUebersicht(I).SummeAusVar > -1 Then
                 ' Bars grow upward from the baseline, scaled so the largest converted amount
                 ' reaches 70 % of the frame height. Example: height 400, Max 2000 and converted
@@ -252,7 +252,7 @@ Deutsch:
                 Graph.FillRectangle(Balken_R, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
                 Graph.DrawRectangle(Pen_Schwarz, A, CSng(Rahmen_DiagrKlein.Bottom - 0.1 * Rahmen_DiagrKlein.Height - (JahresUebersicht(I).SummeAusFix + JahresUebersicht(I).SummeAusVar) * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7), Wert, CSng(JahresUebersicht(I).SummeAusVar * Hilf / Max * Rahmen_DiagrKlein.Height * 0.7))
             Else
-                A = A + 2 * Wert
+                A = A + Wert
             End If
             A = A + Wert
         Next

@@ -13,17 +13,12 @@
         Buche_Einnahme("1000")
         Buche_Ausgabe("300", True)
         Buche_Ausgabe("200", False)
-        Dim Text As String = Gedruckter_Text(Sub()
-                                                 Dialoge.Beantworte(Sub(f)
-                                                                        CType(f, frmGrafik).mnuDrucken.PerformClick()
-                                                                        CType(f, frmGrafik).mnuBeenden.PerformClick()
-                                                                    End Sub)
-                                                 Dialoge.Klicke(MsgBoxResult.Ok)
-                                                 Haupt.mnuMonat.PerformClick()
-                                             End Sub)
+        Dim Text As String = Drucke_Grafik(False)
         StringAssert.Contains("Gesamtübersicht für " & MonthName(Today.Month) & " " & Today.Year, Text)
         StringAssert.Contains("1000,00 EUR", Text)
         Assert.AreEqual(1, Seiten(Text))
+        ' Quer steht der Titel über der Mitte des breiteren Blatts, also weiter rechts.
+        Assert.Greater(Spalte(Drucke_Grafik(True), "Gesamtübersicht"), Spalte(Text, "Gesamtübersicht"))
     End Sub
 
     <Test()> Public Sub J26_Datei_Drucken()
@@ -132,6 +127,27 @@
         Assert.AreEqual("Keine Daten für einen Ausdruck vorhanden!", Meldung)
         Assert.AreEqual(2, Dialoge.Titel.Count, "kein Druckdialog")
     End Sub
+    ' Grafik drucken im Auswertungsfenster der Monatsübersicht, hochkant oder quer.
+    Private Function Drucke_Grafik(ByVal Quer As Boolean) As String
+        Return Gedruckter_Text(Sub()
+                                   Dialoge.Beantworte(Sub(f)
+                                                          CType(f, frmGrafik).prtDocGrafik.DefaultPageSettings.Landscape = Quer
+                                                          CType(f, frmGrafik).mnuDrucken.PerformClick()
+                                                          CType(f, frmGrafik).mnuBeenden.PerformClick()
+                                                      End Sub)
+                                   Dialoge.Klicke(MsgBoxResult.Ok)
+                                   Haupt.mnuMonat.PerformClick()
+                               End Sub)
+    End Function
+
+    ' Spalte, in der Teil in seiner Zeile des gedruckten Textes beginnt.
+    Private Shared Function Spalte(ByVal Text As String, ByVal Teil As String) As Integer
+        For Each Zeile As String In Text.Split(ChrW(10))
+            If Zeile.Contains(Teil) Then Return Zeile.IndexOf(Teil)
+        Next
+        Return -1
+    End Function
+
     ' Datei -> Drucken: Auswahl stellt das Fenster ein, dann Drucken und OK im Druckdialog.
     Private Function Drucke_Uebersicht(ByVal Auswahl As Action(Of frmDrucken)) As String
         Return Gedruckter_Text(Sub()

@@ -79,9 +79,10 @@
         Assert.AreEqual(28, Saeule * 100 / Groesse.Height, 1.5, "Höhe der Einnahmensäule von Monat B")
     End Sub
 
-    ' Ein Monat, dessen Währung nicht mehr in der Liste steht, ergibt "Fehler" in der Jahresübersicht.
+    ' Ein Monat, dessen Währung nicht mehr in der Liste steht, ergibt "Fehler" in der Jahresübersicht;
+    ' Grafik drucken (Vollversion) druckt solche Daten nicht.
     <Test()> Public Sub J20_Jahresuebersicht_Fehler_bei_fehlender_Waehrung()
-        Starten()
+        Starten_als_Vollversion()
         Waehrungen_einstellen("USD", "USD", "0,5", "")
         Haupt.dtpDatum.Value = Anderer_Monat()
         Waehrungen_einstellen("EUR", "", "", "USD")
@@ -89,10 +90,12 @@
         Dialoge.Beantworte(Sub(f)
                                Dim g As frmGrafik = CType(f, frmGrafik)
                                Summen = g.lblEin.Text & " " & g.lblAusFix.Text & " " & g.lblAusVar.Text & " " & g.lblUebersch.Text
+                               g.mnuDrucken.PerformClick()
                                g.Close()
                            End Sub)
         Haupt.mnuJahr.PerformClick()
         Assert.AreEqual("Fehler Fehler Fehler Fehler", Summen)
+        Assert.AreEqual(5, Dialoge.Titel.Count, "kein Druckdialog")
     End Sub
 
     <Test()> Public Sub J21_Monatliche_Ausgabenuebersicht()
