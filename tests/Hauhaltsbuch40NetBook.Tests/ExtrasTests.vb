@@ -112,25 +112,16 @@
         Haupt.mnuEinkListe.PerformClick()
         Liste = CType(Application.OpenForms("frmEinkListe"), frmEinkListe)
         Assert.AreEqual("Milch" & vbLf & "Brot", Liste.txtEinkListe.Text)
-        Dim Gedruckt As String = Gedruckter_Text(Sub()
-                                                     Dialoge.Klicke(MsgBoxResult.OK)
-                                                     Klicke_Drucken(Liste)
-                                                 End Sub)
+        Dim Gedruckt As String = Drucke_Liste(Liste)
         StringAssert.Contains("Milch", Gedruckt)
         StringAssert.Contains("Brot", Gedruckt)
         ' Eine lange Liste endet auf jeder Seite am unteren Rand und geht auf der nächsten weiter,
         ' hochkant wie quer (dort sind die Seiten kürzer).
         Liste.txtEinkListe.Text = Posten(55)
-        Assert.AreEqual(2, Seiten(Gedruckter_Text(Sub()
-                                                      Dialoge.Klicke(MsgBoxResult.OK)
-                                                      Klicke_Drucken(Liste)
-                                                  End Sub)))
+        Assert.AreEqual(2, Seiten(Drucke_Liste(Liste)))
         Liste.txtEinkListe.Text = Posten(70)
         Liste.prtDocEinkListe.DefaultPageSettings.Landscape = True
-        Assert.AreEqual(3, Seiten(Gedruckter_Text(Sub()
-                                                      Dialoge.Klicke(MsgBoxResult.OK)
-                                                      Klicke_Drucken(Liste)
-                                                  End Sub)))
+        Assert.AreEqual(3, Seiten(Drucke_Liste(Liste)))
         Dialoge.Klicke(MsgBoxResult.Yes)
         Liste.cmdLoeschen.PerformClick()
         Assert.AreEqual("", Liste.txtEinkListe.Text)
@@ -217,6 +208,14 @@
             Zeilen(i - 1) = "Posten" & i
         Next
         Return String.Join(vbLf, Zeilen)
+    End Function
+
+    ' Druckt die Einkaufsliste: Drucken in der Werkzeugleiste, OK im Druckdialog; zurück kommt der Text.
+    Private Shared Function Drucke_Liste(ByVal Liste As frmEinkListe) As String
+        Return Gedruckter_Text(Sub()
+                                   Dialoge.Klicke(MsgBoxResult.OK)
+                                   Klicke_Drucken(Liste)
+                               End Sub)
     End Function
 
     ' Klick auf die Drucken-Schaltfläche (Button 0) der Werkzeugleiste der Einkaufsliste.
