@@ -63,6 +63,7 @@ Partial Public Class frmGrafik
 
         Dim frmGrafOptionen As New frmGrafikOptionen
         frmGrafOptionen.ShowDialog()
+        frmGrafOptionen.Dispose()
 
         ' Charts take their scale from the current size of picGrafik, so any sizing has to happen
         ' before the redraw.

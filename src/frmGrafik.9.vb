@@ -207,7 +207,7 @@ Deutsch:
         Next
         ' Leaves before the axis, legend and bars when no month yields a positive converted
         ' amount. This also keeps the divisions by Max below from dividing by zero.
-        If Max <= 0 Then Exit Sub ''Ende der Sub bei zu kleinen Werten
+        If Max <= 0 Then Balken_B.Dispose() : Balken_G.Dispose() : Balken_R.Dispose() : Exit Sub ''Ende der Sub bei zu kleinen Werten
         ' Wert is the width of one bar and of one gap: 0.96 × 0.027 ≈ 2.6 % of the frame width.
         ' Each month moves A on by three Wert (gap, income bar, expense bar), a skipped one too. For a
         ' 1000 wide frame that is 12 × 3 × 25.92 = 933.12, ending at 953.12, inside the axis,
@@ -256,6 +256,8 @@ Deutsch:
             End If
             A = A + Wert
         Next
+
+        Balken_B.Dispose() : Balken_G.Dispose() : Balken_R.Dispose()
 
     End Sub
 
