@@ -152,12 +152,12 @@ Public MustInherit Class Basis
 
     ' pdftotext schließt jede Seite mit einem Seitenvorschub ab.
     Protected Shared Function Seiten(ByVal Text As String) As Integer
-        Return Text.Split(ChrW(12)).Length - 1
+        Return Text.Split(vbFormFeed).Length - 1
     End Function
 
     ' Löst das KeyPress-Ereignis mit Enter aus, wie ein Tastendruck im Feld.
     Protected Shared Sub Tippe_Enter(ByVal Feld As Control)
-        Rufe(Feld, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+        Rufe(Feld, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
         Application.DoEvents()
     End Sub
 End Class

@@ -8,7 +8,7 @@
 <TestFixture()> Public Class DruckenTests
     Inherits Basis
 
-    <Test()> Public Sub J25_Grafik_drucken()
+    <Test()> Public Sub Grafik_drucken()
         Starten_als_Vollversion()
         Buche_Einnahme("1000")
         Buche_Ausgabe("300", True)
@@ -21,7 +21,7 @@
         Assert.Greater(Spalte(Drucke_Grafik(True), "Gesamtübersicht"), Spalte(Text, "Gesamtübersicht"))
     End Sub
 
-    <Test()> Public Sub J26_Datei_Drucken()
+    <Test()> Public Sub Datei_Drucken()
         Starten()
         Buche_Einnahme("12,50", "Lohn")
         Buche_Ausgabe("3,25", True, "Miete")
@@ -53,7 +53,7 @@
     End Sub
 
     ' 80 Buchungen in der Gesamtaufstellung brauchen mehr als eine Seite.
-    <Test()> Public Sub J26_Drucken_ueber_mehrere_Seiten()
+    <Test()> Public Sub Drucken_ueber_mehrere_Seiten()
         Starten()
         For i As Integer = 1 To 80
             Buche_Einnahme(CStr(i), "Posten" & i)
@@ -78,7 +78,7 @@
     ' 36 variable Ausgaben füllen die Kategorienübersicht (mit den Schriften dieser Maschine) bis
     ' genau an den Fuß der ersten Seite; die Gesamtaufstellung beginnt mit ihrer Überschrift auf
     ' der zweiten.
-    <Test()> Public Sub J26_Uebersicht_bis_zum_Seitenende()
+    <Test()> Public Sub Uebersicht_bis_zum_Seitenende()
         Starten()
         For i As Integer = 1 To 36
             Buche_Ausgabe(CStr(i), False, "K" & i)
@@ -93,7 +93,7 @@
     End Sub
 
     ' Vollversion: die Ausgabengrafik als Säulen, fixe und variable Ausgaben mit ihren Kategorien.
-    <Test()> Public Sub J26_Drucken_Ausgabengrafik()
+    <Test()> Public Sub Drucken_Ausgabengrafik()
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Buche_Ausgabe("50", False, "Essen")
@@ -111,7 +111,7 @@
     End Sub
 
     ' Ohne Buchungen druckt Datei -> Drucken nichts und sagt es.
-    <Test()> Public Sub J26_Drucken_ohne_Daten()
+    <Test()> Public Sub Drucken_ohne_Daten()
         Starten()
         Dim Meldung As String = ""
         Dialoge.Beantworte(Sub(f)
@@ -142,7 +142,7 @@
 
     ' Spalte, in der Teil in seiner Zeile des gedruckten Textes beginnt.
     Private Shared Function Spalte(ByVal Text As String, ByVal Teil As String) As Integer
-        For Each Zeile As String In Text.Split(ChrW(10))
+        For Each Zeile As String In Text.Split(vbLf)
             If Zeile.Contains(Teil) Then Return Zeile.IndexOf(Teil)
         Next
         Return -1

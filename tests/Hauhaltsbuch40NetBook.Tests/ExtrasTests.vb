@@ -6,7 +6,7 @@
 <TestFixture()> Public Class ExtrasTests
     Inherits Basis
 
-    <Test()> Public Sub J11_Taschenrechner()
+    <Test()> Public Sub Taschenrechner()
         Starten()
         Haupt.mnuTaschenrechner.PerformClick()
         Dim Rechner As frmTaschenrechner = CType(Application.OpenForms("frmTaschenrechner"), frmTaschenrechner)
@@ -29,7 +29,7 @@
     End Sub
 
     ' Die zweite Währung wird wie vom Benutzer in den Optionen angelegt.
-    <Test()> Public Sub J12_Waehrungsrechner()
+    <Test()> Public Sub Waehrungsrechner()
         Starten()
         Dialoge.Beantworte(Sub(f)
                                Dim Optionen As frmOptionen = CType(f, frmOptionen)
@@ -68,7 +68,7 @@
 
     ' Ein leerer Schlüssel wird mit einer Meldung abgewiesen, ein eingegebener vom Lizenzserver
     ' (Platzhalter) abgelehnt; das Fenster bleibt offen und wird mit Abbrechen geschlossen.
-    <Test()> Public Sub J16_Vollversion_anmelden()
+    <Test()> Public Sub Vollversion_anmelden()
         Starten()
         Dim Meldungen As New List(Of String)
         Dim Offen_nach_Ablehnung As Boolean
@@ -99,7 +99,7 @@
         Assert.IsFalse(Haupt.tabTabelle.TabPages(3).Enabled)
     End Sub
 
-    <Test()> Public Sub J18_Einkaufsliste()
+    <Test()> Public Sub Einkaufsliste()
         Starten_als_Vollversion()
         Assert.AreEqual("Haushaltsbuch 4.0 NetBook PREMIUM", Haupt.Text)
         Haupt.mnuEinkListe.PerformClick()
@@ -156,7 +156,7 @@
         Assert.AreEqual(2, Dialoge.Offen)
     End Sub
 
-    <Test()> Public Sub J28_Info()
+    <Test()> Public Sub Info_Fenster()
         Starten()
         Haupt.mnuInfo.PerformClick()
         Dim Info As frmInfo = CType(Application.OpenForms("frmInfo"), frmInfo)
@@ -170,7 +170,7 @@
 
     ' ? -> Hilfe übergibt die Hilfeseite an xdg-open (hier ein Skript, das sein Argument in eine
     ' Datei schreibt); das Hauptfenster bleibt offen.
-    <Test()> Public Sub J29_Hilfe()
+    <Test()> Public Sub Hilfe()
         Starten()
         Dim Skript As String = IO.Path.GetFullPath("xdg-open"), Ausgabe As String = Skript & ".txt"
         IO.File.WriteAllText(Skript, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & Ausgabe & """" & vbLf)

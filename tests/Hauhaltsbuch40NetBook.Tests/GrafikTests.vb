@@ -8,7 +8,7 @@
 <TestFixture()> Public Class GrafikTests
     Inherits Basis
 
-    <Test()> Public Sub J19_Monatsuebersicht()
+    <Test()> Public Sub Monatsuebersicht()
         Starten()
         Buche_Einnahme("1000")
         Buche_Ausgabe("300", True)
@@ -34,7 +34,7 @@
     End Sub
 
     ' Zweig mit negativem Wert: der Fehlbetrag steht rot da und hängt als Säule unter der Nulllinie.
-    <Test()> Public Sub J19_Monatsfehlbetrag()
+    <Test()> Public Sub Monatsfehlbetrag()
         Starten()
         Buche_Einnahme("100")
         Buche_Ausgabe("300", True)
@@ -54,7 +54,7 @@
 
     ' Monat B wird in EUR gebucht, dieser Monat nach dem Wechsel der Standardwährung auf USD
     ' (1 USD = 0,5 EUR): die Jahressumme rechnet B um (100 EUR = 200 USD) und zählt 500 USD dazu.
-    <Test()> Public Sub J20_Jahresuebersicht()
+    <Test()> Public Sub Jahresuebersicht()
         Starten()
         Haupt.dtpDatum.Value = Anderer_Monat()
         Buche_Einnahme("100")
@@ -81,7 +81,7 @@
 
     ' Ein Monat, dessen Währung nicht mehr in der Liste steht, ergibt "Fehler" in der Jahresübersicht;
     ' Grafik drucken (Vollversion) druckt solche Daten nicht.
-    <Test()> Public Sub J20_Jahresuebersicht_Fehler_bei_fehlender_Waehrung()
+    <Test()> Public Sub Jahresuebersicht_Fehler_bei_fehlender_Waehrung()
         Starten_als_Vollversion()
         Waehrungen_einstellen("USD", "USD", "0,5", "")
         Haupt.dtpDatum.Value = Anderer_Monat()
@@ -98,7 +98,7 @@
         Assert.AreEqual(5, Dialoge.Titel.Count, "kein Druckdialog")
     End Sub
 
-    <Test()> Public Sub J21_Monatliche_Ausgabenuebersicht()
+    <Test()> Public Sub Monatliche_Ausgabenuebersicht()
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Buche_Ausgabe("100", True, "Strom")
@@ -121,7 +121,7 @@
     End Sub
 
     ' Sind beide Summen 0, bleibt das Bild leer; fehlt nur eine Art, bleibt ihre Hälfte leer.
-    <Test()> Public Sub J21_Ausgabenuebersicht_zeichnet_nur_vorhandene_Ausgaben()
+    <Test()> Public Sub Ausgabenuebersicht_zeichnet_nur_vorhandene_Ausgaben()
         Starten_als_Vollversion()
         Buche_Einnahme("100")
         Dim Bild As Bitmap = Nothing
@@ -140,7 +140,7 @@
     End Sub
 
     ' Miete in diesem Monat, Strom in einem anderen: die Jahresübersicht zeigt beide.
-    <Test()> Public Sub J22_Jaehrliche_Ausgabenuebersicht()
+    <Test()> Public Sub Jaehrliche_Ausgabenuebersicht()
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Haupt.dtpDatum.Value = Anderer_Monat()
@@ -163,7 +163,7 @@
     ' Eine Linie je Kategorie in den Entwicklungsfarben (Lohn Rot, Zinsen Blau); eine in der Liste
     ' abgewählte Kategorie verschwindet aus dem Diagramm. Nach dem Wechsel zu den fixen Ausgaben
     ' zeigt die Liste deren Haken.
-    <Test()> Public Sub J23_Jaehrliche_Entwicklung()
+    <Test()> Public Sub Jaehrliche_Entwicklung()
         Starten_als_Vollversion()
         Buche_Einnahme("1000", "Lohn")
         Buche_Einnahme("300", "Zinsen")
@@ -199,7 +199,7 @@
     End Sub
 
     ' Optionen -> Säulenfarbe der Einnahmen über den Farbdialog; das Diagramm zeichnet neu.
-    <Test()> Public Sub J24_Grafikoptionen_Saeulenfarbe()
+    <Test()> Public Sub Grafikoptionen_Saeulenfarbe()
         Starten()
         Buche_Einnahme("1000")
         Dim Optionen As frmGrafikOptionen = Nothing
@@ -217,7 +217,7 @@
     End Sub
 
     ' Ausgaben: Säulen statt Torte und die erste Palettenfarbe über frmGrafikOptFarben.
-    <Test()> Public Sub J24_Grafikoptionen_Palette_und_Saeulendiagramm()
+    <Test()> Public Sub Grafikoptionen_Palette_und_Saeulendiagramm()
         Starten_als_Vollversion()
         Buche_Ausgabe("500", True, "Miete")
         Dim Farben As frmGrafikOptFarben = Nothing

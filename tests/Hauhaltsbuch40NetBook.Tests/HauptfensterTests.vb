@@ -6,7 +6,7 @@
 <TestFixture()> Public Class HauptfensterTests
     Inherits Basis
 
-    <Test()> Public Sub J01_Start_ohne_Daten()
+    <Test()> Public Sub Start_ohne_Daten()
         Starten()
         Assert.AreEqual("Haushaltsbuch 4.0 NetBook", Haupt.Text)
         Assert.AreEqual(Today.Month, Haupt.dtpDatum.Value.Month)
@@ -22,7 +22,7 @@
         Next
     End Sub
 
-    <Test()> Public Sub J02_Einnahme_buchen()
+    <Test()> Public Sub Einnahme_buchen()
         Starten()
         Buche_Einnahme("12,50")
         Buche_Einnahme("20,00")
@@ -32,7 +32,7 @@
         Assert.AreEqual(2, TabelleEinnahmen.Rows.Count)
     End Sub
 
-    <Test()> Public Sub J05_J06_Auswahl_Zwischensumme_und_Entfernen()
+    <Test()> Public Sub Auswahl_Zwischensumme_und_Entfernen()
         Starten()
         Buche_Einnahme("12,50")
         Buche_Einnahme("20,00")
@@ -53,7 +53,7 @@
         Klicke_in(Haupt.grdEin, New Point(20, 30))
     End Sub
 
-    <Test()> Public Sub J03_Ausgaben_fix_und_variabel_buchen()
+    <Test()> Public Sub Ausgaben_fix_und_variabel_buchen()
         Starten()
         Buche_Einnahme("10,00")
         Buche_Ausgabe("8,00", True)
@@ -78,7 +78,7 @@
         Assert.AreEqual("12,5", Haupt.txtEinBetrag.Text)
     End Sub
 
-    <Test()> Public Sub J07_Eintrag_aendern()
+    <Test()> Public Sub Eintrag_aendern()
         Starten()
         Buche_Einnahme("12,50", "Lohn")
         Waehle_Zeile(Haupt.grdEin, 0)
@@ -102,7 +102,7 @@
         Assert.AreEqual("15,00", Haupt.lblTabEinSumme.Text)
     End Sub
 
-    <Test()> Public Sub J08_J09_Monatswechsel_und_Speichern()
+    <Test()> Public Sub Monatswechsel_und_Speichern()
         Starten()
         Buche_Einnahme("100,00")
         Haupt.dtpDatum.Value = Today.AddMonths(-1)
@@ -127,7 +127,7 @@
     End Sub
 
     ' Alles, was das Programm hält, wird beim Schließen gespeichert und beim Start gelesen.
-    <Test()> Public Sub J09_Alles_kommt_nach_dem_Neustart_wieder()
+    <Test()> Public Sub Alles_kommt_nach_dem_Neustart_wieder()
         Starten()
         ReDim KategEin(0)
         KategEin(0).Name = "Lohn"

@@ -9,7 +9,7 @@
     ' Fehler, der in den Schritten im modalen Optionen-Fenster auftrat
     Private Fehler As Exception
 
-    <Test()> Public Sub J13_Kategorien_anlegen()
+    <Test()> Public Sub Kategorien_anlegen()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -40,7 +40,7 @@
         Assert.AreEqual("Kino", Eintraege(Haupt.cmbAusKat.Items))
     End Sub
 
-    <Test()> Public Sub J13_Kategorien_verschieben_sortieren_entfernen()
+    <Test()> Public Sub Kategorien_verschieben_sortieren_entfernen()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -86,7 +86,7 @@
 
     ' OK fragt nach; Nein lässt das Fenster mit allen Änderungen offen. Zurücksetzen lädt die
     ' gespeicherten Einstellungen neu, Abbrechen verwirft.
-    <Test()> Public Sub J13_OK_Nein_Zuruecksetzen_Abbrechen()
+    <Test()> Public Sub OK_Nein_Zuruecksetzen_Abbrechen()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -115,7 +115,7 @@
 
     ' Ein leerer Name fügt nichts hinzu; eine Unterkategorie ohne Kategorie gibt eine Meldung
     ' und behält die Eingabe; geht die letzte Kategorie, bleibt die Liste leer (Nothing).
-    <Test()> Public Sub J13_Regeln_leere_Eingaben_und_letzte_Kategorie()
+    <Test()> Public Sub Regeln_leere_Eingaben_und_letzte_Kategorie()
         Starten()
         Dim Untkat As String = ""
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
@@ -143,7 +143,7 @@
         Assert.AreEqual("", Haupt.cmbEinKat.Text)
     End Sub
 
-    <Test()> Public Sub J14_Waehrungen()
+    <Test()> Public Sub Waehrungen()
         Starten()
         Dim Kurs As String = ""
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
@@ -177,7 +177,7 @@
 
     ' EUR kann nicht eingegeben, die Standardwährung nicht entfernt werden; unvollständige
     ' Eingaben geben eine Meldung.
-    <Test()> Public Sub J14_Regeln_EUR_Standardwaehrung_unvollstaendig()
+    <Test()> Public Sub Regeln_EUR_Standardwaehrung_unvollstaendig()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -206,7 +206,7 @@
 
     ' Gebucht in USD als Standardwährung; zurück auf EUR und USD entfernt: die Summen zeigen
     ' "Fehler" nach einer Meldung.
-    <Test()> Public Sub J14_Summe_Fehler_bei_entfernter_Waehrung()
+    <Test()> Public Sub Summe_Fehler_bei_entfernter_Waehrung()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -239,7 +239,7 @@
         Assert.AreEqual("Fehler", Haupt.lblGesUebersch.Text)
     End Sub
 
-    <Test()> Public Sub J15_Allgemein_Sprache_und_Default_Werte()
+    <Test()> Public Sub Allgemein_Sprache_und_Default_Werte()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -266,7 +266,7 @@
         Assert.IsFalse(StandardEinstellungen.KategDefWerte)
     End Sub
 
-    <Test()> Public Sub J10_Englische_Texte()
+    <Test()> Public Sub Englische_Texte()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -290,7 +290,7 @@
 
     ' Mit eingeschalteten Default-Werten füllt die Wahl einer Kategorie oder Unterkategorie den
     ' zuletzt gebuchten Betrag ein; ausgeschaltet bleibt das Feld leer.
-    <Test()> Public Sub J04_Default_Werte()
+    <Test()> Public Sub Default_Werte_einfuellen()
         Starten()
         Bediene_Optionen(AddressOf Haupt.mnuOptionen.PerformClick,
                          Sub(o)
@@ -347,7 +347,7 @@
         Assert.AreEqual("", Haupt.txtEinBetrag.Text)
     End Sub
 
-    <Test()> Public Sub J27_Punktekonten()
+    <Test()> Public Sub Punktekonten()
         Starten_als_Vollversion()
         Dim Reiter As Integer = -1
         Haupt.tabTabelle.SelectedIndex = 3
