@@ -1,8 +1,4 @@
-Option Explicit On
-Imports System.Math
-
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Fills lstKateg with each distinct category name of the twelve months, for the kind chosen by

@@ -1,5 +1,4 @@
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
     Private Sub mnuAusgabenJahr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAusgabenJahr.Click
 

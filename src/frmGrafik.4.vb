@@ -1,5 +1,4 @@
 Partial Public Class frmGrafik
-	Inherits System.Windows.Forms.Form
 
 	Private Sub Zeichne_Ausgaben(ByVal TabelleFix As DataTable, ByVal TabelleVar As DataTable)
 		' AusgDiagrammTyp True selects the pie chart and False the column chart. Both use the same

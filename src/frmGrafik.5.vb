@@ -1,8 +1,4 @@
-Option Explicit On
-Imports System.Drawing.Printing
-
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws the monthly development for one table. "Einnahmen" and "AusgabenFix" pick those data,

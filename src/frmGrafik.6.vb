@@ -1,5 +1,4 @@
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Draws the overview page onto Graph: a shaded header with the month title, the summary of

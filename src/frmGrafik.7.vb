@@ -1,9 +1,4 @@
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
-
-#Region " Deklarationen "
-
-#End Region
 
 #Region " Drucken_Grafik_Ausgaben_Torte "
     ''' <summary>

@@ -1,10 +1,4 @@
-Option Strict Off
-Option Explicit On
-
-Imports System.Drawing.Printing
-
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
     '--- Daten für Säulen ermitteln und Werte ausgeben ---------------------------
     Private Sub Drucken_Grafik_Ausgaben_Saeule(ByRef Graph As Graphics, ByVal Uebersicht As String)

@@ -1,5 +1,4 @@
 Partial Public Class frmGrafik
-    Inherits System.Windows.Forms.Form
 
 #Region "Drucken"
 

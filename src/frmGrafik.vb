@@ -1,6 +1,3 @@
-Imports System.Drawing.Imaging
-Imports System.Drawing.Printing
-
 Partial Public Class frmGrafik
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,4 @@
 Partial Public Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 
     'HINWEIS: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  

@@ -1,5 +1,4 @@
 Partial Public Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 #Region "Load"
     ''' <summary>
     ''' Runs at startup and again from mnuKaufen_Click once the full version is unlocked, so every

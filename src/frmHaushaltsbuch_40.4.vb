@@ -1,5 +1,4 @@
 Partial Public Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 
     Private Sub txtPunkte_KeyPress(ByVal sender As Object, _
                                    ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkte.KeyPress

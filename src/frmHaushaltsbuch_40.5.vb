@@ -1,11 +1,4 @@
-Imports System
-Imports System.Data
-Imports System.Drawing
-Imports System.Windows
-Imports System.Windows.Forms
-
 Partial Public Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 
 #Region "Sub-Routinen"
 

@@ -1,6 +1,4 @@
-Imports System.Data.OleDb
 Partial Public Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 
 #Region "Funktionen"
 #Region "Subs Allgemein"

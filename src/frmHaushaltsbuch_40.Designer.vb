@@ -1,5 +1,4 @@
 Partial Class frmHaushaltsbuch_40
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents grdPunkteKonten As System.Windows.Forms.DataGrid
     Friend WithEvents Standard_Punkte As System.Windows.Forms.DataGridTableStyle

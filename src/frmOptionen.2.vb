@@ -1,6 +1,5 @@
 Imports Hauhaltsbuch_4._0NetBook.mdlDateiInOut
 Partial Public Class frmOptionen
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Working copies of the three category sets, edited by this dialog. A set stays Nothing until

@@ -1,5 +1,4 @@
 Partial Public Class frmOptionen
-    Inherits System.Windows.Forms.Form
 
     Private Sub Show_Waehr()
 

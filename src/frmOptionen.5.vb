@@ -1,5 +1,4 @@
 Partial Public Class frmOptionen
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents cmdAbbrechen As System.Windows.Forms.Button
     Friend WithEvents cmdZurueck As System.Windows.Forms.Button
