@@ -170,9 +170,9 @@ Public Class frmEintragAendern
                 Next Ind
             End If
 
-            Return (Get_SelIndex)
+            Return Get_SelIndex
         Else
-            Return (-1)
+            Return -1
         End If
 
     End Function

@@ -58,9 +58,9 @@ Partial Public Class frmHaushaltsbuch_40
             Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
             ' The grid is unbound while the row is added: Mono's read-only DataGrid loses its rows when
             ' a row added to its bound list moves the current position.
-            grdEin.DataSource() = Nothing
+            grdEin.DataSource = Nothing
             TabelleEinnahmen.Rows.Add(Zeile)
-            grdEin.DataSource() = ViewTabEinnahmen
+            grdEin.DataSource = ViewTabEinnahmen
             grdEin.Refresh()
             txtEinBetrag.Text = ""
             ' If any running sum is -1, the totals are not recomputed and the early exit also
@@ -93,9 +93,9 @@ Partial Public Class frmHaushaltsbuch_40
                 Zeile.Item("Datum") = dtpDatum.Value.Date
                 Zeile.Item("Betrag") = Format(CSng(txtAusBetrag.Text), "0.00")
                 Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
-                grdAusFix.DataSource() = Nothing
+                grdAusFix.DataSource = Nothing
                 TabelleAusgabenFix.Rows.Add(Zeile)
-                grdAusFix.DataSource() = ViewTabAusgabenFix
+                grdAusFix.DataSource = ViewTabAusgabenFix
                 grdAusFix.Refresh()
                 txtAusBetrag.Text = ""
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub
@@ -110,9 +110,9 @@ Partial Public Class frmHaushaltsbuch_40
                 Zeile.Item("Datum") = dtpDatum.Value.Date
                 Zeile.Item("Betrag") = Format(CSng(txtAusBetrag.Text), "0.00")
                 Zeile.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
-                grdAusVar.DataSource() = Nothing
+                grdAusVar.DataSource = Nothing
                 TabelleAusgabenVar.Rows.Add(Zeile)
-                grdAusVar.DataSource() = ViewTabAusgabenVar
+                grdAusVar.DataSource = ViewTabAusgabenVar
                 grdAusVar.Refresh()
                 txtAusBetrag.Text = ""
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then Exit Sub

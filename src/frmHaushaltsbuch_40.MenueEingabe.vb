@@ -51,19 +51,19 @@ Partial Public Class frmHaushaltsbuch_40
         PunkteKonten_ReadIn()
         '-----------------------------------------
         'Tabellen bei Programmstart laden
-        grdEin.DataSource() = ViewTabEinnahmen
+        grdEin.DataSource = ViewTabEinnahmen
         ' At startup the sort order comes from the saved settings. A date change in
         ' dtpDatum_ValueChanged sorts by "Kategorie" instead.
-        ViewTabEinnahmen.Sort() = StandardEinstellungen.Sortierung.SortEinnahmen
-        grdAusFix.DataSource() = ViewTabAusgabenFix
-        ViewTabAusgabenFix.Sort() = StandardEinstellungen.Sortierung.SortAusFix
-        grdAusVar.DataSource() = ViewTabAusgabenVar
-        ViewTabAusgabenVar.Sort() = StandardEinstellungen.Sortierung.SortAusVar
+        ViewTabEinnahmen.Sort = StandardEinstellungen.Sortierung.SortEinnahmen
+        grdAusFix.DataSource = ViewTabAusgabenFix
+        ViewTabAusgabenFix.Sort = StandardEinstellungen.Sortierung.SortAusFix
+        grdAusVar.DataSource = ViewTabAusgabenVar
+        ViewTabAusgabenVar.Sort = StandardEinstellungen.Sortierung.SortAusVar
         ' The points grid is bound only in the full version. Otherwise it stays without a data
         ' source.
         If StandardEinstellungen.Vollversion = True Then
-            grdPunkteKonten.DataSource() = ViewTabPunkteKonten
-            ViewTabPunkteKonten.Sort() = StandardEinstellungen.Sortierung.SortPunkte
+            grdPunkteKonten.DataSource = ViewTabPunkteKonten
+            ViewTabPunkteKonten.Sort = StandardEinstellungen.Sortierung.SortPunkte
         End If
 
         '-----------------------------------------
@@ -535,12 +535,12 @@ Partial Public Class frmHaushaltsbuch_40
             End If
             ' The sort is fixed to "Kategorie" here, not the saved sort from StandardEinstellungen
             ' used at startup.
-            grdEin.DataSource() = ViewTabEinnahmen
-            ViewTabEinnahmen.Sort() = "Kategorie"
-            grdAusFix.DataSource() = ViewTabAusgabenFix
-            ViewTabAusgabenFix.Sort() = "Kategorie"
-            grdAusVar.DataSource() = ViewTabAusgabenVar
-            ViewTabAusgabenVar.Sort() = "Kategorie"
+            grdEin.DataSource = ViewTabEinnahmen
+            ViewTabEinnahmen.Sort = "Kategorie"
+            grdAusFix.DataSource = ViewTabAusgabenFix
+            ViewTabAusgabenFix.Sort = "Kategorie"
+            grdAusVar.DataSource = ViewTabAusgabenVar
+            ViewTabAusgabenVar.Sort = "Kategorie"
             '-Gesamtsummen in ersten "dbl-Flächen" eintragen 
             ' Hier alle Gesamtsummen wirklich neu berechnen!-----------------------------------------
             GesamtSumme(TabelleEinnahmen, SummeEinnahmen)
@@ -850,7 +850,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 31.12.07
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             'Einsprungbefehle
             'Focus aus die nächst Kompo setzen
             cmbEinUntKat.Focus()
@@ -863,7 +863,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 31.12.07
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             'Einsprungbefehle
             'Focus aus die nächst Kompo setzen
             txtEinBetrag.Focus()
@@ -875,7 +875,7 @@ Partial Public Class frmHaushaltsbuch_40
     ''' then amount, then Hinzufuegen.
     ''' </summary>
     Private Sub txtEinBetrag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEinBetrag.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Hinzufuegen("Einnahmen")
         End If
     End Sub
@@ -929,7 +929,7 @@ Partial Public Class frmHaushaltsbuch_40
     ''' the checked radio button.
     ''' </summary>
     Private Sub txtAusBetrag_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAusBetrag.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Hinzufuegen("Ausgaben")
         End If
     End Sub
@@ -940,7 +940,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 31.12.07
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             'Einsprungbefehle
             'Focus aus die nächst Kompo setzen
             cmbAusUntKat.Focus()
@@ -953,7 +953,7 @@ Partial Public Class frmHaushaltsbuch_40
         '  Programm: Haushaltsbuch 4.0 NetBook
         '      Date: 31.12.07
         '–––––––––––––––––––––––––––––––––––––––––––––
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             'Einsprungbefehle
             'Focus aus die nächst Kompo setzen
             txtAusBetrag.Focus()

@@ -3,8 +3,8 @@ Partial Public Class frmHaushaltsbuch_40
     Private Sub txtPunkte_KeyPress(ByVal sender As Object, _
                                    ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkte.KeyPress
 
-        ' Chr(13) is the Enter key, so the points are added without a separate button click.
-        If e.KeyChar = Chr(13) Then Call Hinzufuegen("Punkte")
+        ' Enter adds the points without a separate button click.
+        If e.KeyChar = ChrW(Keys.Enter) Then Call Hinzufuegen("Punkte")
 
     End Sub
 

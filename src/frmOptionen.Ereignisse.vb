@@ -343,7 +343,7 @@ Partial Public Class frmOptionen
             ' A name that already exists updates its rate and date instead of adding a duplicate.
             If TempWaehrung(obj1).Name = txtWaehrName.Text Then
                 TempWaehrung(obj1).Faktor = txtWaehrFaktor.Text
-                TempWaehrung(obj1).Datum = Today().Date
+                TempWaehrung(obj1).Datum = Today.Date
                 boolWaehrBe = True
                 Exit For
             End If
@@ -352,13 +352,13 @@ Partial Public Class frmOptionen
             ReDim Preserve TempWaehrung(UBound(TempWaehrung) + 1)
             TempWaehrung(UBound(TempWaehrung)).Name = txtWaehrName.Text
             TempWaehrung(UBound(TempWaehrung)).Faktor = txtWaehrFaktor.Text
-            TempWaehrung(UBound(TempWaehrung)).Datum = Today().Date
+            TempWaehrung(UBound(TempWaehrung)).Datum = Today.Date
         End If
         ' StWaehrung holds its own Faktor and Datum. These are kept in step when the default
         ' currency's rate is changed here.
         If txtWaehrName.Text = TempStandardEinst.StWaehrung.Name Then
             TempStandardEinst.StWaehrung.Faktor = txtWaehrFaktor.Text
-            TempStandardEinst.StWaehrung.Datum = Today().Date
+            TempStandardEinst.StWaehrung.Datum = Today.Date
         End If
         Show_Waehr()
         txtWaehrName.Text = ""
@@ -403,13 +403,13 @@ Partial Public Class frmOptionen
     End Sub
     Private Sub txtWaehrFaktor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrFaktor.KeyPress
         ' Enter in the rate field acts like the add button.
-        If e.KeyChar = ChrW(13) Then
-            cmdWaehrHinzfg_Click((sender), (e))
+        If e.KeyChar = ChrW(Keys.Enter) Then
+            cmdWaehrHinzfg_Click(sender, e)
         End If
     End Sub
     Private Sub txtWaehrName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrName.KeyPress
         ' Enter in the name field moves on to the rate field.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             txtWaehrFaktor.Focus()
         End If
     End Sub
@@ -461,11 +461,11 @@ Partial Public Class frmOptionen
         End If
     End Sub
     Private Sub txtPunkteName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteName.KeyPress
-        If e.KeyChar = ChrW(13) Then txtPunkteLink.Focus()
+        If e.KeyChar = ChrW(Keys.Enter) Then txtPunkteLink.Focus()
     End Sub
     Private Sub txtPunkteLink_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteLink.KeyPress
         ' Enter in the link field adds the account, chaining from the name field.
-        If e.KeyChar = ChrW(13) Then cmdPunkteHinzufuegen_Click((sender), (e))
+        If e.KeyChar = ChrW(Keys.Enter) Then cmdPunkteHinzufuegen_Click(sender, e)
     End Sub
 
     Private Sub lnkPunkteInfo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPunkteInfo.LinkClicked

@@ -123,14 +123,14 @@ Partial Public Class frmOptionen
     Private Sub lstKateg_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstKateg.SelectedIndexChanged
         ' Clearing the selection also fires this event. The guard keeps IndexKateg and the
         ' subcategory list unchanged in that case.
-        If lstKateg.SelectedIndex() > -1 Then
-            IndexKateg = lstKateg.SelectedIndex()
+        If lstKateg.SelectedIndex > -1 Then
+            IndexKateg = lstKateg.SelectedIndex
             Call Show_UnterKat()
         End If
     End Sub
 
     Private Sub lstUntKat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUntKat.Click
-        lstKateg.SelectedIndex() = -1
+        lstKateg.SelectedIndex = -1
     End Sub
 
     Private Sub rdbEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbEin.Click
@@ -219,7 +219,7 @@ Partial Public Class frmOptionen
             Call Show_Kateg()
             ' Selecting the new category updates IndexKateg through SelectedIndexChanged. A
             ' subcategory entered next therefore goes into this category.
-            lstKateg.SelectedIndex() = lstKateg.Items.Count() - 1
+            lstKateg.SelectedIndex = lstKateg.Items.Count - 1
         End If
         ' This runs only when txtKateg is empty. If both boxes are filled, only the category is
         ' added, and the subcategory text is cleared below.
@@ -227,7 +227,7 @@ Partial Public Class frmOptionen
             ' IndexKateg changes only while a category is selected. After a subcategory click
             ' clears lstKateg, the category chosen earlier is still the target. It must index a
             ' category of the set whose radio button is checked.
-            If lstKateg.SelectedIndex() > -1 Then IndexKateg = lstKateg.SelectedIndex()
+            If lstKateg.SelectedIndex > -1 Then IndexKateg = lstKateg.SelectedIndex
             If rdbEin.Checked = True Then
                 ' A subcategory needs an existing category in the checked set. Otherwise a message
                 ' is shown and both text boxes keep their input.
@@ -300,8 +300,8 @@ Partial Public Class frmOptionen
             Call Show_UnterKat()
             ' Setting -1 raises SelectedIndexChanged, which ignores -1. IndexKateg is kept, and
             ' the new subcategory becomes the only selection.
-            lstKateg.SelectedIndex() = -1
-            lstUntKat.SelectedIndex() = lstUntKat.Items.Count() - 1
+            lstKateg.SelectedIndex = -1
+            lstUntKat.SelectedIndex = lstUntKat.Items.Count - 1
         End If
         ' Both boxes are cleared after every add, including the case where subcategory text was
         ' ignored.
