@@ -44,8 +44,6 @@ Public Class frmDrucken
 	Private TeilDruckFertig_GraphAusg As Boolean
 	Private TabName_Deutsch() As String
 	Private TabName_English() As String
-	Private TempTabelle As System.Data.DataTable
-	Private ViewTempTabelle As System.Data.DataView
 	Private DruckFontGross As System.Drawing.Font
 	Private DruckFontGross_Fett As System.Drawing.Font
 	Private DruckFontMittel As System.Drawing.Font
@@ -684,7 +682,6 @@ Public Class frmDrucken
 		'Hier werden die Gesamttabellen gedruckt.
 		Dim DatumTemp As Date
 		Dim Inhalt(2) As DataView
-		Dim i As Integer
 
 		'Zuerst muss die erste Seite der Tabellengruppe eine Überschrift erhalten ebenfalls Index_Zeile und Index_Tabelle zurücksetzen
 		If Index_Zeile = 0 And Index_Tab = 0 Then

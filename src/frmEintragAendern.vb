@@ -199,7 +199,7 @@ Public Class frmEintragAendern
     Private Sub Anzeige_Kateg()
         ' Items are added without clearing first, so this must run only once per form, from
         ' Anzeige_Fenster.
-        Dim Ind, IndMax As Integer
+        Dim Ind As Integer
 
         Select Case AktuelleTabelle
             Case "Einnahmen"
@@ -229,7 +229,7 @@ Public Class frmEintragAendern
     End Sub
 
     Private Sub Anzeige_UnterKateg()
-        Dim Ind, IndMax, IndKat As Integer
+        Dim Ind, IndKat As Integer
         IndKat = -1
 
         ' The list is rebuilt on every call, so a category change never keeps entries from the

@@ -163,7 +163,7 @@ Partial Public Class frmGrafik
 
                         ' The name is drawn first and the white box after it. The box covers any
                         ' part of a long name that runs into the value column.
-                        Graph.DrawString(Prozent(0) & "", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
                         Brush.Color = Color.White
                         Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
                         ' Right-aligns the amount to end 0.12 of the width from the right edge.
@@ -175,7 +175,7 @@ Partial Public Class frmGrafik
 
                         Prozent(1) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0) & "", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
                         Brush.Color = Color.White
                         Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
                         Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, ZeilenText)
@@ -247,7 +247,7 @@ Partial Public Class frmGrafik
                         Prozent(1) = Format(SumArray(DL), "0.00") & " " & StandardEinstellungen.StWaehrung.Name
                         Prozent(2) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0) & "", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
                         Brush.Color = Color.White
                         Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
                         Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.12 - Graph.MeasureString(Prozent(1), DruckFontMittel).Width, ZeilenText)
@@ -257,7 +257,7 @@ Partial Public Class frmGrafik
 
                         Prozent(1) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0) & "", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
                         Brush.Color = Color.White
                         Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
                         Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, ZeilenText)

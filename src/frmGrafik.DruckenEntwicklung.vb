@@ -317,7 +317,7 @@ Partial Public Class frmGrafik
                             PenVariabel.Color = FarbArr(j)
                             ' y = Top + 0.9·H − 0.8·H / scale top · amount. Example: H = 500,
                             ' scale top 1000 and amount 500 give Top + 450 − 200 = Top + 250.
-                            Graph.FillEllipse(BrushVariabel, CSng(PosAlpha - PunktSize / 2), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             ' Joins this point to every entry of the same category in the previous
                             ' month. The line is drawn in the current point's colour. A previous
@@ -327,7 +327,7 @@ Partial Public Class frmGrafik
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieEin) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieEin)
                                         If JahresEntwicklung(i).KategorieEin(k) = JahresEntwicklung(i - 1).KategorieEin(p) Then
-                                            If JahresEntwicklung(i - 1).BetragEin(p) >= 0 Then Graph.DrawLine(PenVariabel, CSng(PosAlpha - SchrittX), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragEin(p)), CSng(PosAlpha), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k)))
+                                            If JahresEntwicklung(i - 1).BetragEin(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragEin(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k)))
                                         End If
                                     Next
                                 End If
@@ -350,13 +350,13 @@ Partial Public Class frmGrafik
 
                             BrushVariabel.Color = FarbArr(j)
                             PenVariabel.Color = FarbArr(j)
-                            Graph.FillEllipse(BrushVariabel, CSng(PosAlpha - PunktSize / 2), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             If i > 0 Then
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieAusFix) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieAusFix)
                                         If JahresEntwicklung(i).KategorieAusFix(k) = JahresEntwicklung(i - 1).KategorieAusFix(p) Then
-                                            If JahresEntwicklung(i - 1).BetragAusFix(p) >= 0 Then Graph.DrawLine(PenVariabel, CSng(PosAlpha - SchrittX), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusFix(p)), CSng(PosAlpha), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k)))
+                                            If JahresEntwicklung(i - 1).BetragAusFix(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusFix(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k)))
                                         End If
                                     Next
                                 End If
@@ -379,13 +379,13 @@ Partial Public Class frmGrafik
 
                             BrushVariabel.Color = FarbArr(j)
                             PenVariabel.Color = FarbArr(j)
-                            Graph.FillEllipse(BrushVariabel, CSng(PosAlpha - PunktSize / 2), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             If i > 0 Then
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieAusVar) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieAusVar)
                                         If JahresEntwicklung(i).KategorieAusVar(k) = JahresEntwicklung(i - 1).KategorieAusVar(p) Then
-                                            If JahresEntwicklung(i - 1).BetragAusVar(p) >= 0 Then Graph.DrawLine(PenVariabel, CSng(PosAlpha - SchrittX), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusVar(p)), CSng(PosAlpha), CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k)))
+                                            If JahresEntwicklung(i - 1).BetragAusVar(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusVar(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k)))
                                         End If
                                     Next
                                 End If

@@ -7,7 +7,7 @@ Partial Public Class frmGrafik
     Private Sub Befuelle_EntwicklungsListe()
 
         Dim nMon As Integer
-        Dim nKat As Integer, nUBound As Integer
+        Dim nKat As Integer
         Dim bListItemFound As Boolean
         Dim nZ As Integer
 
@@ -111,10 +111,6 @@ Partial Public Class frmGrafik
         Dim aEin() As String
         Dim aAusFix() As String
         Dim aAusVar() As String
-        ReDim aEin(0)
-        ReDim aAusFix(0)
-        ReDim aAusVar(0)
-
         ReDim aEin(0)
         ReDim aAusFix(0)
         ReDim aAusVar(0)

@@ -281,7 +281,7 @@ Partial Public Class frmGrafik
                                 ' Each point maps to y = 90 - 80 / MaxY * amount. Example: MaxY
                                 ' 750 and amount 300 give 90 - 32 = 58. The 2 x 2 dot is offset by
                                 ' 1 so that it is centred on the point.
-                                g.FillEllipse(BrushPunkte, CSng(ZzHoehe - 1), CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)) - 1), 2, 2)
+                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)) - 1, 2, 2)
 
                                 'Linie zwischen Monatsausgaben derselben Kategorie
 
@@ -295,7 +295,7 @@ Partial Public Class frmGrafik
                                             ' month draws its own line.
                                             If JahresEntwicklung(Zz).KategorieEin(c) = JahresEntwicklung(Zz - 1).KategorieEin(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragEin(r) >= 0 Then
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragEin(r))), ZzHoehe, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c))))
+                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragEin(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)))
                                                 End If
                                             End If
                                         Next
@@ -319,13 +319,13 @@ Partial Public Class frmGrafik
 
                                 BrushPunkte.Color = FarbArray(s)
                                 PenLinien.Color = FarbArray(s)
-                                g.FillEllipse(BrushPunkte, CSng(ZzHoehe - 1), CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)) - 1), 2, 2)
+                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)) - 1, 2, 2)
                                 If Zz > 0 Then
                                     If Not IsNothing(JahresEntwicklung(Zz - 1).KategorieAusFix) Then
                                         For r = 0 To UBound(JahresEntwicklung(Zz - 1).KategorieAusFix)
                                             If JahresEntwicklung(Zz).KategorieAusFix(c) = JahresEntwicklung(Zz - 1).KategorieAusFix(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragAusFix(r) >= 0 Then
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusFix(r))), ZzHoehe, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c))))
+                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusFix(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)))
                                                 End If
                                             End If
                                         Next
@@ -350,7 +350,7 @@ Partial Public Class frmGrafik
 
                                 BrushPunkte.Color = FarbArray(s)
                                 PenLinien.Color = FarbArray(s)
-                                g.FillEllipse(BrushPunkte, CSng(ZzHoehe - 1), CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)) - 1), 2, 2)
+                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)) - 1, 2, 2)
 
                                 If Zz > 0 Then
                                     If Not IsNothing(JahresEntwicklung(Zz - 1).KategorieAusVar) Then
@@ -358,7 +358,7 @@ Partial Public Class frmGrafik
                                             If JahresEntwicklung(Zz).KategorieAusVar(c) = JahresEntwicklung(Zz - 1).KategorieAusVar(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragAusVar(r) >= 0 Then
                                                     'Verbindungslinien
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusVar(r))), ZzHoehe, CSng(90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c))))
+                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusVar(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)))
                                                 End If
                                             End If
                                         Next

@@ -189,7 +189,6 @@ Partial Public Class frmHaushaltsbuch_40
 
                 grdEin.Refresh()
 
-                grdAusFix.TableStyles(0).GridColumnStyles(4).MappingName = "Waehrung"
                 grdAusFix.TableStyles(0).GridColumnStyles(0).HeaderText = "Category"
                 grdAusFix.TableStyles(0).GridColumnStyles(0).MappingName = "Kategorie"
                 grdAusFix.TableStyles(0).GridColumnStyles(1).HeaderText = "Sub category"
@@ -346,7 +345,7 @@ Partial Public Class frmHaushaltsbuch_40
     ''' </summary>
     Private Sub Deselektiere_Grid(ByVal TabellenName As String)
         'Hier erfolgt die Deselektierung der Haupttabelle.
-        Dim i As Integer, iG1 As Integer, iG2 As Integer, iG3 As Integer
+        Dim i As Integer
 
         Select Case TabellenName
             Case "Einnahmen"

@@ -438,7 +438,6 @@ Partial Public Class frmHaushaltsbuch_40
 
         Dim currentRow As Integer
         Dim i As Integer
-        Dim j As Integer
         Dim y As Integer
         Dim punkteRow As DataRow
 
@@ -457,7 +456,6 @@ Partial Public Class frmHaushaltsbuch_40
                 ' The grid row is matched to a table row by the Name in column 0, not by index, so
                 ' the first table row with that name wins. Names need to be distinct for the right
                 ' points to show.
-                j = i
 
                 'Werte der Zeile zuweisen...
                 For y = 0 To TabellePunkteKonten.Rows.Count - 1
@@ -465,7 +463,7 @@ Partial Public Class frmHaushaltsbuch_40
                     'Punkteeintrag vorbereiten...
                     punkteRow = TabellePunkteKonten.Rows(y)
                     'Überprüfen, ob Kriterien übereinstimmen...
-                    If punkteRow.Item("Name") = grdPunkteKonten.Item(j, 0) Then
+                    If punkteRow.Item("Name") = grdPunkteKonten.Item(i, 0) Then
 
                         'Werte übergeben...
                         lblPunktekontoName.Text = punkteRow.Item("Name")
@@ -483,7 +481,7 @@ Partial Public Class frmHaushaltsbuch_40
                         ' before Exit Sub.
                         txtPunkte.Text = ""
 
-                    End If 'punkteRow.Item("Name") = grdPunkteKonten.Item(j, 0)
+                    End If 'punkteRow.Item("Name") = grdPunkteKonten.Item(i, 0)
 
                 Next 'y
 

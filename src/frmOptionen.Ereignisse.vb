@@ -1,7 +1,5 @@
 Partial Public Class frmOptionen
 
-    Dim d As Boolean
-
     Friend WithEvents cmbWaehrStdWaehr As System.Windows.Forms.ComboBox
     Friend WithEvents txtWaehrName As System.Windows.Forms.TextBox
     Friend WithEvents txtWaehrFaktor As System.Windows.Forms.TextBox
@@ -301,16 +299,12 @@ Partial Public Class frmOptionen
     End Sub
     Private Sub lstWaehrWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstWaehrWaehr.SelectedIndexChanged
         lblWaehrFaktor.Text = ""
-        Dim strName As String
-        Dim dblFaktor As Single
         ' List index 0 is never shown or deleted here. The list index is used directly as the
         ' TempWaehrung index, so the list order must match the array order.
         If lstWaehrWaehr.SelectedIndex > 0 Then
-            strName = TempWaehrung(lstWaehrWaehr.SelectedIndex).Name
-            dblFaktor = TempWaehrung(lstWaehrWaehr.SelectedIndex).Faktor
             ' Faktor is the amount in EUR for one unit. A Faktor of 1.25 for "ABC" shows "1 ABC =
             ' 1.2500 EUR".
-            lblWaehrFaktor.Text = "1 " & strName & " = " & Format(dblFaktor, "0.0000") & " EUR"
+            lblWaehrFaktor.Text = "1 " & TempWaehrung(lstWaehrWaehr.SelectedIndex).Name & " = " & Format(TempWaehrung(lstWaehrWaehr.SelectedIndex).Faktor, "0.0000") & " EUR"
         End If
     End Sub
 

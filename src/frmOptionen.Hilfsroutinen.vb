@@ -5,7 +5,6 @@ Partial Public Class frmOptionen
         'Zeigt die Währungen in den Listboxen an
 
         Dim i As Integer
-        Dim ListenEintrag As String
 
         lstWaehrWaehr.Items.Clear()
 
@@ -46,7 +45,7 @@ Partial Public Class frmOptionen
             Dim TabRowTemp As DataRow
 
             For i As Integer = 0 To TempTabPunkte.Rows.Count - 1
-                TabRowTemp = CType(TempTabPunkte.Rows(i), DataRow)
+                TabRowTemp = TempTabPunkte.Rows(i)
                 lstPunkteKonten.Items.Add(TabRowTemp("Name"))
                 ' Each account takes two list entries, its name and then its indented link, so
                 ' account row r sits at list positions 2r and 2r+1.
@@ -126,7 +125,7 @@ Partial Public Class frmOptionen
         TabPkt_1.Columns.Add("Datum")
         TabPkt_1.Columns.Add("Link")
 
-        If CType(TabPkt_2.Rows.Count, Integer) > 0 Then
+        If TabPkt_2.Rows.Count > 0 Then
 
             Dim NewRowTabpkt As DataRow
             Dim TabRowTemp As DataRow
@@ -134,7 +133,7 @@ Partial Public Class frmOptionen
             For i As Integer = 0 To TabPkt_2.Rows.Count - 1
 
                 NewRowTabpkt = TabPkt_1.NewRow
-                TabRowTemp = CType(TabPkt_2.Rows(i), DataRow)
+                TabRowTemp = TabPkt_2.Rows(i)
                 NewRowTabpkt("Name") = TabRowTemp("Name")
                 NewRowTabpkt("Punkte") = TabRowTemp("Punkte")
                 NewRowTabpkt("Datum") = TabRowTemp("Datum")

@@ -46,7 +46,6 @@ Partial Public Class frmOptionen
         Dim i As Integer
         Dim ii As Integer
         Dim iii As Integer
-        Dim iv As Integer
 
         ' The selected index only triggers the sort. The entire array is reordered, not just the
         ' selected entry.
