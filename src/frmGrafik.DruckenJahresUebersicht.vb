@@ -138,10 +138,8 @@ Partial Public Class frmGrafik
             End If
             A = Rahmen_Zusammenfassung.Left + 0.85 * Rahmen_Zusammenfassung.Width
             Graph.DrawString(StandardEinstellungen.StWaehrung.Name, DruckFontMittel_Fett, Brush_Schwarz, A, E)
-        Else : GoTo Deutsch ''standard Deutsch
-' Any language other than "Deutsch" and "English" prints the German summary. The jump lands
-' directly on the next line.
-Deutsch:
+        Else ''standard Deutsch
+            ' Any language other than "Deutsch" and "English" prints the German summary.
             Graph.DrawString("Summe Einnahmen:", DruckFontMittel_Fett, Brush_Schwarz, A, E)
             A = Rahmen_Zusammenfassung.Left + 0.8 * Rahmen_Zusammenfassung.Width - Graph.MeasureString(lblEin.Text, DruckFontMittel_Fett).Width
             Graph.DrawString(lblEin.Text, DruckFontMittel_Fett, Brush_Schwarz, A, E) : A = Rahmen_Zusammenfassung.Left + 0.85 * Rahmen_Zusammenfassung.Width
