@@ -139,14 +139,14 @@ Partial Public Class frmEinkListe
     Private Sub prtDocEinkListe_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtDocEinkListe.PrintPage
         'Drucken der Einkaufsliste (EinkListe)
 
-        Dim breiteSeiteB As Integer
-        Dim hoeheSeiteB As Integer
-        Dim hoeheSeiteH As Integer
-        Dim breiteSeiteR As Integer
-        Dim berieb As Integer
+        Dim breite As Integer
+        Dim randRechts As Integer
+        Dim hoehe As Integer
+        Dim randLinks As Integer
+        Dim randOben As Integer
 
-        Dim breiteSeite As Integer
-        Dim hoeheSeite As Integer
+        Dim tausch As Integer
+        Dim randUnten As Integer
         Dim drRechteck As RectangleF
         Dim icon As Image
 
@@ -155,12 +155,12 @@ Partial Public Class frmEinkListe
         Dim pen As Pen
         Dim sFormat As StringFormat
 
-        breiteSeiteB = Me.prtDocEinkListe.DefaultPageSettings.PaperSize.Width
-        hoeheSeiteH = Me.prtDocEinkListe.DefaultPageSettings.PaperSize.Height
-        breiteSeiteR = Me.prtDocEinkListe.DefaultPageSettings.Margins.Left
-        hoeheSeiteB = Me.prtDocEinkListe.DefaultPageSettings.Margins.Right
-        berieb = Me.prtDocEinkListe.DefaultPageSettings.Margins.Top
-        hoeheSeite = Me.prtDocEinkListe.DefaultPageSettings.Margins.Bottom
+        breite = Me.prtDocEinkListe.DefaultPageSettings.PaperSize.Width
+        hoehe = Me.prtDocEinkListe.DefaultPageSettings.PaperSize.Height
+        randLinks = Me.prtDocEinkListe.DefaultPageSettings.Margins.Left
+        randRechts = Me.prtDocEinkListe.DefaultPageSettings.Margins.Right
+        randOben = Me.prtDocEinkListe.DefaultPageSettings.Margins.Top
+        randUnten = Me.prtDocEinkListe.DefaultPageSettings.Margins.Bottom
 
         ' picKopf is hidden on load and only supplies the header image.
         icon = Me.picKopf.Image
@@ -178,19 +178,19 @@ Partial Public Class frmEinkListe
         ' In landscape, paper width and height are swapped.
         If Me.prtDocEinkListe.DefaultPageSettings.Landscape Then
             'Seite ist quer
-            breiteSeite = breiteSeiteB
-            breiteSeiteB = hoeheSeiteH
-            hoeheSeiteH = breiteSeite
+            tausch = breite
+            breite = hoehe
+            hoehe = tausch
         End If
 
         ' Text starts 100 below the top margin, under the 60-high header image and the rule drawn
         ' at +70, and ends at the right and bottom margins of the page as it lies.
-        drRechteck = New RectangleF(breiteSeiteR, berieb + 100, breiteSeiteB - breiteSeiteR - hoeheSeiteB, hoeheSeiteH - berieb - 100 - hoeheSeite)
+        drRechteck = New RectangleF(randLinks, randOben + 100, breite - randLinks - randRechts, hoehe - randOben - 100 - randUnten)
 
         'Kopf erstellen
-        e.Graphics.DrawImage(icon, breiteSeiteR, berieb, 400, 60)
+        e.Graphics.DrawImage(icon, randLinks, randOben, 400, 60)
         ' The rule ends at paper width minus the right margin.
-        e.Graphics.DrawLine(pen, breiteSeiteR, berieb + 70, breiteSeiteB - hoeheSeiteB, berieb + 70)
+        e.Graphics.DrawLine(pen, randLinks, randOben + 70, breite - randRechts, randOben + 70)
 
         'Rechteck mit Text füllen
         e.Graphics.MeasureString(Mid(EinkListe, zeichenPos + 1), font, drRechteck.Size, sFormat, zeichen, zeilen)

@@ -11,16 +11,16 @@ Partial Public Class frmHaushaltsbuch_40
     Private Sub grdEin_MouseDown(ByVal sender As Object, _
                                  ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdEin.MouseDown
 
-        Dim i As Integer, x As Integer, selection As Boolean
+        Dim i As Integer, Zeile As Integer, selection As Boolean
         selection = False
 
-        'Zeilen- bzw. Spaltenindex (x) der angeklickten Zelle ermitteln:
-        x = grdEin.HitTest(e.X, e.Y).Row
+        'Zeilenindex der angeklickten Zelle ermitteln:
+        Zeile = grdEin.HitTest(e.X, e.Y).Row
         'Mehrfachauswahl aufheben:
         SelZeilen = Nothing
 
         'Falls es links-geklickt wurde und die angeklickte Zeile gültig ist...
-        If e.Button = Windows.Forms.MouseButtons.Left And x > -1 Then
+        If e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1 Then
 
             'Prüfen, ob in der DB ein Eintrag ist...
             If TabelleEinnahmen.Rows.Count > 0 Then
@@ -35,7 +35,7 @@ Partial Public Class frmHaushaltsbuch_40
                     If grdEin.IsSelected(i) = True Then
 
                         'Prüfen, ob die angeklickte Zeile bereits markiert ist...
-                        If x = i Then
+                        If Zeile = i Then
 
                             'Boolscher Selection auf True setzen...
                             selection = True
@@ -49,27 +49,27 @@ Partial Public Class frmHaushaltsbuch_40
                                 ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
                                 SelZeilen(UBound(SelZeilen)) = i
                             End If 'IsNothing(SelZeilen)
-                        End If 'x = i
+                        End If 'Zeile = i
                     End If 'grdEin.IsSelected(i) = True
                 Next 'i
 
                 'Falls noch nicht selektierte Zeile angeklickt wurde...
-                If selection = False And x > -1 Then
+                If selection = False And Zeile > -1 Then
 
                     'Array hochzählen bzw. initialisieren und Werte übergeben...
                     If IsNothing(SelZeilen) Then
                         ReDim SelZeilen(0)
-                        SelZeilen(0) = x
+                        SelZeilen(0) = Zeile
                     Else
                         ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
-                        SelZeilen(UBound(SelZeilen)) = x
+                        SelZeilen(UBound(SelZeilen)) = Zeile
                     End If 'IsNothing(SelZeilen)
 
                 End If 'selection = False
 
             End If 'TabelleEinnahmen.Rows.Count > 0
 
-        End If 'e.Button = Windows.Forms.MouseButtons.Left And x > -1
+        End If 'e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1
 
         'Funktion aufrufen, um nicht ausgewählte Zeilen zu deselektieren:
         Call Deselektiere_Grid("Einnahmen")
@@ -140,16 +140,16 @@ Partial Public Class frmHaushaltsbuch_40
     Private Sub grdAusFix_MouseDown(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdAusFix.MouseDown
 
-        Dim i As Integer, x As Integer, selection As Boolean
+        Dim i As Integer, Zeile As Integer, selection As Boolean
         selection = False
 
-        'Zeilen- bzw. Spaltenindex (x) der angeklickten Zelle ermitteln:
-        x = grdAusFix.HitTest(e.X, e.Y).Row
+        'Zeilenindex der angeklickten Zelle ermitteln:
+        Zeile = grdAusFix.HitTest(e.X, e.Y).Row
         'Mehrfachauswahl aufheben:
         SelZeilen = Nothing
 
         'Falls es links-geklickt wurde und die angeklickte Zeile gültig ist...
-        If e.Button = Windows.Forms.MouseButtons.Left And x > -1 Then
+        If e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1 Then
 
             'Prüfen, ob in der DB ein Eintrag ist...
             If TabelleAusgabenFix.Rows.Count > 0 Then
@@ -162,7 +162,7 @@ Partial Public Class frmHaushaltsbuch_40
                     If grdAusFix.IsSelected(i) = True Then
 
                         'Prüfen, ob die angeklickte Zeile bereits markiert ist...
-                        If x = i Then
+                        If Zeile = i Then
 
                             'Boolscher Selection auf True setzen...
                             selection = True
@@ -176,27 +176,27 @@ Partial Public Class frmHaushaltsbuch_40
                                 ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
                                 SelZeilen(UBound(SelZeilen)) = i
                             End If 'IsNothing(SelZeilen)
-                        End If 'x = i
+                        End If 'Zeile = i
                     End If 'grdAusFix.IsSelected(i) = True
                 Next 'i
 
                 'Falls noch nicht selektierte Zeile angeklickt wurde...
-                If selection = False And x > -1 Then
+                If selection = False And Zeile > -1 Then
 
                     'Array hochzählen bzw. initialisieren und Werte übergeben...
                     If IsNothing(SelZeilen) Then
                         ReDim SelZeilen(0)
-                        SelZeilen(0) = x
+                        SelZeilen(0) = Zeile
                     Else
                         ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
-                        SelZeilen(UBound(SelZeilen)) = x
+                        SelZeilen(UBound(SelZeilen)) = Zeile
                     End If 'IsNothing(SelZeilen)
 
                 End If 'selection = False
 
             End If 'TabelleAusgabenFix.Rows.Count > 0
 
-        End If 'e.Button = Windows.Forms.MouseButtons.Left And x > -1
+        End If 'e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1
 
         'Funktion aufrufen, um nicht ausgewählte Zeilen zu deselektieren:
         Call Deselektiere_Grid("AusgabenFix")
@@ -260,16 +260,16 @@ Partial Public Class frmHaushaltsbuch_40
     Private Sub grdAusVar_MouseDown(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdAusVar.MouseDown
 
-        Dim i As Integer, x As Integer, selection As Boolean
+        Dim i As Integer, Zeile As Integer, selection As Boolean
         selection = False
 
-        'Zeilen- bzw. Spaltenindex (x) der angeklickten Zelle ermitteln:
-        x = grdAusVar.HitTest(e.X, e.Y).Row
+        'Zeilenindex der angeklickten Zelle ermitteln:
+        Zeile = grdAusVar.HitTest(e.X, e.Y).Row
         'Mehrfachauswahl aufheben:
         SelZeilen = Nothing
 
         'Falls es links-geklickt wurde und die angeklickte Zeile gültig ist...
-        If e.Button = Windows.Forms.MouseButtons.Left And x > -1 Then
+        If e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1 Then
 
             'Prüfen, ob in der DB ein Eintrag ist...
             If TabelleAusgabenVar.Rows.Count > 0 Then
@@ -282,7 +282,7 @@ Partial Public Class frmHaushaltsbuch_40
                     If grdAusVar.IsSelected(i) = True Then
 
                         'Prüfen, ob die angeklickte Zeile bereits markiert ist...
-                        If x = i Then
+                        If Zeile = i Then
 
                             'Boolscher Selection auf True setzen...
                             selection = True
@@ -296,27 +296,27 @@ Partial Public Class frmHaushaltsbuch_40
                                 ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
                                 SelZeilen(UBound(SelZeilen)) = i
                             End If 'IsNothing(SelZeilen)
-                        End If 'x = i
+                        End If 'Zeile = i
                     End If 'grdAusVar.IsSelected(i) = True
                 Next 'i
 
                 'Falls noch nicht selektierte Zeile angeklickt wurde...
-                If selection = False And x > -1 Then
+                If selection = False And Zeile > -1 Then
 
                     'Array hochzählen bzw. initialisieren und Werte übergeben...
                     If IsNothing(SelZeilen) Then
                         ReDim SelZeilen(0)
-                        SelZeilen(0) = x
+                        SelZeilen(0) = Zeile
                     Else
                         ReDim Preserve SelZeilen(UBound(SelZeilen) + 1)
-                        SelZeilen(UBound(SelZeilen)) = x
+                        SelZeilen(UBound(SelZeilen)) = Zeile
                     End If 'IsNothing(SelZeilen)
 
                 End If 'selection = False
 
             End If 'TabelleAusgabenVar.Rows.Count > 0
 
-        End If 'e.Button = Windows.Forms.MouseButtons.Left And x > -1
+        End If 'e.Button = Windows.Forms.MouseButtons.Left And Zeile > -1
 
         'Funktion aufrufen, um nicht ausgewählte Zeilen zu deselektieren:
         Call Deselektiere_Grid("AusgabenVar")
@@ -540,7 +540,7 @@ Partial Public Class frmHaushaltsbuch_40
         Dim i As Integer
         Dim frm As New frmEintragAendern
 
-        Dim besserAnzahl As Integer = -1
+        Dim MarkierteZeile As Integer = -1
         Dim tmpZwischensumme As Single = 0
 
 
@@ -552,13 +552,13 @@ Partial Public Class frmHaushaltsbuch_40
 
                     ' Only the last marked row index is kept, and it serves only as a flag that
                     ' some row is marked; the dialog is not given the index.
-                    besserAnzahl = i
+                    MarkierteZeile = i
 
                 End If 'grdEin.IsSelected(i) = True
 
             Next i
 
-            If besserAnzahl > (-1) Then
+            If MarkierteZeile > (-1) Then
 
                 ' AktuelleTabelle names the table being edited for the whole time the modal dialog
                 ' is open.
@@ -624,7 +624,7 @@ Partial Public Class frmHaushaltsbuch_40
 
                 Call JahresUebersicht_Aktualisieren()
 
-            End If 'besserAnzahl > (-1)
+            End If 'MarkierteZeile > (-1)
 
         End If 'TabelleEinnahmen.Rows.Count > 0
 
@@ -666,7 +666,7 @@ Partial Public Class frmHaushaltsbuch_40
         Dim i As Integer
         Dim frm As New frmEintragAendern
 
-        Dim besserAnzahl As Integer = -1
+        Dim MarkierteZeile As Integer = -1
         Dim tmpZwischensumme As Single = 0
 
         If TabelleAusgabenFix.Rows.Count > 0 Then
@@ -675,13 +675,13 @@ Partial Public Class frmHaushaltsbuch_40
 
                 If grdAusFix.IsSelected(i) = True Then
 
-                    besserAnzahl = i
+                    MarkierteZeile = i
 
                 End If 'grdAusFix.IsSelected(i) = True
 
             Next i
 
-            If besserAnzahl > (-1) Then
+            If MarkierteZeile > (-1) Then
 
                 AktuelleTabelle = "AusgabenFix"
                 frm.ShowDialog()
@@ -744,7 +744,7 @@ Partial Public Class frmHaushaltsbuch_40
 
                 Call JahresUebersicht_Aktualisieren()
 
-            End If 'besserAnzahl > (-1)
+            End If 'MarkierteZeile > (-1)
 
         End If 'TabelleAusgabenFix.Rows.Count > 0
 
@@ -786,7 +786,7 @@ Partial Public Class frmHaushaltsbuch_40
         Dim i As Integer
         Dim frm As New frmEintragAendern
 
-        Dim besserAnzahl As Integer = -1
+        Dim MarkierteZeile As Integer = -1
         Dim tmpZwischensumme As Single = 0
 
         If TabelleAusgabenVar.Rows.Count > 0 Then
@@ -795,13 +795,13 @@ Partial Public Class frmHaushaltsbuch_40
 
                 If grdAusVar.IsSelected(i) = True Then
 
-                    besserAnzahl = i
+                    MarkierteZeile = i
 
                 End If 'grdAusVar.IsSelected(i) = True
 
             Next i
 
-            If besserAnzahl > (-1) Then
+            If MarkierteZeile > (-1) Then
 
                 AktuelleTabelle = "AusgabenVar"
                 frm.ShowDialog()
@@ -863,7 +863,7 @@ Partial Public Class frmHaushaltsbuch_40
 
                 Call JahresUebersicht_Aktualisieren()
 
-            End If 'besserAnzahl > (-1)
+            End If 'MarkierteZeile > (-1)
 
         End If 'TabelleAusgabenVar.Rows.Count > 0
 

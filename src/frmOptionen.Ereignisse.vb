@@ -12,204 +12,204 @@ Partial Public Class frmOptionen
 #Region "Kategorien"
     'Kategorienliste, Navigation
     Private Sub cmdKatAb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKatAb.Click
-        Dim TempUnterKat As Kateg
+        Dim TempKat As Kateg
         If lstKateg.SelectedIndex > -1 Then
-            Dim obj1, obj2, obj3, objueberein As Integer
-            objueberein = lstKateg.SelectedIndex
+            Dim i, SelIndex As Integer
+            SelIndex = lstKateg.SelectedIndex
             ' Only an entry above the last can move down. With 4 categories, indices 0 to 2
             ' qualify.
-            If lstKateg.Items.Count > 1 And objueberein <= lstKateg.Items.Count - 2 Then
+            If lstKateg.Items.Count > 1 And SelIndex <= lstKateg.Items.Count - 2 Then
                 If rdbEin.Checked Then
-                    TempUnterKat.Name = TempKategEin(objueberein).Name
+                    TempKat.Name = TempKategEin(SelIndex).Name
                     ' Swap the selected category with the one below in three passes: selected into
-                    ' TempUnterKat, next into selected, TempUnterKat into next. The whole
+                    ' TempKat, next into selected, TempKat into next. The whole
                     ' subcategory array is copied, including its "break" entry.
-                    For obj1 = 0 To UBound(TempKategEin(objueberein).UnterKateg)
-                        If obj1 = 0 Then
+                    For i = 0 To UBound(TempKategEin(SelIndex).UnterKateg)
+                        If i = 0 Then
                             ' ReDim without Preserve at step 0 discards the target's old entries,
                             ' so the target ends with the source's length. For example, a target
                             ' of 5 entries given a source of 3 ends with 3. DefWert is sized by
                             ' the UnterKateg bound, so each DefWert must be at least as long as
                             ' its UnterKateg.
-                            ReDim TempUnterKat.UnterKateg(0)
-                            ReDim TempUnterKat.DefWert(0)
+                            ReDim TempKat.UnterKateg(0)
+                            ReDim TempKat.DefWert(0)
                         Else
-                            ReDim Preserve TempUnterKat.UnterKateg(obj1)
-                            ReDim Preserve TempUnterKat.DefWert(obj1)
+                            ReDim Preserve TempKat.UnterKateg(i)
+                            ReDim Preserve TempKat.DefWert(i)
                         End If
-                        TempUnterKat.UnterKateg(obj1) = TempKategEin(objueberein).UnterKateg(obj1)
-                        TempUnterKat.DefWert(obj1) = TempKategEin(objueberein).DefWert(obj1)
-                    Next obj1
+                        TempKat.UnterKateg(i) = TempKategEin(SelIndex).UnterKateg(i)
+                        TempKat.DefWert(i) = TempKategEin(SelIndex).DefWert(i)
+                    Next i
 
-                    TempKategEin(objueberein).Name = TempKategEin(objueberein + 1).Name
+                    TempKategEin(SelIndex).Name = TempKategEin(SelIndex + 1).Name
 
-                    For obj2 = 0 To UBound(TempKategEin(objueberein + 1).UnterKateg)
-                        If obj2 = 0 Then
-                            ReDim TempKategEin(objueberein).UnterKateg(0)
-                            ReDim TempKategEin(objueberein).DefWert(0)
+                    For i = 0 To UBound(TempKategEin(SelIndex + 1).UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategEin(SelIndex).UnterKateg(0)
+                            ReDim TempKategEin(SelIndex).DefWert(0)
                         Else
-                            ReDim Preserve TempKategEin(objueberein).UnterKateg(obj2)
-                            ReDim Preserve TempKategEin(objueberein).DefWert(obj2)
+                            ReDim Preserve TempKategEin(SelIndex).UnterKateg(i)
+                            ReDim Preserve TempKategEin(SelIndex).DefWert(i)
                         End If
-                        TempKategEin(objueberein).UnterKateg(obj2) = TempKategEin(objueberein + 1).UnterKateg(obj2)
-                        TempKategEin(objueberein).DefWert(obj2) = TempKategEin(objueberein + 1).DefWert(obj2)
-                    Next obj2
+                        TempKategEin(SelIndex).UnterKateg(i) = TempKategEin(SelIndex + 1).UnterKateg(i)
+                        TempKategEin(SelIndex).DefWert(i) = TempKategEin(SelIndex + 1).DefWert(i)
+                    Next i
 
-                    TempKategEin(objueberein + 1).Name = TempUnterKat.Name
-                    For obj3 = 0 To UBound(TempUnterKat.UnterKateg)
-                        If obj3 = 0 Then
-                            ReDim TempKategEin(objueberein + 1).UnterKateg(0)
-                            ReDim TempKategEin(objueberein + 1).DefWert(0)
+                    TempKategEin(SelIndex + 1).Name = TempKat.Name
+                    For i = 0 To UBound(TempKat.UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategEin(SelIndex + 1).UnterKateg(0)
+                            ReDim TempKategEin(SelIndex + 1).DefWert(0)
                         Else
-                            ReDim Preserve TempKategEin(objueberein + 1).UnterKateg(obj3)
-                            ReDim Preserve TempKategEin(objueberein + 1).DefWert(obj3)
+                            ReDim Preserve TempKategEin(SelIndex + 1).UnterKateg(i)
+                            ReDim Preserve TempKategEin(SelIndex + 1).DefWert(i)
                         End If
-                        TempKategEin(objueberein + 1).UnterKateg(obj3) = TempUnterKat.UnterKateg(obj3)
-                        TempKategEin(objueberein + 1).DefWert(obj3) = TempUnterKat.DefWert(obj3)
-                    Next obj3
+                        TempKategEin(SelIndex + 1).UnterKateg(i) = TempKat.UnterKateg(i)
+                        TempKategEin(SelIndex + 1).DefWert(i) = TempKat.DefWert(i)
+                    Next i
 
                 ElseIf rdbAusFix.Checked Then
-                    TempUnterKat.Name = TempKategAusFix(objueberein).Name
-                    For obj1 = 0 To UBound(TempKategAusFix(objueberein).UnterKateg)
-                        If obj1 = 0 Then
-                            ReDim TempUnterKat.UnterKateg(0)
-                            ReDim TempUnterKat.DefWert(0)
+                    TempKat.Name = TempKategAusFix(SelIndex).Name
+                    For i = 0 To UBound(TempKategAusFix(SelIndex).UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKat.UnterKateg(0)
+                            ReDim TempKat.DefWert(0)
                         Else
-                            ReDim Preserve TempUnterKat.UnterKateg(obj1)
-                            ReDim Preserve TempUnterKat.DefWert(obj1)
+                            ReDim Preserve TempKat.UnterKateg(i)
+                            ReDim Preserve TempKat.DefWert(i)
                         End If
-                        TempUnterKat.UnterKateg(obj1) = TempKategAusFix(objueberein).UnterKateg(obj1)
-                        TempUnterKat.DefWert(obj1) = TempKategAusFix(objueberein).DefWert(obj1)
-                    Next obj1
+                        TempKat.UnterKateg(i) = TempKategAusFix(SelIndex).UnterKateg(i)
+                        TempKat.DefWert(i) = TempKategAusFix(SelIndex).DefWert(i)
+                    Next i
 
-                    TempKategAusFix(objueberein).Name = TempKategAusFix(objueberein + 1).Name
+                    TempKategAusFix(SelIndex).Name = TempKategAusFix(SelIndex + 1).Name
 
-                    For obj2 = 0 To UBound(TempKategAusFix(objueberein + 1).UnterKateg)
-                        If obj2 = 0 Then
-                            ReDim TempKategAusFix(objueberein).UnterKateg(0)
-                            ReDim TempKategAusFix(objueberein).DefWert(0)
+                    For i = 0 To UBound(TempKategAusFix(SelIndex + 1).UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategAusFix(SelIndex).UnterKateg(0)
+                            ReDim TempKategAusFix(SelIndex).DefWert(0)
                         Else
-                            ReDim Preserve TempKategAusFix(objueberein).UnterKateg(obj2)
-                            ReDim Preserve TempKategAusFix(objueberein).DefWert(obj2)
+                            ReDim Preserve TempKategAusFix(SelIndex).UnterKateg(i)
+                            ReDim Preserve TempKategAusFix(SelIndex).DefWert(i)
                         End If
-                        TempKategAusFix(objueberein).UnterKateg(obj2) = TempKategAusFix(objueberein + 1).UnterKateg(obj2)
-                        TempKategAusFix(objueberein).DefWert(obj2) = TempKategAusFix(objueberein + 1).DefWert(obj2)
-                    Next obj2
+                        TempKategAusFix(SelIndex).UnterKateg(i) = TempKategAusFix(SelIndex + 1).UnterKateg(i)
+                        TempKategAusFix(SelIndex).DefWert(i) = TempKategAusFix(SelIndex + 1).DefWert(i)
+                    Next i
 
-                    TempKategAusFix(objueberein + 1).Name = TempUnterKat.Name
-                    For obj3 = 0 To UBound(TempUnterKat.UnterKateg)
-                        If obj3 = 0 Then
-                            ReDim TempKategAusFix(objueberein + 1).UnterKateg(0)
-                            ReDim TempKategAusFix(objueberein + 1).DefWert(0)
+                    TempKategAusFix(SelIndex + 1).Name = TempKat.Name
+                    For i = 0 To UBound(TempKat.UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategAusFix(SelIndex + 1).UnterKateg(0)
+                            ReDim TempKategAusFix(SelIndex + 1).DefWert(0)
                         Else
-                            ReDim Preserve TempKategAusFix(objueberein + 1).UnterKateg(obj3)
-                            ReDim Preserve TempKategAusFix(objueberein + 1).DefWert(obj3)
+                            ReDim Preserve TempKategAusFix(SelIndex + 1).UnterKateg(i)
+                            ReDim Preserve TempKategAusFix(SelIndex + 1).DefWert(i)
                         End If
-                        TempKategAusFix(objueberein + 1).UnterKateg(obj3) = TempUnterKat.UnterKateg(obj3)
-                        TempKategAusFix(objueberein + 1).DefWert(obj3) = TempUnterKat.DefWert(obj3)
-                    Next obj3
+                        TempKategAusFix(SelIndex + 1).UnterKateg(i) = TempKat.UnterKateg(i)
+                        TempKategAusFix(SelIndex + 1).DefWert(i) = TempKat.DefWert(i)
+                    Next i
 
                 ElseIf rdbAusVar.Checked Then
-                    TempUnterKat.Name = TempKategAusVar(objueberein).Name
-                    For obj1 = 0 To UBound(TempKategAusVar(objueberein).UnterKateg)
-                        If obj1 = 0 Then
-                            ReDim TempUnterKat.UnterKateg(0)
-                            ReDim TempUnterKat.DefWert(0)
+                    TempKat.Name = TempKategAusVar(SelIndex).Name
+                    For i = 0 To UBound(TempKategAusVar(SelIndex).UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKat.UnterKateg(0)
+                            ReDim TempKat.DefWert(0)
                         Else
-                            ReDim Preserve TempUnterKat.UnterKateg(obj1)
-                            ReDim Preserve TempUnterKat.DefWert(obj1)
+                            ReDim Preserve TempKat.UnterKateg(i)
+                            ReDim Preserve TempKat.DefWert(i)
                         End If
-                        TempUnterKat.UnterKateg(obj1) = TempKategAusVar(objueberein).UnterKateg(obj1)
-                        TempUnterKat.DefWert(obj1) = TempKategAusVar(objueberein).DefWert(obj1)
-                    Next obj1
+                        TempKat.UnterKateg(i) = TempKategAusVar(SelIndex).UnterKateg(i)
+                        TempKat.DefWert(i) = TempKategAusVar(SelIndex).DefWert(i)
+                    Next i
 
-                    TempKategAusVar(objueberein).Name = TempKategAusVar(objueberein + 1).Name
+                    TempKategAusVar(SelIndex).Name = TempKategAusVar(SelIndex + 1).Name
 
-                    For obj2 = 0 To UBound(TempKategAusVar(objueberein + 1).UnterKateg)
-                        If obj2 = 0 Then
-                            ReDim TempKategAusVar(objueberein).UnterKateg(0)
-                            ReDim TempKategAusVar(objueberein).DefWert(0)
+                    For i = 0 To UBound(TempKategAusVar(SelIndex + 1).UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategAusVar(SelIndex).UnterKateg(0)
+                            ReDim TempKategAusVar(SelIndex).DefWert(0)
                         Else
-                            ReDim Preserve TempKategAusVar(objueberein).UnterKateg(obj2)
-                            ReDim Preserve TempKategAusVar(objueberein).DefWert(obj2)
+                            ReDim Preserve TempKategAusVar(SelIndex).UnterKateg(i)
+                            ReDim Preserve TempKategAusVar(SelIndex).DefWert(i)
                         End If
-                        TempKategAusVar(objueberein).UnterKateg(obj2) = TempKategAusVar(objueberein + 1).UnterKateg(obj2)
-                        TempKategAusVar(objueberein).DefWert(obj2) = TempKategAusVar(objueberein + 1).DefWert(obj2)
-                    Next obj2
+                        TempKategAusVar(SelIndex).UnterKateg(i) = TempKategAusVar(SelIndex + 1).UnterKateg(i)
+                        TempKategAusVar(SelIndex).DefWert(i) = TempKategAusVar(SelIndex + 1).DefWert(i)
+                    Next i
 
-                    TempKategAusVar(objueberein + 1).Name = TempUnterKat.Name
-                    For obj3 = 0 To UBound(TempUnterKat.UnterKateg)
-                        If obj3 = 0 Then
-                            ReDim TempKategAusVar(objueberein + 1).UnterKateg(0)
-                            ReDim TempKategAusVar(objueberein + 1).DefWert(0)
+                    TempKategAusVar(SelIndex + 1).Name = TempKat.Name
+                    For i = 0 To UBound(TempKat.UnterKateg)
+                        If i = 0 Then
+                            ReDim TempKategAusVar(SelIndex + 1).UnterKateg(0)
+                            ReDim TempKategAusVar(SelIndex + 1).DefWert(0)
                         Else
-                            ReDim Preserve TempKategAusVar(objueberein + 1).UnterKateg(obj3)
-                            ReDim Preserve TempKategAusVar(objueberein + 1).DefWert(obj3)
+                            ReDim Preserve TempKategAusVar(SelIndex + 1).UnterKateg(i)
+                            ReDim Preserve TempKategAusVar(SelIndex + 1).DefWert(i)
                         End If
-                        TempKategAusVar(objueberein + 1).UnterKateg(obj3) = TempUnterKat.UnterKateg(obj3)
-                        TempKategAusVar(objueberein + 1).DefWert(obj3) = TempUnterKat.DefWert(obj3)
-                    Next obj3
+                        TempKategAusVar(SelIndex + 1).UnterKateg(i) = TempKat.UnterKateg(i)
+                        TempKategAusVar(SelIndex + 1).DefWert(i) = TempKat.DefWert(i)
+                    Next i
                 End If
                 ' Show_Kateg resets the selection to the first entry, so the moved category is
                 ' selected again at its new position afterwards.
                 Show_Kateg()
                 Show_UnterKat()
-                lstKateg.SelectedIndex = objueberein + 1
+                lstKateg.SelectedIndex = SelIndex + 1
             End If
         End If
         ' This runs after the category step. If a category moved, Show_UnterKat above has cleared
         ' lstUntKat, and clearing the items drops its selection.
         If lstUntKat.SelectedIndex > -1 Then
-            Dim ArrIndex, objueberein As Integer
-            objueberein = lstUntKat.SelectedIndex
-            If lstUntKat.Items.Count > 1 And objueberein <= lstUntKat.Items.Count - 2 Then
+            Dim ArrIndex, SelIndex As Integer
+            SelIndex = lstUntKat.SelectedIndex
+            If lstUntKat.Items.Count > 1 And SelIndex <= lstUntKat.Items.Count - 2 Then
                 If rdbEin.Checked Then
                     ' Swapping happens only when Get_Kateg_Von_UnterKateg returns an index above
                     ' -1. Otherwise the arrays and the list stay unchanged.
                     ArrIndex = Get_Kateg_Von_UnterKateg(TempKategEin)
                     If ArrIndex > -1 Then
-                        ReDim TempUnterKat.UnterKateg(0)
-                        ReDim TempUnterKat.DefWert(0)
+                        ReDim TempKat.UnterKateg(0)
+                        ReDim TempKat.DefWert(0)
 
-                        TempUnterKat.UnterKateg(0) = TempKategEin(ArrIndex).UnterKateg(objueberein)
-                        TempUnterKat.DefWert(0) = TempKategEin(ArrIndex).DefWert(objueberein)
+                        TempKat.UnterKateg(0) = TempKategEin(ArrIndex).UnterKateg(SelIndex)
+                        TempKat.DefWert(0) = TempKategEin(ArrIndex).DefWert(SelIndex)
                         ' Only this one entry and its default value trade places with the next.
                         ' The "break" entry sits after the last listed subcategory, so it never
-                        ' moves, because objueberein + 1 is at most the last listed index.
-                        TempKategEin(ArrIndex).UnterKateg(objueberein) = TempKategEin(ArrIndex).UnterKateg(objueberein + 1)
-                        TempKategEin(ArrIndex).DefWert(objueberein) = TempKategEin(ArrIndex).DefWert(objueberein + 1)
-                        TempKategEin(ArrIndex).UnterKateg(objueberein + 1) = TempUnterKat.UnterKateg(0)
-                        TempKategEin(ArrIndex).DefWert(objueberein + 1) = TempUnterKat.DefWert(0)
+                        ' moves, because SelIndex + 1 is at most the last listed index.
+                        TempKategEin(ArrIndex).UnterKateg(SelIndex) = TempKategEin(ArrIndex).UnterKateg(SelIndex + 1)
+                        TempKategEin(ArrIndex).DefWert(SelIndex) = TempKategEin(ArrIndex).DefWert(SelIndex + 1)
+                        TempKategEin(ArrIndex).UnterKateg(SelIndex + 1) = TempKat.UnterKateg(0)
+                        TempKategEin(ArrIndex).DefWert(SelIndex + 1) = TempKat.DefWert(0)
                     End If
                 ElseIf rdbAusFix.Checked Then
                     ArrIndex = Get_Kateg_Von_UnterKateg(TempKategAusFix)
                     If ArrIndex > -1 Then
-                        ReDim TempUnterKat.UnterKateg(0)
-                        ReDim TempUnterKat.DefWert(0)
+                        ReDim TempKat.UnterKateg(0)
+                        ReDim TempKat.DefWert(0)
 
-                        TempUnterKat.UnterKateg(0) = TempKategAusFix(ArrIndex).UnterKateg(objueberein)
-                        TempUnterKat.DefWert(0) = TempKategAusFix(ArrIndex).DefWert(objueberein)
-                        TempKategAusFix(ArrIndex).UnterKateg(objueberein) = TempKategAusFix(ArrIndex).UnterKateg(objueberein + 1)
-                        TempKategAusFix(ArrIndex).DefWert(objueberein) = TempKategAusFix(ArrIndex).DefWert(objueberein + 1)
-                        TempKategAusFix(ArrIndex).UnterKateg(objueberein + 1) = TempUnterKat.UnterKateg(0)
-                        TempKategAusFix(ArrIndex).DefWert(objueberein + 1) = TempUnterKat.DefWert(0)
+                        TempKat.UnterKateg(0) = TempKategAusFix(ArrIndex).UnterKateg(SelIndex)
+                        TempKat.DefWert(0) = TempKategAusFix(ArrIndex).DefWert(SelIndex)
+                        TempKategAusFix(ArrIndex).UnterKateg(SelIndex) = TempKategAusFix(ArrIndex).UnterKateg(SelIndex + 1)
+                        TempKategAusFix(ArrIndex).DefWert(SelIndex) = TempKategAusFix(ArrIndex).DefWert(SelIndex + 1)
+                        TempKategAusFix(ArrIndex).UnterKateg(SelIndex + 1) = TempKat.UnterKateg(0)
+                        TempKategAusFix(ArrIndex).DefWert(SelIndex + 1) = TempKat.DefWert(0)
                     End If
                 ElseIf rdbAusVar.Checked Then
                     ArrIndex = Get_Kateg_Von_UnterKateg(TempKategAusVar)
                     If ArrIndex > -1 Then
-                        ReDim TempUnterKat.UnterKateg(0)
-                        ReDim TempUnterKat.DefWert(0)
+                        ReDim TempKat.UnterKateg(0)
+                        ReDim TempKat.DefWert(0)
 
-                        TempUnterKat.UnterKateg(0) = TempKategAusVar(ArrIndex).UnterKateg(objueberein)
-                        TempUnterKat.DefWert(0) = TempKategAusVar(ArrIndex).DefWert(objueberein)
-                        TempKategAusVar(ArrIndex).UnterKateg(objueberein) = TempKategAusVar(ArrIndex).UnterKateg(objueberein + 1)
-                        TempKategAusVar(ArrIndex).DefWert(objueberein) = TempKategAusVar(ArrIndex).DefWert(objueberein + 1)
-                        TempKategAusVar(ArrIndex).UnterKateg(objueberein + 1) = TempUnterKat.UnterKateg(0)
-                        TempKategAusVar(ArrIndex).DefWert(objueberein + 1) = TempUnterKat.DefWert(0)
+                        TempKat.UnterKateg(0) = TempKategAusVar(ArrIndex).UnterKateg(SelIndex)
+                        TempKat.DefWert(0) = TempKategAusVar(ArrIndex).DefWert(SelIndex)
+                        TempKategAusVar(ArrIndex).UnterKateg(SelIndex) = TempKategAusVar(ArrIndex).UnterKateg(SelIndex + 1)
+                        TempKategAusVar(ArrIndex).DefWert(SelIndex) = TempKategAusVar(ArrIndex).DefWert(SelIndex + 1)
+                        TempKategAusVar(ArrIndex).UnterKateg(SelIndex + 1) = TempKat.UnterKateg(0)
+                        TempKategAusVar(ArrIndex).DefWert(SelIndex + 1) = TempKat.DefWert(0)
                     End If
                 End If
                 Show_UnterKat()
-                lstUntKat.SelectedIndex = objueberein + 1
+                lstUntKat.SelectedIndex = SelIndex + 1
             End If
         End If
     End Sub
@@ -221,20 +221,20 @@ Partial Public Class frmOptionen
         '           geschoben, danach wird der verschobene Eintrag wieder gewählt.
         '  Programm: Haushaltsbuch 4.0 NetBook
         '–––––––––––––––––––––––––––––––––––––––––––––
-        Dim objueberein As Integer
+        Dim SelIndex As Integer
         If lstKateg.SelectedIndex > 0 Then
-            objueberein = lstKateg.SelectedIndex
-            lstKateg.SelectedIndex = objueberein - 1
+            SelIndex = lstKateg.SelectedIndex
+            lstKateg.SelectedIndex = SelIndex - 1
             Call cmdKatAb_Click(sender, e)
-            lstKateg.SelectedIndex = objueberein - 1
+            lstKateg.SelectedIndex = SelIndex - 1
         End If
         ' Nach dem Verschieben einer Kategorie ist lstUntKat leer, hier geht es nur um Unterkategorien
         If lstUntKat.SelectedIndex > 0 Then
-            objueberein = lstUntKat.SelectedIndex
+            SelIndex = lstUntKat.SelectedIndex
             lstKateg.SelectedIndex = -1
-            lstUntKat.SelectedIndex = objueberein - 1
+            lstUntKat.SelectedIndex = SelIndex - 1
             Call cmdKatAb_Click(sender, e)
-            lstUntKat.SelectedIndex = objueberein - 1
+            lstUntKat.SelectedIndex = SelIndex - 1
         End If
     End Sub
 
@@ -256,26 +256,26 @@ Partial Public Class frmOptionen
         '           rückt mit UnterKateg mit. Geht die letzte Kategorie, wird Kat Nothing.
         '  Programm: Haushaltsbuch 4.0 NetBook
         '–––––––––––––––––––––––––––––––––––––––––––––
-        Dim obj, obj1 As Integer
+        Dim SelIndex, i As Integer
         If lstKateg.SelectedIndex > -1 Then
-            obj = lstKateg.SelectedIndex
+            SelIndex = lstKateg.SelectedIndex
             If UBound(Kat) = 0 Then
                 Kat = Nothing
             Else
-                For obj1 = obj To UBound(Kat) - 1
-                    Kat(obj1) = Kat(obj1 + 1)
-                Next obj1
+                For i = SelIndex To UBound(Kat) - 1
+                    Kat(i) = Kat(i + 1)
+                Next i
                 ReDim Preserve Kat(UBound(Kat) - 1)
             End If
             Call Show_Kateg()
             Call Show_UnterKat()
         ElseIf lstUntKat.SelectedIndex > -1 Then
             ' IndexKateg ist die Kategorie, deren Unterkategorien lstUntKat zeigt
-            obj = lstUntKat.SelectedIndex
-            For obj1 = obj To UBound(Kat(IndexKateg).UnterKateg) - 1
-                Kat(IndexKateg).UnterKateg(obj1) = Kat(IndexKateg).UnterKateg(obj1 + 1)
-                Kat(IndexKateg).DefWert(obj1) = Kat(IndexKateg).DefWert(obj1 + 1)
-            Next obj1
+            SelIndex = lstUntKat.SelectedIndex
+            For i = SelIndex To UBound(Kat(IndexKateg).UnterKateg) - 1
+                Kat(IndexKateg).UnterKateg(i) = Kat(IndexKateg).UnterKateg(i + 1)
+                Kat(IndexKateg).DefWert(i) = Kat(IndexKateg).DefWert(i + 1)
+            Next i
             ReDim Preserve Kat(IndexKateg).UnterKateg(UBound(Kat(IndexKateg).UnterKateg) - 1)
             ReDim Preserve Kat(IndexKateg).DefWert(UBound(Kat(IndexKateg).UnterKateg))
             Call Show_UnterKat()
@@ -287,13 +287,13 @@ Partial Public Class frmOptionen
     'Währungssteuerung
     Private Sub cmbWaehrStdWaehr_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbWaehrStdWaehr.SelectedIndexChanged
         TempStandardEinst.StWaehrung.Name = cmbWaehrStdWaehr.Text
-        Dim obj1 As Integer
+        Dim i As Integer
         ' Faktor and Datum are taken from the currency with the chosen name. If no name matches,
         ' they keep their previous values under the new name.
-        For obj1 = 0 To UBound(TempWaehrung)
-            If TempStandardEinst.StWaehrung.Name = TempWaehrung(obj1).Name Then
-                TempStandardEinst.StWaehrung.Faktor = TempWaehrung(obj1).Faktor
-                TempStandardEinst.StWaehrung.Datum = TempWaehrung(obj1).Datum
+        For i = 0 To UBound(TempWaehrung)
+            If TempStandardEinst.StWaehrung.Name = TempWaehrung(i).Name Then
+                TempStandardEinst.StWaehrung.Faktor = TempWaehrung(i).Faktor
+                TempStandardEinst.StWaehrung.Datum = TempWaehrung(i).Datum
             End If
         Next
     End Sub
@@ -332,16 +332,16 @@ Partial Public Class frmOptionen
             Exit Sub
         End If
         Dim boolWaehrBe As Boolean = False
-        Dim obj1 As Integer
-        For obj1 = 0 To UBound(TempWaehrung)
+        Dim i As Integer
+        For i = 0 To UBound(TempWaehrung)
             ' A name that already exists updates its rate and date instead of adding a duplicate.
-            If TempWaehrung(obj1).Name = txtWaehrName.Text Then
-                TempWaehrung(obj1).Faktor = txtWaehrFaktor.Text
-                TempWaehrung(obj1).Datum = Today.Date
+            If TempWaehrung(i).Name = txtWaehrName.Text Then
+                TempWaehrung(i).Faktor = txtWaehrFaktor.Text
+                TempWaehrung(i).Datum = Today.Date
                 boolWaehrBe = True
                 Exit For
             End If
-        Next obj1
+        Next i
         If boolWaehrBe = False Then
             ReDim Preserve TempWaehrung(UBound(TempWaehrung) + 1)
             TempWaehrung(UBound(TempWaehrung)).Name = txtWaehrName.Text
@@ -359,41 +359,41 @@ Partial Public Class frmOptionen
         txtWaehrFaktor.Text = ""
     End Sub
     Private Sub cmdWaehrEntf_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdWaehrEntf.Click
-        Dim obj As Integer = lstWaehrWaehr.SelectedIndex
+        Dim SelIndex As Integer = lstWaehrWaehr.SelectedIndex
         ' Index 0 is never removed, so TempWaehrung always keeps at least one element.
-        If obj > 0 Then
+        If SelIndex > 0 Then
             ' The default currency is matched by name, and it must stay in the list.
-            If TempWaehrung(obj).Name = TempStandardEinst.StWaehrung.Name Then
+            If TempWaehrung(SelIndex).Name = TempStandardEinst.StWaehrung.Name Then
                 MsgBox("Die Standardwährung kann nicht gelöscht werden!")
                 Exit Sub
             End If
             ' When the last entry is removed, the selection moves up to the new last entry.
-            If obj = UBound(TempWaehrung) Then
+            If SelIndex = UBound(TempWaehrung) Then
                 ReDim Preserve TempWaehrung(UBound(TempWaehrung) - 1)
                 Show_Waehr()
-                lstWaehrWaehr.SelectedIndex = obj - 1
+                lstWaehrWaehr.SelectedIndex = SelIndex - 1
             Else
-                Dim obj1 As Integer
+                Dim i As Integer
                 ' Later entries shift down one place. The same index then selects the currency
                 ' that followed the removed one.
-                For obj1 = obj To UBound(TempWaehrung) - 1
-                    TempWaehrung(obj1).Name = TempWaehrung(obj1 + 1).Name
-                    TempWaehrung(obj1).Faktor = TempWaehrung(obj1 + 1).Faktor
-                    TempWaehrung(obj1).Datum = TempWaehrung(obj1 + 1).Datum
-                Next obj1
+                For i = SelIndex To UBound(TempWaehrung) - 1
+                    TempWaehrung(i).Name = TempWaehrung(i + 1).Name
+                    TempWaehrung(i).Faktor = TempWaehrung(i + 1).Faktor
+                    TempWaehrung(i).Datum = TempWaehrung(i + 1).Datum
+                Next i
                 ReDim Preserve TempWaehrung(UBound(TempWaehrung) - 1)
                 Show_Waehr()
-                lstWaehrWaehr.SelectedIndex = obj
+                lstWaehrWaehr.SelectedIndex = SelIndex
             End If
         End If
     End Sub
     Private Sub txtWaehrFaktor_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWaehrFaktor.TextChanged
-        Dim obj As Integer
+        Dim Cursor As Integer
         ' The caret position is passed to Kontr_TextBox_Zahl and set back afterwards, so typing
         ' continues at the same place.
-        obj = txtWaehrFaktor.SelectionStart
-        Kontr_TextBox_Zahl(txtWaehrFaktor.Text, obj)
-        txtWaehrFaktor.SelectionStart = obj
+        Cursor = txtWaehrFaktor.SelectionStart
+        Kontr_TextBox_Zahl(txtWaehrFaktor.Text, Cursor)
+        txtWaehrFaktor.SelectionStart = Cursor
     End Sub
     Private Sub txtWaehrFaktor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrFaktor.KeyPress
         ' Enter in the rate field acts like the add button.
@@ -439,18 +439,18 @@ Partial Public Class frmOptionen
     End Sub
     Private Sub cmdPunkteEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPunkteEntfernen.Click
         If lstPunkteKonten.SelectedIndex > -1 Then
-            Dim obj As Integer
+            Dim Zeile As Integer
             ' The points list shows two lines per account, so list index i belongs to row i \ 2.
             ' For example, index 5 and index 4 both map to row 2. This holds only while
             ' Show_PunkteKonten writes two lines per row in Rows order.
             If Int(lstPunkteKonten.SelectedIndex / 2) - (lstPunkteKonten.SelectedIndex / 2) = 0 Then
-                obj = lstPunkteKonten.SelectedIndex / 2
+                Zeile = lstPunkteKonten.SelectedIndex / 2
             Else
-                obj = (lstPunkteKonten.SelectedIndex - 1) / 2
+                Zeile = (lstPunkteKonten.SelectedIndex - 1) / 2
             End If
             ' DataRow.Delete removes a row added since the last AcceptChanges outright. Any other
             ' row is only marked Deleted.
-            TempTabPunkte.Rows(obj).Delete()
+            TempTabPunkte.Rows(Zeile).Delete()
             Show_PunkteKonten()
         End If
     End Sub
@@ -468,47 +468,47 @@ Partial Public Class frmOptionen
 #End Region
 
     Private Sub Show_Kateg()
-        Dim obj1, obj2, obj3 As Integer
+        Dim i As Integer
         lstKateg.Items.Clear()
         ' If the array for the chosen kind is Nothing, the list stays empty and nothing is
         ' selected.
         If rdbEin.Checked And Not IsNothing(TempKategEin) Then
-            For obj1 = 0 To UBound(TempKategEin)
-                lstKateg.Items.Add(TempKategEin(obj1).Name)
-            Next obj1
+            For i = 0 To UBound(TempKategEin)
+                lstKateg.Items.Add(TempKategEin(i).Name)
+            Next i
         ElseIf rdbAusFix.Checked And Not IsNothing(TempKategAusFix) Then
-            For obj2 = 0 To UBound(TempKategAusFix)
-                lstKateg.Items.Add(TempKategAusFix(obj2).Name)
-            Next obj2
+            For i = 0 To UBound(TempKategAusFix)
+                lstKateg.Items.Add(TempKategAusFix(i).Name)
+            Next i
         ElseIf rdbAusVar.Checked And Not IsNothing(TempKategAusVar) Then
-            For obj3 = 0 To UBound(TempKategAusVar)
-                lstKateg.Items.Add(TempKategAusVar(obj3).Name)
-            Next obj3
+            For i = 0 To UBound(TempKategAusVar)
+                lstKateg.Items.Add(TempKategAusVar(i).Name)
+            Next i
         End If
         If lstKateg.Items.Count > 0 Then lstKateg.SelectedIndex = 0
     End Sub
 
     Private Sub Show_UnterKat()
-        Dim obj As Integer
+        Dim i As Integer
         lstUntKat.Items.Clear()
-        obj = 0
+        i = 0
         If rdbEin.Checked And Not IsNothing(TempKategEin) Then
             ' Subcategory arrays end with a "break" entry that is never shown. Without it this
             ' loop runs past the end of the array. IndexKateg must be set to a valid category
             ' before this is called.
-            Do Until TempKategEin(IndexKateg).UnterKateg(obj) = "break"
-                lstUntKat.Items.Add(TempKategEin(IndexKateg).UnterKateg(obj))
-                obj += 1
+            Do Until TempKategEin(IndexKateg).UnterKateg(i) = "break"
+                lstUntKat.Items.Add(TempKategEin(IndexKateg).UnterKateg(i))
+                i += 1
             Loop
         ElseIf rdbAusFix.Checked And Not IsNothing(TempKategAusFix) Then
-            Do Until TempKategAusFix(IndexKateg).UnterKateg(obj) = "break"
-                lstUntKat.Items.Add(TempKategAusFix(IndexKateg).UnterKateg(obj))
-                obj += 1
+            Do Until TempKategAusFix(IndexKateg).UnterKateg(i) = "break"
+                lstUntKat.Items.Add(TempKategAusFix(IndexKateg).UnterKateg(i))
+                i += 1
             Loop
         ElseIf rdbAusVar.Checked And Not IsNothing(TempKategAusVar) Then
-            Do Until TempKategAusVar(IndexKateg).UnterKateg(obj) = "break"
-                lstUntKat.Items.Add(TempKategAusVar(IndexKateg).UnterKateg(obj))
-                obj += 1
+            Do Until TempKategAusVar(IndexKateg).UnterKateg(i) = "break"
+                lstUntKat.Items.Add(TempKategAusVar(IndexKateg).UnterKateg(i))
+                i += 1
             Loop
         End If
     End Sub

@@ -287,30 +287,30 @@ Partial Public Class frmOptionen
         If lstUntKat.SelectedIndex > -1 Then
             If rdbEin.Checked = True Then
 
-                Dim ii1 As Integer
+                Dim ArrIndex As Integer
                 ' A negative result skips the subcategory sort entirely.
-                ii1 = Get_Kateg_Von_UnterKateg(TempKategEin)
-                If ii1 > -1 Then
+                ArrIndex = Get_Kateg_Von_UnterKateg(TempKategEin)
+                If ArrIndex > -1 Then
 
                     ' Only indices 0 to UBound - 1 are sorted, so the last subcategory never
                     ' moves. With UnterKateg(0..3), entries 0, 1 and 2 are ordered and entry 3
                     ' keeps its place. The guard "> 1" therefore means at least two sortable
                     ' entries: UBound 2 sorts entries 0 and 1.
-                    If UBound(TempKategEin(ii1).UnterKateg) > 1 Then
+                    If UBound(TempKategEin(ArrIndex).UnterKateg) > 1 Then
 
-                        For i = 0 To UBound(TempKategEin(ii1).UnterKateg) - 1
+                        For i = 0 To UBound(TempKategEin(ArrIndex).UnterKateg) - 1
                             ' The inner bound also stops at UBound - 1, so the last entry is never
                             ' compared. Both loop bounds must change together, or the last entry
                             ' would be swapped only from one side.
-                            For ii = i + 1 To UBound(TempKategEin(ii1).UnterKateg) - 1
+                            For ii = i + 1 To UBound(TempKategEin(ArrIndex).UnterKateg) - 1
 
                                 If SortUp = True Then
-                                    If StrComp(TempKategEin(ii1).UnterKateg(i), TempKategEin(ii1).UnterKateg(ii), CompareMethod.Text) > 0 Then
+                                    If StrComp(TempKategEin(ArrIndex).UnterKateg(i), TempKategEin(ArrIndex).UnterKateg(ii), CompareMethod.Text) > 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
                                 Else
-                                    If StrComp(TempKategEin(ii1).UnterKateg(i), TempKategEin(ii1).UnterKateg(ii), CompareMethod.Text) < 0 Then
+                                    If StrComp(TempKategEin(ArrIndex).UnterKateg(i), TempKategEin(ArrIndex).UnterKateg(ii), CompareMethod.Text) < 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
@@ -321,16 +321,16 @@ Partial Public Class frmOptionen
                                     ' subcategory and its default amount during the swap,
                                     ' replacing whatever the category swap left in it.
                                     ReDim Save.UnterKateg(0), Save.DefWert(0)
-                                    Save.UnterKateg(0) = TempKategEin(ii1).UnterKateg(i)
-                                    Save.DefWert(0) = TempKategEin(ii1).DefWert(i)
+                                    Save.UnterKateg(0) = TempKategEin(ArrIndex).UnterKateg(i)
+                                    Save.DefWert(0) = TempKategEin(ArrIndex).DefWert(i)
 
                                     ' Name and default amount move together. Swapping only one of
                                     ' the two would attach amounts to the wrong subcategory.
-                                    TempKategEin(ii1).UnterKateg(i) = TempKategEin(ii1).UnterKateg(ii)
-                                    TempKategEin(ii1).DefWert(i) = TempKategEin(ii1).DefWert(ii)
+                                    TempKategEin(ArrIndex).UnterKateg(i) = TempKategEin(ArrIndex).UnterKateg(ii)
+                                    TempKategEin(ArrIndex).DefWert(i) = TempKategEin(ArrIndex).DefWert(ii)
 
-                                    TempKategEin(ii1).UnterKateg(ii) = Save.UnterKateg(0)
-                                    TempKategEin(ii1).DefWert(ii) = Save.DefWert(0)
+                                    TempKategEin(ArrIndex).UnterKateg(ii) = Save.UnterKateg(0)
+                                    TempKategEin(ArrIndex).DefWert(ii) = Save.DefWert(0)
 
                                     ChangeOne = False
                                 End If
@@ -344,24 +344,24 @@ Partial Public Class frmOptionen
 
             ElseIf rdbAusFix.Checked = True Then
 
-                Dim ii1 As Integer
-                ii1 = Get_Kateg_Von_UnterKateg(TempKategAusFix)
-                If ii1 > -1 Then
+                Dim ArrIndex As Integer
+                ArrIndex = Get_Kateg_Von_UnterKateg(TempKategAusFix)
+                If ArrIndex > -1 Then
 
                     ' Same subcategory sort as the income branch, applied to the fixed-expense
                     ' array. Here too the last entry stays in place.
-                    If UBound(TempKategAusFix(ii1).UnterKateg) > 1 Then
+                    If UBound(TempKategAusFix(ArrIndex).UnterKateg) > 1 Then
 
-                        For i = 0 To UBound(TempKategAusFix(ii1).UnterKateg) - 1
-                            For ii = i + 1 To UBound(TempKategAusFix(ii1).UnterKateg) - 1
+                        For i = 0 To UBound(TempKategAusFix(ArrIndex).UnterKateg) - 1
+                            For ii = i + 1 To UBound(TempKategAusFix(ArrIndex).UnterKateg) - 1
 
                                 If SortUp = True Then
-                                    If StrComp(TempKategAusFix(ii1).UnterKateg(i), TempKategAusFix(ii1).UnterKateg(ii), CompareMethod.Text) > 0 Then
+                                    If StrComp(TempKategAusFix(ArrIndex).UnterKateg(i), TempKategAusFix(ArrIndex).UnterKateg(ii), CompareMethod.Text) > 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
                                 Else
-                                    If StrComp(TempKategAusFix(ii1).UnterKateg(i), TempKategAusFix(ii1).UnterKateg(ii), CompareMethod.Text) < 0 Then
+                                    If StrComp(TempKategAusFix(ArrIndex).UnterKateg(i), TempKategAusFix(ArrIndex).UnterKateg(ii), CompareMethod.Text) < 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
@@ -369,14 +369,14 @@ Partial Public Class frmOptionen
 
                                 If ChangeOne = True Then
                                     ReDim Save.UnterKateg(0), Save.DefWert(0)
-                                    Save.UnterKateg(0) = TempKategAusFix(ii1).UnterKateg(i)
-                                    Save.DefWert(0) = TempKategAusFix(ii1).DefWert(i)
+                                    Save.UnterKateg(0) = TempKategAusFix(ArrIndex).UnterKateg(i)
+                                    Save.DefWert(0) = TempKategAusFix(ArrIndex).DefWert(i)
 
-                                    TempKategAusFix(ii1).UnterKateg(i) = TempKategAusFix(ii1).UnterKateg(ii)
-                                    TempKategAusFix(ii1).DefWert(i) = TempKategAusFix(ii1).DefWert(ii)
+                                    TempKategAusFix(ArrIndex).UnterKateg(i) = TempKategAusFix(ArrIndex).UnterKateg(ii)
+                                    TempKategAusFix(ArrIndex).DefWert(i) = TempKategAusFix(ArrIndex).DefWert(ii)
 
-                                    TempKategAusFix(ii1).UnterKateg(ii) = Save.UnterKateg(0)
-                                    TempKategAusFix(ii1).DefWert(ii) = Save.DefWert(0)
+                                    TempKategAusFix(ArrIndex).UnterKateg(ii) = Save.UnterKateg(0)
+                                    TempKategAusFix(ArrIndex).DefWert(ii) = Save.DefWert(0)
 
                                     ChangeOne = False
                                 End If
@@ -390,24 +390,24 @@ Partial Public Class frmOptionen
 
             ElseIf rdbAusVar.Checked = True Then
 
-                Dim ii1 As Integer
-                ii1 = Get_Kateg_Von_UnterKateg(TempKategAusVar)
-                If ii1 > -1 Then
+                Dim ArrIndex As Integer
+                ArrIndex = Get_Kateg_Von_UnterKateg(TempKategAusVar)
+                If ArrIndex > -1 Then
 
                     ' Same subcategory sort as the income branch, applied to the variable-expense
                     ' array. Here too the last entry stays in place.
-                    If UBound(TempKategAusVar(ii1).UnterKateg) > 1 Then
+                    If UBound(TempKategAusVar(ArrIndex).UnterKateg) > 1 Then
 
-                        For i = 0 To UBound(TempKategAusVar(ii1).UnterKateg) - 1
-                            For ii = i + 1 To UBound(TempKategAusVar(ii1).UnterKateg) - 1
+                        For i = 0 To UBound(TempKategAusVar(ArrIndex).UnterKateg) - 1
+                            For ii = i + 1 To UBound(TempKategAusVar(ArrIndex).UnterKateg) - 1
 
                                 If SortUp = True Then
-                                    If StrComp(TempKategAusVar(ii1).UnterKateg(i), TempKategAusVar(ii1).UnterKateg(ii), CompareMethod.Text) > 0 Then
+                                    If StrComp(TempKategAusVar(ArrIndex).UnterKateg(i), TempKategAusVar(ArrIndex).UnterKateg(ii), CompareMethod.Text) > 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
                                 Else
-                                    If StrComp(TempKategAusVar(ii1).UnterKateg(i), TempKategAusVar(ii1).UnterKateg(ii), CompareMethod.Text) < 0 Then
+                                    If StrComp(TempKategAusVar(ArrIndex).UnterKateg(i), TempKategAusVar(ArrIndex).UnterKateg(ii), CompareMethod.Text) < 0 Then
                                         ChangeOne = True
                                         Change = ii
                                     End If
@@ -415,14 +415,14 @@ Partial Public Class frmOptionen
 
                                 If ChangeOne = True Then
                                     ReDim Save.UnterKateg(0), Save.DefWert(0)
-                                    Save.UnterKateg(0) = TempKategAusVar(ii1).UnterKateg(i)
-                                    Save.DefWert(0) = TempKategAusVar(ii1).DefWert(i)
+                                    Save.UnterKateg(0) = TempKategAusVar(ArrIndex).UnterKateg(i)
+                                    Save.DefWert(0) = TempKategAusVar(ArrIndex).DefWert(i)
 
-                                    TempKategAusVar(ii1).UnterKateg(i) = TempKategAusVar(ii1).UnterKateg(ii)
-                                    TempKategAusVar(ii1).DefWert(i) = TempKategAusVar(ii1).DefWert(ii)
+                                    TempKategAusVar(ArrIndex).UnterKateg(i) = TempKategAusVar(ArrIndex).UnterKateg(ii)
+                                    TempKategAusVar(ArrIndex).DefWert(i) = TempKategAusVar(ArrIndex).DefWert(ii)
 
-                                    TempKategAusVar(ii1).UnterKateg(ii) = Save.UnterKateg(0)
-                                    TempKategAusVar(ii1).DefWert(ii) = Save.DefWert(0)
+                                    TempKategAusVar(ArrIndex).UnterKateg(ii) = Save.UnterKateg(0)
+                                    TempKategAusVar(ArrIndex).DefWert(ii) = Save.DefWert(0)
 
                                     ChangeOne = False
                                 End If
