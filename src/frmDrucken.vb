@@ -1253,7 +1253,7 @@ Public Class frmDrucken
 		Dim GraphDaten(0) As Single
 		Dim Rahmen_Grafik As Rectangle
 		Dim SaeulenBreite As Single
-		Dim DataRowMaxHeight As Single
+		Dim BetragMax As Single
 		Dim Y_Legende As Single
 		Dim Balkenfarbe As New System.Drawing.SolidBrush(GrafikStandardEinstellungen.AusgMonSaeulenFarbe_1)
 		Dim GrafikFarben(9) As System.Drawing.Color
@@ -1333,9 +1333,9 @@ Public Class frmDrucken
 					Y_Legende = Rahmen_Grafik.Top + ZeilenAbstMittel
 					' Column heights are relative to the largest value, so the tallest column
 					' always reaches 75% of the frame height.
-					DataRowMaxHeight = GraphDaten(0)
+					BetragMax = GraphDaten(0)
 					For Tab = 0 To UBound(GraphDaten)
-						If GraphDaten(Tab) > DataRowMaxHeight Then DataRowMaxHeight = GraphDaten(Tab)
+						If GraphDaten(Tab) > BetragMax Then BetragMax = GraphDaten(Tab)
 					Next
 
 					For Tab = 0 To UBound(GraphName)
@@ -1344,9 +1344,9 @@ Public Class frmDrucken
 
 						'Graph balkendruck starten                  X_Start
 						X_Start = Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05 + 0.5 * SaeulenBreite + Tab * 1.5 * SaeulenBreite
-						Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-						Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
-						Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
+						Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75)
+						Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75))
+						Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75))
 						'WertText kurz/breit
 						If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
 							' The value label sits one text height above the column top.
@@ -1413,9 +1413,9 @@ Public Class frmDrucken
 					SaeulenBreite = Rahmen_Tabelle_SeiteX.Width * 0.6 / (UBound(GraphName) * 1.5 + 2)
 					If SummeAusgabenVar > 0 Then
 						Y_Legende = Rahmen_Grafik.Top + ZeilenAbstMittel
-						DataRowMaxHeight = GraphDaten(0)
+						BetragMax = GraphDaten(0)
 						For Tab = 0 To UBound(GraphDaten)
-							If GraphDaten(Tab) > DataRowMaxHeight Then DataRowMaxHeight = GraphDaten(Tab)
+							If GraphDaten(Tab) > BetragMax Then BetragMax = GraphDaten(Tab)
 						Next
 
 						For Tab = 0 To UBound(GraphName)
@@ -1424,9 +1424,9 @@ Public Class frmDrucken
 
 							'Graph balkendruck starten                  X_Start
 							X_Start = Rahmen_Grafik.Left + Rahmen_Grafik.Width * 0.05 + 0.5 * SaeulenBreite + Tab * 1.5 * SaeulenBreite
-							Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75)
-							Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
-							Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / DataRowMaxHeight * Rahmen_Grafik.Height * 0.75))
+							Y_Start = Rahmen_Grafik.Bottom - Rahmen_Grafik.Height * 0.1 - (GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75)
+							Graph.FillRectangle(Balkenfarbe, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75))
+							Graph.DrawRectangle(Pen_Schwarz, X_Start, Y_Start, SaeulenBreite, CSng(GraphDaten(Tab) / BetragMax * Rahmen_Grafik.Height * 0.75))
 							'WertText kurz/breit
 							If GrafikStandardEinstellungen.AusgWerteAnzeigen = True Then
 								Graph.DrawString(Format(GraphDaten(Tab), "0.00"), DruckFontMittel, Brush_Schwarz, X_Start, Y_Start - Graph.MeasureString("X", DruckFontMittel).Height)

@@ -9,8 +9,8 @@ Partial Public Class frmGrafik
         Dim Kategorie(), ErgProz(), ErgBez() As String
         Dim WertProz() As Single
         Dim i, j As Integer
-        Dim Zaehler As Single
-        Dim WertBez As String
+        Dim LegendeYPos As Single
+        Dim Text_Ueberschrift As String
         Dim WertMaxProz As Single
         Dim SummeFix, SummeVar As Single
         Dim RahmenStartLinks_Saeule, RahmenStartOben_Saeule As Single
@@ -83,31 +83,31 @@ Partial Public Class frmGrafik
             Select Case StandardEinstellungen.Sprache
 
                 Case "Deutsch"
-                    WertBez = "Ausgabenübersicht für " & MonthName(Datum.Month) & " " & Datum.Year
+                    Text_Ueberschrift = "Ausgabenübersicht für " & MonthName(Datum.Month) & " " & Datum.Year
 
                 Case "English"
-                    WertBez = "Overview of expenses for " & MonthName(Datum.Month) & " " & Datum.Year
+                    Text_Ueberschrift = "Overview of expenses for " & MonthName(Datum.Month) & " " & Datum.Year
 
                 Case Else
-                    WertBez = "Ausgabenübersicht für " & MonthName(Datum.Month) & " " & Datum.Year
+                    Text_Ueberschrift = "Ausgabenübersicht für " & MonthName(Datum.Month) & " " & Datum.Year
             End Select
         Else
             Select Case StandardEinstellungen.Sprache
 
                 Case "Deutsch"
-                    WertBez = "Ausgabenübersicht für " & Datum.Year
+                    Text_Ueberschrift = "Ausgabenübersicht für " & Datum.Year
 
                 Case "English"
-                    WertBez = "Overview of expenses for " & Datum.Year
+                    Text_Ueberschrift = "Overview of expenses for " & Datum.Year
 
                 Case Else
-                    WertBez = "Ausgabenübersicht für " & Datum.Year
+                    Text_Ueberschrift = "Ausgabenübersicht für " & Datum.Year
             End Select
         End If
 
         ' The title is only centred when Rahmen_Kopf starts at RandLinks, because the X offset
         ' uses RandLinks and not Rahmen_Kopf.Left.
-        Graph.DrawString(WertBez, DruckFontGross_Fett, Brush_Schwarz, RandLinks + Rahmen_Kopf.Width / 2 - Graph.MeasureString(WertBez, DruckFontGross_Fett).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - Graph.MeasureString(WertBez, DruckFontGross_Fett).Height / 2)
+        Graph.DrawString(Text_Ueberschrift, DruckFontGross_Fett, Brush_Schwarz, RandLinks + Rahmen_Kopf.Width / 2 - Graph.MeasureString(Text_Ueberschrift, DruckFontGross_Fett).Width / 2, Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - Graph.MeasureString(Text_Ueberschrift, DruckFontGross_Fett).Height / 2)
 
         '--- Säule ---------------------
 
@@ -132,7 +132,7 @@ Partial Public Class frmGrafik
 
         ' If the total is not positive, the fixed chart keeps only its heading and axis.
         If SummeFix > 0 Then
-            Zaehler = Rahmen_DiagrGross.Top + ZeilenAbstMittel
+            LegendeYPos = Rahmen_DiagrGross.Top + ZeilenAbstMittel
             ' Bars are scaled to the largest value, so the tallest bar is always 65% of half the
             ' frame height.
             WertMaxProz = WertProz(0)
@@ -162,29 +162,29 @@ Partial Public Class frmGrafik
 
                 ' Legend rows stop two line spacings before the middle of the frame. The bars
                 ' themselves are still drawn for every category.
-                If Zaehler < Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 - 2 * ZeilenAbstMittel Then
-                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
-                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                If LegendeYPos < Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 - 2 * ZeilenAbstMittel Then
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
                     ErgProz(0) = Kategorie(i) + ": "
                     ' The share is this value against the table total. Example: 150 of 600 gives
                     ' "25.0%".
                     ErgProz(1) = Format(WertProz(i) / SummeFix * 100, "0.0") + "%"
-                    Graph.DrawString(ErgProz(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.05 + Rahmen_DiagrGross.Width * 0.03, Zaehler)
+                    Graph.DrawString(ErgProz(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.05 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                     ' The brush colour is set back at the start of each pass, so turning it white
                     ' here does not leak into the next bar.
                     SaeulenBrush.Color = System.Drawing.Color.White
                     ' The white box covers any part of a long category name that runs into the
                     ' percent column.
-                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
-                    Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
+                    Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, LegendeYPos)
 
-                    Zaehler = Zaehler + Rahmen_DiagrGross.Height * 0.04
+                    LegendeYPos = LegendeYPos + Rahmen_DiagrGross.Height * 0.04
 
                 Else
                     ' The "...and more..." line is written only once, at the first row that no
                     ' longer fits.
                     If LegendeEingetragen = False Then
-                        Graph.DrawString(ErgBez(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.08, Zaehler)
+                        Graph.DrawString(ErgBez(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.08, LegendeYPos)
                         LegendeEingetragen = True
                     End If
                 End If
@@ -217,7 +217,7 @@ Partial Public Class frmGrafik
             ' skipped.
             j = 0
             LegendeEingetragen = False
-            Zaehler = Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 + ZeilenAbstMittel
+            LegendeYPos = Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2 + ZeilenAbstMittel
             WertMaxProz = WertProz(0)
             For i = 0 To UBound(WertProz)
                 If WertProz(i) > WertMaxProz Then
@@ -244,20 +244,20 @@ Partial Public Class frmGrafik
 
                 ' Legend rows for the lower chart may run down to two line spacings above the
                 ' bottom of the frame.
-                If Zaehler < Rahmen_DiagrGross.Bottom - 2 * ZeilenAbstMittel Then
-                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
-                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                If LegendeYPos < Rahmen_DiagrGross.Bottom - 2 * ZeilenAbstMittel Then
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.01), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
                     ErgProz(0) = Kategorie(i) + ": "
                     ErgProz(1) = Format(WertProz(i) / SummeVar * 100, "0.0") + "%"
-                    Graph.DrawString(ErgProz(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.05 + Rahmen_DiagrGross.Width * 0.03, Zaehler)
+                    Graph.DrawString(ErgProz(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.05 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                     SaeulenBrush.Color = System.Drawing.Color.White
-                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), Zaehler, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
-                    Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, Zaehler)
+                    Graph.FillRectangle(SaeulenBrush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.075), Graph.MeasureString("X", DruckFontMittel).Height)
+                    Graph.DrawString(ErgProz(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.08, LegendeYPos)
 
-                    Zaehler = Zaehler + Rahmen_DiagrGross.Height * 0.04
+                    LegendeYPos = LegendeYPos + Rahmen_DiagrGross.Height * 0.04
                 Else
                     If LegendeEingetragen = False Then
-                        Graph.DrawString(ErgBez(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.08, Zaehler)
+                        Graph.DrawString(ErgBez(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.65 + Rahmen_DiagrGross.Width * 0.08, LegendeYPos)
                         LegendeEingetragen = True
                     End If
                 End If

@@ -11,7 +11,7 @@ Partial Public Class frmGrafik
         Dim SumArray(0) As Single
         Dim KatArray(0) As String
 
-        Dim ZeilenText As Single
+        Dim LegendeYPos As Single
 
         Dim DiagrBeg As Single
         Dim DiagrMax As Single
@@ -30,7 +30,7 @@ Partial Public Class frmGrafik
         ' start.
         Dim Farben(9) As Color
 
-        Dim ColorWechsel As Boolean
+        Dim LegendeEingetragen As Boolean
         Brush = New SolidBrush(GrafikStandardEinstellungen.AusgMonSaeulenFarbe_1)
 
         ' The month and year views differ only in colour set, heading and source tables.
@@ -124,7 +124,7 @@ Partial Public Class frmGrafik
         ' caption is drawn and the pie is left out.
         If GesamtBetrag > 0 Then
             DiagrBeg = 0
-            ZeilenText = Rahmen_DiagrGross.Top + ZeilenAbstMittel 'ZeilenAbstMittel dienen als Hilfsmittel um einen gewissen Abstand zum Rahmenrand zu bekommen
+            LegendeYPos = Rahmen_DiagrGross.Top + ZeilenAbstMittel 'ZeilenAbstMittel dienen als Hilfsmittel um einen gewissen Abstand zum Rahmenrand zu bekommen
 
             For DL = 0 To UBound(KatArray)
 
@@ -148,10 +148,10 @@ Partial Public Class frmGrafik
 
                 ' The legend stops two line spacings above the middle so it cannot run into the
                 ' variable half. Slices are still drawn for the rows that do not fit.
-                If ZeilenText < Rahmen_DiagrGross.Top + (Rahmen_DiagrGross.Height / 2) - 2 * ZeilenAbstMittel Then
+                If LegendeYPos < Rahmen_DiagrGross.Top + (Rahmen_DiagrGross.Height / 2) - 2 * ZeilenAbstMittel Then
 
-                    Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
-                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
 
                     Prozent(0) = KatArray(DL) & ": "
 
@@ -163,33 +163,33 @@ Partial Public Class frmGrafik
 
                         ' The name is drawn first and the white box after it. The box covers any
                         ' part of a long name that runs into the value column.
-                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                         Brush.Color = Color.White
-                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
+                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
                         ' Right-aligns the amount to end 0.12 of the width from the right edge.
                         ' The percent in brackets starts at 0.10, just after it.
-                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.12 - Graph.MeasureString(Prozent(1), DruckFontMittel).Width, ZeilenText)
-                        Graph.DrawString("(" & Prozent(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.1, ZeilenText)
+                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.12 - Graph.MeasureString(Prozent(1), DruckFontMittel).Width, LegendeYPos)
+                        Graph.DrawString("(" & Prozent(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.1, LegendeYPos)
 
                     Else
 
                         Prozent(1) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                         Brush.Color = Color.White
-                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
-                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, ZeilenText)
+                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
+                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, LegendeYPos)
 
                     End If
 
                     ' Each legend row moves down 4% of the frame height, whatever the font size.
-                    ZeilenText = ZeilenText + Rahmen_DiagrGross.Height * 0.04
+                    LegendeYPos = LegendeYPos + Rahmen_DiagrGross.Height * 0.04
                 Else
-                    ' ColorWechsel makes sure the "and more" line is printed only once, at the
+                    ' LegendeEingetragen makes sure the "and more" line is printed only once, at the
                     ' first row that does not fit.
-                    If ColorWechsel = False Then
-                        Graph.DrawString(Text(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.045 + Rahmen_DiagrGross.Width * 0.015, ZeilenText)
-                        ColorWechsel = True
+                    If LegendeEingetragen = False Then
+                        Graph.DrawString(Text(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.045 + Rahmen_DiagrGross.Width * 0.015, LegendeYPos)
+                        LegendeEingetragen = True
                     End If
                 End If
                 DiagrBeg = DiagrMax
@@ -218,8 +218,8 @@ Partial Public Class frmGrafik
             DiagrBeg = 0
             ' The colour index and the overflow flag are reset, so the variable legend starts
             ' again with the first colour and can show its own "and more" line.
-            j = 0 : ColorWechsel = False
-            ZeilenText = (Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2) + ZeilenAbstMittel 'ZeilenAbstMittel dienen als Hilfsmittel um einen gewissen Abstand zum Rahmenrand zu bekommen
+            j = 0 : LegendeEingetragen = False
+            LegendeYPos = (Rahmen_DiagrGross.Top + Rahmen_DiagrGross.Height / 2) + ZeilenAbstMittel 'ZeilenAbstMittel dienen als Hilfsmittel um einen gewissen Abstand zum Rahmenrand zu bekommen
 
             For DL = 0 To UBound(KatArray)
 
@@ -235,10 +235,10 @@ Partial Public Class frmGrafik
 
                 ' The lower legend may run down to two line spacings above the frame's bottom
                 ' edge.
-                If ZeilenText < Rahmen_DiagrGross.Bottom - 2 * ZeilenAbstMittel Then
+                If LegendeYPos < Rahmen_DiagrGross.Bottom - 2 * ZeilenAbstMittel Then
 
-                    Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
-                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
+                    Graph.DrawRectangle(Pen_Schwarz, CSng(Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.05), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.04), CSng(Rahmen_DiagrGross.Height * 0.015))
 
                     Prozent(0) = KatArray(DL) & ": "
 
@@ -247,29 +247,29 @@ Partial Public Class frmGrafik
                         Prozent(1) = Format(SumArray(DL), "0.00") & " " & StandardEinstellungen.StWaehrung.Name
                         Prozent(2) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                         Brush.Color = Color.White
-                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
-                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.12 - Graph.MeasureString(Prozent(1), DruckFontMittel).Width, ZeilenText)
-                        Graph.DrawString("(" & Prozent(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.1, ZeilenText)
+                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.24), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.235), Graph.MeasureString("X", DruckFontMittel).Height)
+                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.12 - Graph.MeasureString(Prozent(1), DruckFontMittel).Width, LegendeYPos)
+                        Graph.DrawString("(" & Prozent(2) & ")", DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.1, LegendeYPos)
 
                     Else
 
                         Prozent(1) = Format((SumArray(DL) / GesamtBetrag) * 100, "0.0") & "%"
 
-                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, ZeilenText)
+                        Graph.DrawString(Prozent(0), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.09 + Rahmen_DiagrGross.Width * 0.03, LegendeYPos)
                         Brush.Color = Color.White
-                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), ZeilenText, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
-                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, ZeilenText)
+                        Graph.FillRectangle(Brush, CSng(Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15), LegendeYPos, CSng(Rahmen_DiagrGross.Width * 0.145), Graph.MeasureString("X", DruckFontMittel).Height)
+                        Graph.DrawString(Prozent(1), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Right - Rahmen_DiagrGross.Width * 0.15, LegendeYPos)
 
                     End If
 
-                    ZeilenText = ZeilenText + Rahmen_DiagrGross.Height * 0.04
+                    LegendeYPos = LegendeYPos + Rahmen_DiagrGross.Height * 0.04
 
                 Else
-                    If ColorWechsel = False Then
-                        Graph.DrawString(Text(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.045 + Rahmen_DiagrGross.Width * 0.015, ZeilenText)
-                        ColorWechsel = True
+                    If LegendeEingetragen = False Then
+                        Graph.DrawString(Text(2), DruckFontMittel, Brush_Schwarz, Rahmen_DiagrGross.Left + Rahmen_DiagrGross.Width * 0.07 + Rahmen_DiagrGross.Height * 0.325 + Rahmen_DiagrGross.Width * 0.045 + Rahmen_DiagrGross.Width * 0.015, LegendeYPos)
+                        LegendeEingetragen = True
                     End If
                 End If
 

@@ -23,10 +23,10 @@ Partial Public Class frmGrafik
         Dim BrushVariabel As New SolidBrush(GrafikStandardEinstellungen.EntwFarbe_1)
         Dim PenVariabel As New Pen(Color.Black)
         Dim BetragMax As Single
-        Dim BetragUeberschrift1 As String
-        Dim BetragUeberschrift2 As Single
-        Dim PosAlpha As Single
-        Dim PosNum As Single
+        Dim Text_Ueberschrift As String
+        Dim MaxY As Single
+        Dim PosX As Single
+        Dim PosY As Single
 
         ' The 12 months span 86 % of the frame width in 11 equal gaps, from 9 % to 95 %. Example:
         ' width 1000 gives a step of about 78.2, so January sits at Left + 90 and December at Left
@@ -103,36 +103,36 @@ Partial Public Class frmGrafik
         If TabName = "Einnahmen" Then
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"
-                    BetragUeberschrift1 = "Jährliche Entwicklung der Einnahmen für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der Einnahmen für " & CStr(Datum.Year)
                 Case "English"
-                    BetragUeberschrift1 = "Yearly development of income for " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Yearly development of income for " & CStr(Datum.Year)
                 Case Else
-                    BetragUeberschrift1 = "Jährliche Entwicklung der Einnahmen für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der Einnahmen für " & CStr(Datum.Year)
             End Select
         ElseIf TabName = "AusgabenFix" Then
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"
-                    BetragUeberschrift1 = "Jährliche Entwicklung der fixen Ausgaben für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der fixen Ausgaben für " & CStr(Datum.Year)
                 Case "English"
-                    BetragUeberschrift1 = "Yearly development of fix expenses for " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Yearly development of fix expenses for " & CStr(Datum.Year)
                 Case Else
-                    BetragUeberschrift1 = "Jährliche Entwicklung der fixen Ausgaben für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der fixen Ausgaben für " & CStr(Datum.Year)
             End Select
         Else
             Select Case StandardEinstellungen.Sprache
                 Case "Deutsch"
-                    BetragUeberschrift1 = "Jährliche Entwicklung der variablen Ausgaben für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der variablen Ausgaben für " & CStr(Datum.Year)
                 Case "English"
-                    BetragUeberschrift1 = "Yearly development of variable expenses for " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Yearly development of variable expenses for " & CStr(Datum.Year)
                 Case Else
-                    BetragUeberschrift1 = "Jährliche Entwicklung der variablen Ausgaben für " & CStr(Datum.Year)
+                    Text_Ueberschrift = "Jährliche Entwicklung der variablen Ausgaben für " & CStr(Datum.Year)
             End Select
         End If
 
 
         ' Centred by subtracting half of the measured text width and height from the centre of the
         ' header.
-        Graph.DrawString(BetragUeberschrift1, DruckFontGross_Fett, Brush_Schwarz, CSng(RandLinks + Rahmen_Kopf.Width / 2 - Graph.MeasureString(BetragUeberschrift1, DruckFontGross_Fett).Width / 2), CSng(Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - Graph.MeasureString(BetragUeberschrift1, DruckFontGross_Fett).Height / 2))
+        Graph.DrawString(Text_Ueberschrift, DruckFontGross_Fett, Brush_Schwarz, CSng(RandLinks + Rahmen_Kopf.Width / 2 - Graph.MeasureString(Text_Ueberschrift, DruckFontGross_Fett).Width / 2), CSng(Rahmen_Kopf.Top + Rahmen_Kopf.Height / 2 - Graph.MeasureString(Text_Ueberschrift, DruckFontGross_Fett).Height / 2))
 
         Graph.DrawRectangle(Pen_Schwarz, Rahmen_DiagrKlein)
         Graph.DrawRectangle(Pen_Schwarz, Rahmen_Zusammenfassung)
@@ -183,33 +183,33 @@ Partial Public Class frmGrafik
 
 
         'Nun kommen die Monate
-        PosAlpha = CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.09)
-        Graph.DrawString(Monat(0), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(1), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(2), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(3), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(4), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(5), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(6), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(7), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(8), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(9), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(10), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
-        PosAlpha += SchrittX
-        Graph.DrawString(Monat(11), DruckFontMittel, Brush_Schwarz, PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX = CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.09)
+        Graph.DrawString(Monat(0), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(1), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(2), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(3), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(4), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(5), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(6), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(7), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(8), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(9), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(10), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
+        PosX += SchrittX
+        Graph.DrawString(Monat(11), DruckFontMittel, Brush_Schwarz, PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.92))
 
         ' With no positive amount in a checked category, only the frame, axes and month labels are
-        ' printed. Leaving here also keeps BetragUeberschrift2 from being 0 in the divisions
+        ' printed. Leaving here also keeps MaxY from being 0 in the divisions
         ' below.
         If BetragMax = 0 Then BrushVariabel.Dispose() : PenVariabel.Dispose() : Exit Sub
 
@@ -217,83 +217,83 @@ Partial Public Class frmGrafik
 
         ' Nun kommt der Max-Wert
         If BetragMax < 1 Then
-            BetragUeberschrift2 = 1
+            MaxY = 1
             Skaliere_Drucken_Diagramm_Y(Graph, 1, 5)
         ElseIf BetragMax >= 1 And BetragMax < 5 Then
-            BetragUeberschrift2 = 5
+            MaxY = 5
             Skaliere_Drucken_Diagramm_Y(Graph, 5, 5)
         ElseIf BetragMax >= 5 And BetragMax < 10 Then
-            BetragUeberschrift2 = 10
+            MaxY = 10
             Skaliere_Drucken_Diagramm_Y(Graph, 10, 5)
         ElseIf BetragMax >= 10 And BetragMax < 15 Then
-            BetragUeberschrift2 = 15
+            MaxY = 15
             Skaliere_Drucken_Diagramm_Y(Graph, 15, 6)
         ElseIf BetragMax >= 15 And BetragMax < 25 Then
-            BetragUeberschrift2 = 25
+            MaxY = 25
             Skaliere_Drucken_Diagramm_Y(Graph, 25, 5)
         ElseIf BetragMax >= 25 And BetragMax < 50 Then
-            BetragUeberschrift2 = 50
+            MaxY = 50
             Skaliere_Drucken_Diagramm_Y(Graph, 50, 5)
         ElseIf BetragMax >= 50 And BetragMax < 75 Then
-            BetragUeberschrift2 = 75
+            MaxY = 75
             Skaliere_Drucken_Diagramm_Y(Graph, 75, 3)
         ElseIf BetragMax >= 75 And BetragMax < 100 Then
-            BetragUeberschrift2 = 100
+            MaxY = 100
             Skaliere_Drucken_Diagramm_Y(Graph, 100, 5)
         ElseIf BetragMax >= 100 And BetragMax < 150 Then
-            BetragUeberschrift2 = 150
+            MaxY = 150
             Skaliere_Drucken_Diagramm_Y(Graph, 150, 3)
         ElseIf BetragMax >= 150 And BetragMax < 250 Then
-            BetragUeberschrift2 = 250
+            MaxY = 250
             Skaliere_Drucken_Diagramm_Y(Graph, 250, 5)
         ElseIf BetragMax >= 250 And BetragMax < 500 Then
-            BetragUeberschrift2 = 500
+            MaxY = 500
             Skaliere_Drucken_Diagramm_Y(Graph, 500, 5)
         ElseIf BetragMax >= 500 And BetragMax < 750 Then
-            BetragUeberschrift2 = 750
+            MaxY = 750
             Skaliere_Drucken_Diagramm_Y(Graph, 750, 3)
         ElseIf BetragMax >= 750 And BetragMax < 1000 Then
-            BetragUeberschrift2 = 1000
+            MaxY = 1000
             Skaliere_Drucken_Diagramm_Y(Graph, 1000, 5)
         ElseIf BetragMax >= 1000 And BetragMax < 1500 Then
-            BetragUeberschrift2 = 1500
+            MaxY = 1500
             Skaliere_Drucken_Diagramm_Y(Graph, 1500, 3)
         ElseIf BetragMax >= 1500 And BetragMax < 2000 Then
-            BetragUeberschrift2 = 2000
+            MaxY = 2000
             Skaliere_Drucken_Diagramm_Y(Graph, 2000, 4)
         ElseIf BetragMax >= 2000 And BetragMax < 2500 Then
-            BetragUeberschrift2 = 2500
+            MaxY = 2500
             Skaliere_Drucken_Diagramm_Y(Graph, 2500, 5)
         ElseIf BetragMax >= 2500 And BetragMax < 3000 Then
-            BetragUeberschrift2 = 3000
+            MaxY = 3000
             Skaliere_Drucken_Diagramm_Y(Graph, 3000, 6)
         ElseIf BetragMax >= 3000 And BetragMax < 4000 Then
-            BetragUeberschrift2 = 4000
+            MaxY = 4000
             Skaliere_Drucken_Diagramm_Y(Graph, 4000, 4)
         ElseIf BetragMax >= 4000 And BetragMax < 5000 Then
-            BetragUeberschrift2 = 5000
+            MaxY = 5000
             Skaliere_Drucken_Diagramm_Y(Graph, 5000, 5)
         ElseIf BetragMax >= 5000 And BetragMax < 7500 Then
-            BetragUeberschrift2 = 7500
+            MaxY = 7500
             Skaliere_Drucken_Diagramm_Y(Graph, 7500, 3)
         ElseIf BetragMax >= 7500 And BetragMax < 10000 Then
-            BetragUeberschrift2 = 10000
+            MaxY = 10000
             Skaliere_Drucken_Diagramm_Y(Graph, 10000, 5)
         Else
             ' Above 10000 the largest amount itself is the scale top, so the highest point touches
             ' the top of the axis.
-            BetragUeberschrift2 = BetragMax
+            MaxY = BetragMax
             Skaliere_Drucken_Diagramm_Y(Graph, BetragMax, 5)
         End If
 
 
         'Nun kommen die Punkte in die Grafik
-        PosAlpha = CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.09)
+        PosX = CSng(Rahmen_DiagrKlein.Left + Rahmen_DiagrKlein.Width * 0.09)
 
-        ' PosAlpha advances for every month, including months without data, so points stay aligned
+        ' PosX advances for every month, including months without data, so points stay aligned
         ' with the month labels.
         For i = 0 To 11
-            If i > 0 Then PosAlpha += SchrittX
+            If i > 0 Then PosX += SchrittX
             If TabName = "Einnahmen" Then
                 If Not IsNothing(JahresEntwicklung(i).BetragEin) Then
                     For k = 0 To UBound(JahresEntwicklung(i).BetragEin)
@@ -317,7 +317,7 @@ Partial Public Class frmGrafik
                             PenVariabel.Color = FarbArr(j)
                             ' y = Top + 0.9·H − 0.8·H / scale top · amount. Example: H = 500,
                             ' scale top 1000 and amount 500 give Top + 450 − 200 = Top + 250.
-                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosX - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragEin(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             ' Joins this point to every entry of the same category in the previous
                             ' month. The line is drawn in the current point's colour. A previous
@@ -327,7 +327,7 @@ Partial Public Class frmGrafik
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieEin) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieEin)
                                         If JahresEntwicklung(i).KategorieEin(k) = JahresEntwicklung(i - 1).KategorieEin(p) Then
-                                            If JahresEntwicklung(i - 1).BetragEin(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragEin(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragEin(k)))
+                                            If JahresEntwicklung(i - 1).BetragEin(p) >= 0 Then Graph.DrawLine(PenVariabel, PosX - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i - 1).BetragEin(p)), PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragEin(k)))
                                         End If
                                     Next
                                 End If
@@ -350,13 +350,13 @@ Partial Public Class frmGrafik
 
                             BrushVariabel.Color = FarbArr(j)
                             PenVariabel.Color = FarbArr(j)
-                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosX - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragAusFix(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             If i > 0 Then
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieAusFix) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieAusFix)
                                         If JahresEntwicklung(i).KategorieAusFix(k) = JahresEntwicklung(i - 1).KategorieAusFix(p) Then
-                                            If JahresEntwicklung(i - 1).BetragAusFix(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusFix(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusFix(k)))
+                                            If JahresEntwicklung(i - 1).BetragAusFix(p) >= 0 Then Graph.DrawLine(PenVariabel, PosX - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i - 1).BetragAusFix(p)), PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragAusFix(k)))
                                         End If
                                     Next
                                 End If
@@ -379,13 +379,13 @@ Partial Public Class frmGrafik
 
                             BrushVariabel.Color = FarbArr(j)
                             PenVariabel.Color = FarbArr(j)
-                            Graph.FillEllipse(BrushVariabel, PosAlpha - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k) - PunktSize / 2), PunktSize, PunktSize)
+                            Graph.FillEllipse(BrushVariabel, PosX - PunktSize / 2, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragAusVar(k) - PunktSize / 2), PunktSize, PunktSize)
 
                             If i > 0 Then
                                 If Not IsNothing(JahresEntwicklung(i - 1).KategorieAusVar) Then
                                     For p = 0 To UBound(JahresEntwicklung(i - 1).KategorieAusVar)
                                         If JahresEntwicklung(i).KategorieAusVar(k) = JahresEntwicklung(i - 1).KategorieAusVar(p) Then
-                                            If JahresEntwicklung(i - 1).BetragAusVar(p) >= 0 Then Graph.DrawLine(PenVariabel, PosAlpha - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i - 1).BetragAusVar(p)), PosAlpha, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / BetragUeberschrift2 * JahresEntwicklung(i).BetragAusVar(k)))
+                                            If JahresEntwicklung(i - 1).BetragAusVar(p) >= 0 Then Graph.DrawLine(PenVariabel, PosX - SchrittX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i - 1).BetragAusVar(p)), PosX, CSng(Rahmen_DiagrKlein.Top + Rahmen_DiagrKlein.Height * 0.9 - Rahmen_DiagrKlein.Height * 0.8 / MaxY * JahresEntwicklung(i).BetragAusVar(k)))
                                         End If
                                     Next
                                 End If
@@ -398,9 +398,9 @@ Partial Public Class frmGrafik
 
 
         'Nun die Legenden
-        PosAlpha = CSng(Rahmen_Zusammenfassung.Left + Rahmen_Zusammenfassung.Width * 0.02)
+        PosX = CSng(Rahmen_Zusammenfassung.Left + Rahmen_Zusammenfassung.Width * 0.02)
         ' The first row sits one line spacing below the top of the frame.
-        PosNum = Rahmen_Zusammenfassung.Top + ZeilenAbstMittel
+        PosY = Rahmen_Zusammenfassung.Top + ZeilenAbstMittel
         i = 0
         p = 0
 
@@ -412,34 +412,34 @@ Partial Public Class frmGrafik
                 If lstKateg.CheckedItems.Contains(lstKateg.Items(k)) Then
                     ' Once two column changes have happened and the current column is near its
                     ' bottom, the remaining items are summarised in one text and the loop ends.
-                    If PosNum >= Rahmen_Zusammenfassung.Bottom - 2 * ZeilenAbstMittel And p >= 2 Then
+                    If PosY >= Rahmen_Zusammenfassung.Bottom - 2 * ZeilenAbstMittel And p >= 2 Then
                         Select Case StandardEinstellungen.Sprache
                             Case "Deutsch"
-                                Graph.DrawString("...und weitere", DruckFontMittel, Brush_Schwarz, CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosNum - Graph.MeasureString("X", DruckFontMittel).Height / 2))
+                                Graph.DrawString("...und weitere", DruckFontMittel, Brush_Schwarz, CSng(PosX + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosY - Graph.MeasureString("X", DruckFontMittel).Height / 2))
                             Case "English"
-                                Graph.DrawString("...and more", DruckFontMittel, Brush_Schwarz, CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosNum - Graph.MeasureString("X", DruckFontMittel).Height / 2))
+                                Graph.DrawString("...and more", DruckFontMittel, Brush_Schwarz, CSng(PosX + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosY - Graph.MeasureString("X", DruckFontMittel).Height / 2))
                             Case Else
-                                Graph.DrawString("...und weitere", DruckFontMittel, Brush_Schwarz, CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosNum - Graph.MeasureString("X", DruckFontMittel).Height / 2))
+                                Graph.DrawString("...und weitere", DruckFontMittel, Brush_Schwarz, CSng(PosX + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosY - Graph.MeasureString("X", DruckFontMittel).Height / 2))
                         End Select
                         Exit Do
                     End If
                     ' k is not advanced here, so the same item is drawn on the next pass at the
                     ' top of the new column. i is also left unchanged, so the item keeps its
                     ' colour.
-                    If PosNum >= Rahmen_Zusammenfassung.Bottom - ZeilenAbstMittel Then
+                    If PosY >= Rahmen_Zusammenfassung.Bottom - ZeilenAbstMittel Then
                         p = p + 1
-                        PosAlpha = CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.333)
-                        PosNum = Rahmen_Zusammenfassung.Top + ZeilenAbstMittel
+                        PosX = CSng(PosX + Rahmen_Zusammenfassung.Width * 0.333)
+                        PosY = Rahmen_Zusammenfassung.Top + ZeilenAbstMittel
 
                         ' Blanks the area of the new column before drawing into it.
-                        Graph.FillRectangle(Brush_Weiss, CSng(PosAlpha - Rahmen_Zusammenfassung.Width * 0.01), CSng(Rahmen_Zusammenfassung.Top + Rahmen_Zusammenfassung.Height * 0.02), CSng(Rahmen_Zusammenfassung.Width * 0.31), CSng(Rahmen_Zusammenfassung.Height * 0.96))
+                        Graph.FillRectangle(Brush_Weiss, CSng(PosX - Rahmen_Zusammenfassung.Width * 0.01), CSng(Rahmen_Zusammenfassung.Top + Rahmen_Zusammenfassung.Height * 0.02), CSng(Rahmen_Zusammenfassung.Width * 0.31), CSng(Rahmen_Zusammenfassung.Height * 0.96))
                     Else
                         BrushVariabel.Color = FarbArr(i)
                         PenVariabel.Color = FarbArr(i)
-                        Graph.DrawLine(PenVariabel, PosAlpha, PosNum, CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.05), PosNum)
-                        Graph.DrawString(CStr(lstKateg.Items(k)), DruckFontMittel, Brush_Schwarz, CSng(PosAlpha + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosNum - Graph.MeasureString("X", DruckFontMittel).Height / 2))
+                        Graph.DrawLine(PenVariabel, PosX, PosY, CSng(PosX + Rahmen_Zusammenfassung.Width * 0.05), PosY)
+                        Graph.DrawString(CStr(lstKateg.Items(k)), DruckFontMittel, Brush_Schwarz, CSng(PosX + Rahmen_Zusammenfassung.Width * 0.07), CSng(PosY - Graph.MeasureString("X", DruckFontMittel).Height / 2))
 
-                        PosNum = PosNum + ZeilenAbstMittel
+                        PosY = PosY + ZeilenAbstMittel
                         k = k + 1
 
                         i = i + 1

@@ -259,7 +259,7 @@ Partial Public Class frmGrafik
         Dim ScaleFont As Font
         Dim BrushZ As SolidBrush
         Dim PenScale As Pen
-        Dim Strich_X_Ursprung As Single
+        Dim Strich_Y_Oben As Single
         Dim Strich_Y_Ursprung As Single
         Dim StrichX_Start As Single
         Dim StrichY As Single
@@ -268,7 +268,7 @@ Partial Public Class frmGrafik
 
         StrichX_Start = 20
         Strich_Y_Ursprung = 90
-        Strich_X_Ursprung = 10
+        Strich_Y_Oben = 10
         Y_Achsenwert = 0
 
         ScaleFont = New Font("Microsoft Sans Serif", 3)
@@ -289,7 +289,7 @@ Partial Public Class frmGrafik
 
             'An Skaleneinteilung Achsenmarkierung ausrichten:
             '------------------------------------------------
-            StrichY = Strich_Y_Ursprung - (Strich_Y_Ursprung - Strich_X_Ursprung) / StepFakt * i
+            StrichY = Strich_Y_Ursprung - (Strich_Y_Ursprung - Strich_Y_Oben) / StepFakt * i
             Graph.DrawLine(PenScale, StrichX_Start, StrichY, StrichX_Start + 2, StrichY)
 
             'Formatierung auf eine Stelle nach Komma zu runden:
@@ -323,7 +323,7 @@ Partial Public Class frmGrafik
         Dim i As Integer
         Dim StrichX_Start As Single
         Dim Strich_Y_Ursprung As Single
-        Dim Strich_X_Ursprung As Single
+        Dim Strich_Y_Oben As Single
         Dim StrichY As Single
         Dim StepBreite As Single
         Dim Y_Achsenwert As Single
@@ -334,7 +334,7 @@ Partial Public Class frmGrafik
         ' 150.
         StrichX_Start = Rahmen_DiagrKlein.Left + (Rahmen_DiagrKlein.Width * 0.09)
         Strich_Y_Ursprung = Rahmen_DiagrKlein.Top + (Rahmen_DiagrKlein.Height * 0.9)
-        Strich_X_Ursprung = Rahmen_DiagrKlein.Top + (Rahmen_DiagrKlein.Height * 0.1)
+        Strich_Y_Oben = Rahmen_DiagrKlein.Top + (Rahmen_DiagrKlein.Height * 0.1)
         Y_Achsenwert = 0
 
         StepBreite = (Y_Max / StepFakt)
@@ -344,7 +344,7 @@ Partial Public Class frmGrafik
 
             'An Skaleneinteilung Achsenmarkierung ausrichten:
             '------------------------------------------------
-            StrichY = Strich_Y_Ursprung - (Strich_Y_Ursprung - Strich_X_Ursprung) / StepFakt * i
+            StrichY = Strich_Y_Ursprung - (Strich_Y_Ursprung - Strich_Y_Oben) / StepFakt * i
             ' Tick length is 2% of the frame width, so it scales with the printed chart.
             Graph.DrawLine(Pen_Schwarz, StrichX_Start, StrichY, CSng(StrichX_Start + Rahmen_DiagrKlein.Width * 0.02), StrichY)
 

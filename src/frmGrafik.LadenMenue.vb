@@ -511,7 +511,7 @@ Partial Public Class frmGrafik
         Einstellen_Sprache_Grafik()
 
         'Daten auslesen und Variablen füllen
-        Dim DummySumFix, DummySumVar, DummySumEin As Single
+        Dim JahresSummeFix, JahresSummeVar, JahresSummeEin As Single
         'Jahresschleife
         For JahresIndex As Integer = 0 To 11
             'AUf Fehler prüfen
@@ -559,15 +559,15 @@ Partial Public Class frmGrafik
 
             ' Each month is converted on its own before it is added, so the twelve months may be
             ' kept in different currencies.
-            DummySumEin += JahresUebersicht(JahresIndex).SummeEin * Faktor
-            DummySumFix += JahresUebersicht(JahresIndex).SummeAusFix * Faktor
-            DummySumVar += JahresUebersicht(JahresIndex).SummeAusVar * Faktor
+            JahresSummeEin += JahresUebersicht(JahresIndex).SummeEin * Faktor
+            JahresSummeFix += JahresUebersicht(JahresIndex).SummeAusFix * Faktor
+            JahresSummeVar += JahresUebersicht(JahresIndex).SummeAusVar * Faktor
         Next
 
-        Me.lblEin.Text = Format(DummySumEin, "0.00")
-        Me.lblAusFix.Text = Format(DummySumFix, "0.00")
-        Me.lblAusVar.Text = Format(DummySumVar, "0.00")
-        Me.lblUebersch.Text = Format(DummySumEin - (DummySumFix + DummySumVar), "0.00")
+        Me.lblEin.Text = Format(JahresSummeEin, "0.00")
+        Me.lblAusFix.Text = Format(JahresSummeFix, "0.00")
+        Me.lblAusVar.Text = Format(JahresSummeVar, "0.00")
+        Me.lblUebersch.Text = Format(JahresSummeEin - (JahresSummeFix + JahresSummeVar), "0.00")
         If CSng(lblUebersch.Text) < 0 Then
             Me.lblUebersch.ForeColor = Color.Red
         Else

@@ -32,7 +32,7 @@ Partial Public Class frmGrafik
 		Dim FettFont As New Font("Microsoft Sans Serif", 1.6, FontStyle.Bold)
 		Dim SchwarzBrush As New SolidBrush(Color.Black)
 		Dim MeineFarbe(9) As Color
-		Dim Weisserkasten As Boolean = False
+		Dim LegendeEingetragen As Boolean = False
 		Dim GrpBez(0) As String
 		Dim GrpWert() As Single
 		ReDim GrpBez(0)
@@ -177,9 +177,9 @@ Partial Public Class frmGrafik
 				Else
 					' Once the rows are full, the "more" line is written once at the next free row
 					' (y = 47). MarkierungY stops advancing there.
-					If Weisserkasten = False Then
+					If LegendeEingetragen = False Then
 						Flaeche.DrawString(Beschriftung(2), KleinFont, SchwarzBrush, 102, MarkierungY)
-						Weisserkasten = True
+						LegendeEingetragen = True
 					End If
 				End If
 
@@ -193,7 +193,7 @@ Partial Public Class frmGrafik
 			' 57). Rows 57 to 89 give 9 entries before the "more" line.
 			Zaehler2 = 0
 			MarkierungY = 57
-			Weisserkasten = False
+			LegendeEingetragen = False
 
 			ReDim GrpBez(0)
 			ReDim GrpWert(0)
@@ -249,9 +249,9 @@ Partial Public Class frmGrafik
 					MarkierungY = MarkierungY + 4
 
 				Else
-					If Weisserkasten = False Then
+					If LegendeEingetragen = False Then
 						Flaeche.DrawString(Beschriftung(2), KleinFont, SchwarzBrush, 102, MarkierungY)
-						Weisserkasten = True
+						LegendeEingetragen = True
 					End If
 				End If
 
@@ -279,7 +279,7 @@ Partial Public Class frmGrafik
 		Dim FettFont As New Font("Microsoft Sans Serif", 1.6, FontStyle.Bold)
 		Dim SchwarzBrush As New SolidBrush(Color.Black)
 		Dim MeineFarbe(9) As Color
-		Dim Weisserkasten As Boolean = False
+		Dim LegendeEingetragen As Boolean = False
 		Dim GrpBez(0) As String
 		Dim GrpWert() As Single
 		ReDim GrpBez(0)
@@ -435,9 +435,9 @@ Partial Public Class frmGrafik
 					MarkierungY = MarkierungY + 4
 
 				Else
-					If Weisserkasten = False Then
+					If LegendeEingetragen = False Then
 						Flaeche.DrawString(Beschriftung(2), KleinFont, SchwarzBrush, 102, MarkierungY)
-						Weisserkasten = True
+						LegendeEingetragen = True
 					End If
 				End If
 
@@ -448,7 +448,7 @@ Partial Public Class frmGrafik
 		' These resets run even when the variable sum is zero, so the legend and palette index are
 		' always clean before the second chart.
 		MarkierungY = 57
-		Weisserkasten = False
+		LegendeEingetragen = False
 
 		ReDim GrpBez(0)
 		ReDim GrpWert(0)
@@ -511,9 +511,9 @@ Partial Public Class frmGrafik
 					MarkierungY = MarkierungY + 4
 
 				Else
-					If Weisserkasten = False Then
+					If LegendeEingetragen = False Then
 						Flaeche.DrawString(Beschriftung(2), KleinFont, SchwarzBrush, 102, MarkierungY)
-						Weisserkasten = True
+						LegendeEingetragen = True
 					End If
 				End If
 				Zaehler2 = Zaehler2 + 1

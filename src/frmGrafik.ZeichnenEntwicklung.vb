@@ -95,41 +95,41 @@ Partial Public Class frmGrafik
         PenAchsen.Width = 0.1
         PenLinien.Width = 0.6
 
-        Dim ZzHoehe As Single
+        Dim XPos As Single
 
 
         g.DrawLine(PenAchsen, 20, 90, 175, 90)
         g.DrawLine(PenAchsen, 20, 90, 20, 10)
         g.DrawString("(" & StandardEinstellungen.StWaehrung.Name & ")", FontAchsenbeschriftung, BrushAchsenbeschriftung, 2, 2)
 
-        ZzHoehe = 20
-        g.DrawString(Monat(0), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(1), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(2), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(3), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(4), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(5), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(6), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(7), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(8), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(9), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(10), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
-        ZzHoehe += Zz_Abst
-        g.DrawString(Monat(11), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe, 92)
+        XPos = 20
+        g.DrawString(Monat(0), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(1), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(2), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(3), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(4), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(5), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(6), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(7), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(8), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(9), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(10), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
+        XPos += Zz_Abst
+        g.DrawString(Monat(11), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos, 92)
 
         Zz = 0
         'Ermittlung der Zahl grösste Einnahmen/Ausgabe 
-        Dim c_GrMon As Single = 0
+        Dim BetragMax As Single = 0
         ' Only amounts larger than the running maximum, which starts at 0, are considered.
         ' Negative amounts therefore never raise the scale.
         Do While Zz <= 11
@@ -140,9 +140,9 @@ Partial Public Class frmGrafik
                         ' BetragEin and KategorieEin are parallel arrays, so the same index must
                         ' address both. The Fix and Var pairs below follow the same rule.
                         For r = 0 To UBound(JahresEntwicklung(Zz).BetragEin)
-                            If JahresEntwicklung(Zz).BetragEin(r) > c_GrMon Then
+                            If JahresEntwicklung(Zz).BetragEin(r) > BetragMax Then
                                 If lstKateg.CheckedItems.Contains(JahresEntwicklung(Zz).KategorieEin(r)) Then
-                                    c_GrMon = JahresEntwicklung(Zz).BetragEin(r)
+                                    BetragMax = JahresEntwicklung(Zz).BetragEin(r)
                                 End If
                             End If
                         Next
@@ -151,9 +151,9 @@ Partial Public Class frmGrafik
                 Case "AusgabenFix"
                     If Not IsNothing(JahresEntwicklung(Zz).BetragAusFix) Then
                         For r = 0 To UBound(JahresEntwicklung(Zz).BetragAusFix)
-                            If JahresEntwicklung(Zz).BetragAusFix(r) > c_GrMon Then
+                            If JahresEntwicklung(Zz).BetragAusFix(r) > BetragMax Then
                                 If lstKateg.CheckedItems.Contains(JahresEntwicklung(Zz).KategorieAusFix(r)) Then
-                                    c_GrMon = JahresEntwicklung(Zz).BetragAusFix(r)
+                                    BetragMax = JahresEntwicklung(Zz).BetragAusFix(r)
                                 End If
                             End If
                         Next
@@ -162,9 +162,9 @@ Partial Public Class frmGrafik
                 Case Else
                     If Not IsNothing(JahresEntwicklung(Zz).BetragAusVar) Then
                         For r = 0 To UBound(JahresEntwicklung(Zz).BetragAusVar)
-                            If JahresEntwicklung(Zz).BetragAusVar(r) > c_GrMon Then
+                            If JahresEntwicklung(Zz).BetragAusVar(r) > BetragMax Then
                                 If lstKateg.CheckedItems.Contains(JahresEntwicklung(Zz).KategorieAusVar(r)) Then
-                                    c_GrMon = JahresEntwicklung(Zz).BetragAusVar(r)
+                                    BetragMax = JahresEntwicklung(Zz).BetragAusVar(r)
                                 End If
                             End If
                         Next
@@ -176,86 +176,86 @@ Partial Public Class frmGrafik
         Dim MaxY As Single
         ' A maximum of 0 means no checked category has a positive amount in any month. Only the
         ' axes, currency and month labels stay drawn, with no scale and no legend.
-        If c_GrMon = 0 Then
+        If BetragMax = 0 Then
             g.Dispose() : PenAchsen.Dispose() : BrushPunkte.Dispose() : PenLinien.Dispose() : FontAchsenbeschriftung.Dispose() : BrushAchsenbeschriftung.Dispose()
             Exit Sub
-        ElseIf c_GrMon < 1 Then
+        ElseIf BetragMax < 1 Then
             MaxY = 1
             Skaliere_Diagramm_Y(g, 1.0, 5)
-        ElseIf c_GrMon >= 1 And c_GrMon < 5 Then
+        ElseIf BetragMax >= 1 And BetragMax < 5 Then
             MaxY = 5
             Skaliere_Diagramm_Y(g, 5.0, 5)
-        ElseIf c_GrMon >= 5 And c_GrMon < 10 Then
+        ElseIf BetragMax >= 5 And BetragMax < 10 Then
             MaxY = 10
             Skaliere_Diagramm_Y(g, 10.0, 5)
-        ElseIf c_GrMon >= 10 And c_GrMon < 15 Then
+        ElseIf BetragMax >= 10 And BetragMax < 15 Then
             MaxY = 15
             Skaliere_Diagramm_Y(g, 15.0, 6)
-        ElseIf c_GrMon >= 15 And c_GrMon < 25 Then
+        ElseIf BetragMax >= 15 And BetragMax < 25 Then
             MaxY = 25
             Skaliere_Diagramm_Y(g, 25.0, 5)
-        ElseIf c_GrMon >= 25 And c_GrMon < 50 Then
+        ElseIf BetragMax >= 25 And BetragMax < 50 Then
             MaxY = 50
             Skaliere_Diagramm_Y(g, 50.0, 5)
-        ElseIf c_GrMon >= 50 And c_GrMon < 75 Then
+        ElseIf BetragMax >= 50 And BetragMax < 75 Then
             MaxY = 75
             Skaliere_Diagramm_Y(g, 75.0, 3)
-        ElseIf c_GrMon >= 75 And c_GrMon < 100 Then
+        ElseIf BetragMax >= 75 And BetragMax < 100 Then
             MaxY = 100
             Skaliere_Diagramm_Y(g, 100.0, 5)
-        ElseIf c_GrMon >= 100 And c_GrMon < 150 Then
+        ElseIf BetragMax >= 100 And BetragMax < 150 Then
             MaxY = 150
             Skaliere_Diagramm_Y(g, 150.0, 3)
-        ElseIf c_GrMon >= 150 And c_GrMon < 250 Then
+        ElseIf BetragMax >= 150 And BetragMax < 250 Then
             MaxY = 250
             Skaliere_Diagramm_Y(g, 250.0, 5)
-        ElseIf c_GrMon >= 250 And c_GrMon < 500 Then
+        ElseIf BetragMax >= 250 And BetragMax < 500 Then
             MaxY = 500
             Skaliere_Diagramm_Y(g, 500.0, 5)
-        ElseIf c_GrMon >= 500 And c_GrMon < 750 Then
+        ElseIf BetragMax >= 500 And BetragMax < 750 Then
             MaxY = 750
             Skaliere_Diagramm_Y(g, 750.0, 3)
-        ElseIf c_GrMon >= 750 And c_GrMon < 1000 Then
+        ElseIf BetragMax >= 750 And BetragMax < 1000 Then
             MaxY = 1000
             Skaliere_Diagramm_Y(g, 1000.0, 5)
-        ElseIf c_GrMon >= 1000 And c_GrMon < 1500 Then
+        ElseIf BetragMax >= 1000 And BetragMax < 1500 Then
             MaxY = 1500
             Skaliere_Diagramm_Y(g, 1500.0, 3)
-        ElseIf c_GrMon >= 1500 And c_GrMon < 2000 Then
+        ElseIf BetragMax >= 1500 And BetragMax < 2000 Then
             MaxY = 2000
             Skaliere_Diagramm_Y(g, 2000.0, 4)
-        ElseIf c_GrMon >= 2000 And c_GrMon < 2500 Then
+        ElseIf BetragMax >= 2000 And BetragMax < 2500 Then
             MaxY = 2500
             Skaliere_Diagramm_Y(g, 2500.0, 5)
-        ElseIf c_GrMon >= 2500 And c_GrMon < 3000 Then
+        ElseIf BetragMax >= 2500 And BetragMax < 3000 Then
             MaxY = 3000
             Skaliere_Diagramm_Y(g, 3000.0, 6)
-        ElseIf c_GrMon >= 3000 And c_GrMon < 4000 Then
+        ElseIf BetragMax >= 3000 And BetragMax < 4000 Then
             MaxY = 4000
             Skaliere_Diagramm_Y(g, 4000.0, 4)
-        ElseIf c_GrMon >= 4000 And c_GrMon < 5000 Then
+        ElseIf BetragMax >= 4000 And BetragMax < 5000 Then
             MaxY = 5000
             Skaliere_Diagramm_Y(g, 5000.0, 5)
-        ElseIf c_GrMon >= 5000 And c_GrMon < 7500 Then
+        ElseIf BetragMax >= 5000 And BetragMax < 7500 Then
             MaxY = 7500
             Skaliere_Diagramm_Y(g, 7500.0, 3)
-        ElseIf c_GrMon >= 7500 And c_GrMon < 10000 Then
+        ElseIf BetragMax >= 7500 And BetragMax < 10000 Then
             MaxY = 10000
             Skaliere_Diagramm_Y(g, 10000.0, 5)
         Else
             ' Above 10000 there is no rounding, so the highest point sits exactly on the top of
             ' the axis at y 10.
-            MaxY = c_GrMon
-            Skaliere_Diagramm_Y(g, c_GrMon, 5)
+            MaxY = BetragMax
+            Skaliere_Diagramm_Y(g, BetragMax, 5)
         End If
 
-        ZzHoehe = 20
+        XPos = 20
         Zz = 0
         Do While Zz <= 11
 
-            ' The x position moves before every month except the first, so ZzHoehe stays equal to
+            ' The x position moves before every month except the first, so XPos stays equal to
             ' the x of month label Zz.
-            If Zz > 0 Then ZzHoehe += Zz_Abst
+            If Zz > 0 Then XPos += Zz_Abst
 
             Select Case TabName
                 Case "Einnahmen"
@@ -281,7 +281,7 @@ Partial Public Class frmGrafik
                                 ' Each point maps to y = 90 - 80 / MaxY * amount. Example: MaxY
                                 ' 750 and amount 300 give 90 - 32 = 58. The 2 x 2 dot is offset by
                                 ' 1 so that it is centred on the point.
-                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)) - 1, 2, 2)
+                                g.FillEllipse(BrushPunkte, XPos - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)) - 1, 2, 2)
 
                                 'Linie zwischen Monatsausgaben derselben Kategorie
 
@@ -295,7 +295,7 @@ Partial Public Class frmGrafik
                                             ' month draws its own line.
                                             If JahresEntwicklung(Zz).KategorieEin(c) = JahresEntwicklung(Zz - 1).KategorieEin(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragEin(r) >= 0 Then
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragEin(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)))
+                                                    g.DrawLine(PenLinien, XPos - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragEin(r)), XPos, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragEin(c)))
                                                 End If
                                             End If
                                         Next
@@ -319,13 +319,13 @@ Partial Public Class frmGrafik
 
                                 BrushPunkte.Color = FarbArray(s)
                                 PenLinien.Color = FarbArray(s)
-                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)) - 1, 2, 2)
+                                g.FillEllipse(BrushPunkte, XPos - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)) - 1, 2, 2)
                                 If Zz > 0 Then
                                     If Not IsNothing(JahresEntwicklung(Zz - 1).KategorieAusFix) Then
                                         For r = 0 To UBound(JahresEntwicklung(Zz - 1).KategorieAusFix)
                                             If JahresEntwicklung(Zz).KategorieAusFix(c) = JahresEntwicklung(Zz - 1).KategorieAusFix(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragAusFix(r) >= 0 Then
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusFix(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)))
+                                                    g.DrawLine(PenLinien, XPos - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusFix(r)), XPos, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusFix(c)))
                                                 End If
                                             End If
                                         Next
@@ -350,7 +350,7 @@ Partial Public Class frmGrafik
 
                                 BrushPunkte.Color = FarbArray(s)
                                 PenLinien.Color = FarbArray(s)
-                                g.FillEllipse(BrushPunkte, ZzHoehe - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)) - 1, 2, 2)
+                                g.FillEllipse(BrushPunkte, XPos - 1, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)) - 1, 2, 2)
 
                                 If Zz > 0 Then
                                     If Not IsNothing(JahresEntwicklung(Zz - 1).KategorieAusVar) Then
@@ -358,7 +358,7 @@ Partial Public Class frmGrafik
                                             If JahresEntwicklung(Zz).KategorieAusVar(c) = JahresEntwicklung(Zz - 1).KategorieAusVar(r) Then
                                                 If JahresEntwicklung(Zz - 1).BetragAusVar(r) >= 0 Then
                                                     'Verbindungslinien
-                                                    g.DrawLine(PenLinien, ZzHoehe - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusVar(r)), ZzHoehe, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)))
+                                                    g.DrawLine(PenLinien, XPos - Zz_Abst, 90 - ((80 / MaxY) * JahresEntwicklung(Zz - 1).BetragAusVar(r)), XPos, 90 - ((80 / MaxY) * JahresEntwicklung(Zz).BetragAusVar(c)))
                                                 End If
                                             End If
                                         Next
@@ -373,8 +373,8 @@ Partial Public Class frmGrafik
             Zz += 1
         Loop
 
-        ZzHoehe = 175
-        Dim ZzBr As Single = 10
+        XPos = 175
+        Dim YPos As Single = 10
         Zz = 0
         'Legende der KategorinMalung
         If lstKateg.CheckedItems.Count > 0 Then
@@ -382,16 +382,16 @@ Partial Public Class frmGrafik
                 If lstKateg.CheckedItems.Contains(lstKateg.Items(s)) Then
                     ' Entries start at 10 and step by 7, so at most 11 fit (10 to 80). The next
                     ' one, at 87, is replaced by the "more" note.
-                    If ZzBr >= 84 Then '90 = y-Nullinie
+                    If YPos >= 84 Then '90 = y-Nullinie
                         Select Case StandardEinstellungen.Sprache
                             Case "Deutsch"
                                 ' Subtracting half the height of "X" centres the text vertically
                                 ' on the legend line.
-                                g.DrawString("...und weitere", FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe + 12, ZzBr - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
+                                g.DrawString("...und weitere", FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos + 12, YPos - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
                             Case "English"
-                                g.DrawString("...and more", FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe + 12, ZzBr - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
+                                g.DrawString("...and more", FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos + 12, YPos - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
                             Case Else
-                                g.DrawString("...und weitere", FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe + 12, ZzBr - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
+                                g.DrawString("...und weitere", FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos + 12, YPos - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
                         End Select
                         Exit For
                     End If
@@ -401,9 +401,9 @@ Partial Public Class frmGrafik
                     ' line colours and legend colours.
                     BrushPunkte.Color = FarbArray(Zz)
                     PenLinien.Color = FarbArray(Zz)
-                    g.DrawLine(PenLinien, ZzHoehe, ZzBr, ZzHoehe + 10, ZzBr)
-                    g.DrawString(CStr(lstKateg.Items(s)), FontAchsenbeschriftung, BrushAchsenbeschriftung, ZzHoehe + 12, ZzBr - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
-                    ZzBr += 7
+                    g.DrawLine(PenLinien, XPos, YPos, XPos + 10, YPos)
+                    g.DrawString(CStr(lstKateg.Items(s)), FontAchsenbeschriftung, BrushAchsenbeschriftung, XPos + 12, YPos - g.MeasureString("X", FontAchsenbeschriftung).Height / 2)
+                    YPos += 7
                 End If
                 Zz += 1
                 If Zz > 9 Then Zz = 0

@@ -166,18 +166,18 @@ Public Class frmGrafikOptionen
 
     Private Sub cmdEntwVerl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntwVerl.Click
         Dim frmTemp As New frmGrafikOptFarben
-        Dim Auswahl As Boolean = True
+        Dim JahrLeer As Boolean = True
         ' Checks months 0 to 11, looking only at element 0 of each amount array. The first
         ' positive value ends the loop.
         For i As Integer = 0 To 11 'Monat
             If JahresEntwicklung(i).BetragEin(0) > 0 Or JahresEntwicklung(i).BetragAusFix(0) > 0 Or JahresEntwicklung(i).BetragAusVar(0) > 0 Then
-                Auswahl = False
+                JahrLeer = False
                 Exit For
             End If
         Next
-        ' Auswahl stays True only when no month has a positive income or expense. False means data
+        ' JahrLeer stays True only when no month has a positive income or expense. False means data
         ' was found.
-        If Auswahl = False Then
+        If JahrLeer = False Then
             AktuelleFarbenAuswahl = "Entwicklung"
             frmTemp.ShowDialog()
             frmTemp.Dispose()
