@@ -109,8 +109,8 @@ Partial Public Class frmEinkListe
         Select Case Me.tlbEinkListe.Buttons.IndexOf(e.Button)
 
             Case Is = 0
-                'Einkaufsliste Drucken, in die Module.vb befindet sich eine öffentliche Variable
-                'mit dem Namen EinkListe.Damit kann unter Initialisierungscode der Einkaufsliste.gei
+                'Einkaufsliste Drucken, in mdlDateiInOut.vb befindet sich eine öffentliche Variable
+                'mit dem Namen EinkListe.Damit kann unter Initialisierungscode die EinkListe.gei
                 'gelesen werden.
 
                 If Not Me.txtEinkListe.Text = "" Then

@@ -392,7 +392,7 @@ Partial Public Class frmGrafik
 
 				' Each column begins half a width from the left edge and then steps by 1.5 widths.
 				MarkierungX = 5 + 0.5 * SaeulenBreite + Zaehler1 * 1.5 * SaeulenBreite
-				' Columns grow upward from the baseline at y = 45, the line drawn at 317, so the
+				' Columns grow upward from the baseline at y = 45, the line drawn above, so the
 				' tallest one reaches y = 10.
 				MarkierungY2 = 45 - (GrpWert(Zaehler1) / Umrechnungsfaktor * 35)
 
@@ -471,7 +471,7 @@ Partial Public Class frmGrafik
 				MeinBrush.Color = MeineFarbe(Zaehler2)
 
 				MarkierungX = 5 + 0.5 * SaeulenBreite + Zaehler1 * 1.5 * SaeulenBreite
-				' The baseline for the variable chart is y = 95, the line drawn at 318.
+				' The baseline for the variable chart is y = 95, the line drawn above.
 				MarkierungY2 = 95 - (GrpWert(Zaehler1) / Umrechnungsfaktor * 35)
 
 				Flaeche.FillRectangle(MeinBrush, MarkierungX, MarkierungY2, SaeulenBreite, GrpWert(Zaehler1) / Umrechnungsfaktor * 35)

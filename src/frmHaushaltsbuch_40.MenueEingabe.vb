@@ -340,7 +340,7 @@ Partial Public Class frmHaushaltsbuch_40
     End Sub
 
 #End Region
-#Region "Hilfe Menü"
+#Region "Auswertung Menü"
     Private Sub mnuMonat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMonat.Click
         '–––––––––––––––––––––––––––––––––––––––––––––
         ' Beschreibung: Es soll eine Form geöffnet werden, welcher dann ein Pie.gif (Einst_Grafik)
