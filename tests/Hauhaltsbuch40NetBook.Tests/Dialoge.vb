@@ -55,10 +55,15 @@ Public Class Dialoge
         Uhr.Stop()
     End Sub
 
+    ' Ein geschlossenes Fenster kann wiederkommen (derselbe Druckdialog beim nächsten Druck). Es
+    ' fällt beim Verbergen aus der Liste, nicht erst beim nächsten Tick: zwischen zwei Drucken
+    ' tickt die Uhr unter Mono nicht immer.
+    Private Shared Sub Verborgen(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CType(sender, Form).Visible Then Beantwortet.Remove(sender)
+    End Sub
+
     Private Shared Sub Uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Uhr.Tick
         Dim Letztes As Form = Nothing
-        ' Ein geschlossenes Fenster kann wiederkommen (derselbe Druckdialog beim nächsten Druck).
-        Beantwortet.RemoveAll(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible Then Letztes = f
             If f.Modal AndAlso f.Visible AndAlso Not Beantwortet.Contains(f) Then
@@ -70,6 +75,8 @@ Public Class Dialoge
                 End If
                 Wartet_Seit = Date.MaxValue
                 Beantwortet.Add(f)
+                RemoveHandler f.VisibleChanged, AddressOf Verborgen
+                AddHandler f.VisibleChanged, AddressOf Verborgen
                 Titel.Add(f.Text)
                 ' Erst nach dem Tick ausführen: Mono lässt den Timer nicht wieder ticken, solange
                 ' sein Tick läuft, und die Antwort kann ein weiteres modales Fenster öffnen.
