@@ -1,4 +1,7 @@
 Public Class frmEintragAendern
+    ' The table row that Load found and showed. OK writes back to it, even if the selection in
+    ' the main window has changed while the dialog was open.
+    Private Ind As Integer
 
     Private Sub frmEintragAendern_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -6,13 +9,16 @@ Public Class frmEintragAendern
         'Fenster mit Werten füllen
         Select Case AktuelleTabelle
             Case "Einnahmen"
-                Anzeige_Fenster(TabelleEinnahmen, Get_SelIndex(TabelleEinnahmen, FormHaupt.grdEin))
+                Ind = Get_SelIndex(TabelleEinnahmen, FormHaupt.grdEin)
+                Anzeige_Fenster(TabelleEinnahmen, Ind)
 
             Case "AusgabenFix"
-                Anzeige_Fenster(TabelleAusgabenFix, Get_SelIndex(TabelleAusgabenFix, FormHaupt.grdAusFix))
+                Ind = Get_SelIndex(TabelleAusgabenFix, FormHaupt.grdAusFix)
+                Anzeige_Fenster(TabelleAusgabenFix, Ind)
 
             Case "AusgabenVar"
-                Anzeige_Fenster(TabelleAusgabenVar, Get_SelIndex(TabelleAusgabenVar, FormHaupt.grdAusVar))
+                Ind = Get_SelIndex(TabelleAusgabenVar, FormHaupt.grdAusVar)
+                Anzeige_Fenster(TabelleAusgabenVar, Ind)
 
             Case Else
                 Me.Close()
@@ -61,8 +67,6 @@ Public Class frmEintragAendern
 
     'Ende Events Auswahl
     Private Sub cmdAendOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAendOK.Click
-        Dim Ind As Integer
-
         ' An empty amount changes nothing and the dialog stays open, as an empty amount in the
         ' main window books nothing.
         If txtAendBetrag.Text = "" Then Exit Sub
@@ -70,8 +74,6 @@ Public Class frmEintragAendern
         'Daten in Tabellen speichern
         Select Case AktuelleTabelle
             Case "Einnahmen"
-                Ind = Get_SelIndex(TabelleEinnahmen, FormHaupt.grdEin)
-
                 ' Column 4, the currency, is left unchanged. Columns 0 to 3 must match the order
                 ' shown in Anzeige_Fenster.
                 TabelleEinnahmen.Rows.Item(Ind).Item(0) = cmbAendKat.Text
@@ -82,16 +84,12 @@ Public Class frmEintragAendern
                 TabelleEinnahmen.Rows.Item(Ind).Item(3) = Format(CType(txtAendBetrag.Text, Single), "0.00")
 
             Case "AusgabenFix"
-                Ind = Get_SelIndex(TabelleAusgabenFix, FormHaupt.grdAusFix)
-
                 TabelleAusgabenFix.Rows.Item(Ind).Item(0) = cmbAendKat.Text
                 TabelleAusgabenFix.Rows.Item(Ind).Item(1) = cmbAendUntKat.Text
                 TabelleAusgabenFix.Rows.Item(Ind).Item(2) = dtpAendDatum.Value
                 TabelleAusgabenFix.Rows.Item(Ind).Item(3) = Format(CType(txtAendBetrag.Text, Single), "0.00")
 
             Case "AusgabenVar"
-                Ind = Get_SelIndex(TabelleAusgabenVar, FormHaupt.grdAusVar)
-
                 TabelleAusgabenVar.Rows.Item(Ind).Item(0) = cmbAendKat.Text
                 TabelleAusgabenVar.Rows.Item(Ind).Item(1) = cmbAendUntKat.Text
                 TabelleAusgabenVar.Rows.Item(Ind).Item(2) = dtpAendDatum.Value

@@ -111,7 +111,7 @@ Public MustInherit Class Basis
         Next
     End Function
 
-    Private Shared Sub Rufe(ByVal Ziel As Control, ByVal Methode As String, ByVal Argument As EventArgs)
+    Protected Shared Sub Rufe(ByVal Ziel As Control, ByVal Methode As String, ByVal Argument As EventArgs)
         Ziel.GetType().GetMethod(Methode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ziel, New Object() {Argument})
     End Sub
 

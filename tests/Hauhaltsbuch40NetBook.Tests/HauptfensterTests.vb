@@ -90,6 +90,9 @@
                                Tippe_Enter(Fenster.txtAendBetrag)
                                Offen = Fenster.Visible
                                Betrag = TabelleEinnahmen.Rows(0)("Betrag")
+                               ' Mono gibt einen Klick auf das Hauptfenster trotz des modalen Fensters
+                               ' weiter; er hebt die Auswahl auf, OK ändert trotzdem die gezeigte Zeile.
+                               Rufe(Haupt, "OnClick", EventArgs.Empty)
                                Fenster.cmbAendKat.Text = "Zinsen"
                                Fenster.txtAendBetrag.Text = "15"
                                Fenster.cmdAendOK.PerformClick()
