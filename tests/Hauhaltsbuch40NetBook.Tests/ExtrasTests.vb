@@ -221,7 +221,7 @@
     ' Klick auf die Drucken-Schaltfläche (Button 0) der Werkzeugleiste der Einkaufsliste.
     Private Shared Sub Klicke_Drucken(ByVal Liste As frmEinkListe)
         Dim Klick As New ToolBarButtonClickEventArgs(Liste.tlbEinkListe.Buttons(0))
-        Liste.tlbEinkListe.GetType().GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Liste.tlbEinkListe, New Object() {Klick})
+        Rufe(Liste.tlbEinkListe, "OnButtonClick", Klick)
         Application.DoEvents()
     End Sub
 End Class

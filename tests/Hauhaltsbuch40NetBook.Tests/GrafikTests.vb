@@ -181,7 +181,7 @@
                                ' Ein Klick auf "Zinsen": CheckOnClick hakt ab, MouseUp zeichnet neu.
                                g.lstKateg.SetItemChecked(1, False)
                                Dim Zeile As Rectangle = g.lstKateg.GetItemRectangle(1)
-                               g.lstKateg.GetType().GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.lstKateg, New Object() {New MouseEventArgs(MouseButtons.Left, 1, Zeile.X + 5, Zeile.Y + 2, 0)})
+                               Rufe(g.lstKateg, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Zeile.X + 5, Zeile.Y + 2, 0))
                                Nachher = Foto(g.picGrafik)
                                g.rdbAusgFix.PerformClick()
                                Dim Gezeigt As Bitmap = Foto(g.lstKateg)

@@ -425,7 +425,7 @@
     ' Wählt einen Eintrag per Mausklick: erst die Auswahl, dann das Click-Ereignis.
     Private Shared Sub Klicke_Eintrag(ByVal Liste As ListBox, ByVal Eintrag As String)
         Liste.SelectedIndex = Liste.Items.IndexOf(Eintrag)
-        Liste.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Liste, New Object() {EventArgs.Empty})
+        Rufe(Liste, "OnClick", EventArgs.Empty)
     End Sub
 
     Private Shared Function Eintraege(ByVal Liste As IList) As String
